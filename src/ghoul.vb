@@ -23,14 +23,14 @@ Public Class ghoul
         ' In the "1" cases body, strength, quickness and willpower must be at least 3, and the
         ' other mental attribute at least 5.
         If menuOne.charOrIntel = "char1" Or menuOne.charOrIntel = "intel1" Then
-            If characterCreator.bodyNat.Value < 3 Then : body = False : End If
-            If characterCreator.strNat.Value < 3 Then : str = False : End If
-            If characterCreator.quickNat.Value < 3 Then : quick = False : End If
-            If characterCreator.willNat.Value < 3 Then : will = False : End If
+            If characterUpdater.bodyNat.Value < 3 Then : body = False : End If
+            If characterUpdater.strNat.Value < 3 Then : str = False : End If
+            If characterUpdater.quickNat.Value < 3 Then : quick = False : End If
+            If characterUpdater.willNat.Value < 3 Then : will = False : End If
             If menuOne.charOrIntel = "char1" Then
                 Label1.Visible = True
                 Label4.Visible = True
-                If characterCreator.intelNat.Value < 5 Then : intel = False : End If
+                If characterUpdater.intelNat.Value < 5 Then : intel = False : End If
                 ' The attribute that is already too low is never offered.
                 charisma = False
             End If
@@ -38,7 +38,7 @@ Public Class ghoul
             If menuOne.charOrIntel = "intel1" Then
                 Label1.Visible = True
                 Label3.Visible = True
-                If characterCreator.charNat.Value < 5 Then : charisma = False : End If
+                If characterUpdater.charNat.Value < 5 Then : charisma = False : End If
                 intel = False
             End If
         End If
@@ -46,22 +46,22 @@ Public Class ghoul
         ' The "2" cases need at least 2 for the physical attributes and willpower, and 3 for the
         ' other mental attribute.
         If menuOne.charOrIntel = "char2" Or menuOne.charOrIntel = "intel2" Then
-            If characterCreator.bodyNat.Value < 2 Then : body = False : End If
-            If characterCreator.strNat.Value < 2 Then : str = False : End If
-            If characterCreator.quickNat.Value < 2 Then : quick = False : End If
-            If characterCreator.willNat.Value < 2 Then : will = False : End If
+            If characterUpdater.bodyNat.Value < 2 Then : body = False : End If
+            If characterUpdater.strNat.Value < 2 Then : str = False : End If
+            If characterUpdater.quickNat.Value < 2 Then : quick = False : End If
+            If characterUpdater.willNat.Value < 2 Then : will = False : End If
 
             If menuOne.charOrIntel = "char2" Then
                 Label1.Visible = True
                 Label4.Visible = True
-                If characterCreator.intelNat.Value < 3 Then : intel = False : End If
+                If characterUpdater.intelNat.Value < 3 Then : intel = False : End If
                 charisma = False
             End If
 
             If menuOne.charOrIntel = "intel2" Then
                 Label1.Visible = True
                 Label3.Visible = True
-                If characterCreator.charNat.Value < 3 Then : charisma = False : End If
+                If characterUpdater.charNat.Value < 3 Then : charisma = False : End If
                 intel = False
             End If
         End If
@@ -70,11 +70,11 @@ Public Class ghoul
         If menuOne.charOrIntel = "char" Then
             Label8.Visible = True
             Label4.Visible = True
-            If characterCreator.bodyNat.Value < 2 Then : body = False : End If
-            If characterCreator.strNat.Value < 2 Then : str = False : End If
-            If characterCreator.quickNat.Value < 2 Then : quick = False : End If
-            If characterCreator.willNat.Value < 2 Then : will = False : End If
-            If characterCreator.intelNat.Value < 2 Then : intel = False : End If
+            If characterUpdater.bodyNat.Value < 2 Then : body = False : End If
+            If characterUpdater.strNat.Value < 2 Then : str = False : End If
+            If characterUpdater.quickNat.Value < 2 Then : quick = False : End If
+            If characterUpdater.willNat.Value < 2 Then : will = False : End If
+            If characterUpdater.intelNat.Value < 2 Then : intel = False : End If
             charisma = False
         End If
 

@@ -151,7 +151,7 @@ Public Class menuOne
 
     Private Sub characterCreatorBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles characterCreatorBtn.Click
         ' This is modeless and uses the default instance, the same as the GM console.
-        characterCreator.Show()
+        characterUpdater.Show()
     End Sub
 
     Private Sub aboutBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles aboutBtn.Click

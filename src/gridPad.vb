@@ -1,0 +1,3 @@
+Public Class gridPad
+
+End Class
