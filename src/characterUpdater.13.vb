@@ -351,6 +351,8 @@ Partial Public Class characterUpdater
             Else
                 'Set figures
                 selectedCredstickFunds = selectedCredstickFunds + SpendBackTemp - AmountTemp
+                ' The paying stick's Funds cell follows, so re-selecting it keeps what was spent.
+                If credstickDataGrid.SelectedRows.Count <> 0 AndAlso credstickDataGrid.SelectedRows(0).DataBoundItem IsNot Nothing Then credstickDataGrid.SelectedRows(0).DataBoundItem.Row(2) = selectedCredstickFunds
                 totalNuyenSpent = totalNuyenSpent + AmountTemp - SpendBackTemp
             End If
 

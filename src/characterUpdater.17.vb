@@ -54,7 +54,8 @@ Partial Public Class characterUpdater
                             End If
                         End If
 
-                        If stopHere = False Then
+                        ' Charged only when a weapon is selected to take it (checked again below).
+                        If stopHere = False And WeaponsDataGrid.SelectedCells.Count <> 0 Then
 
                             spendNuyen(theWeapon(10), 0, theWeapon(11), theWeapon(13), theWeapon(2))
 
@@ -198,9 +199,8 @@ Partial Public Class characterUpdater
                 If menuOne.weaponsDR(12) = "Accessory" Then
                     row = 0
                     For row = 0 To WeaponsDataGrid.Rows.Count - 2
-                        ' Matching compares column 1 of the table row with column 1 of each grid
-                        ' row.
-                        If menuOne.weaponsDR(1) = WeaponsDataGrid.Rows(row).Cells(1).Value Then
+                        ' Matching compares the type, column 12, so every accessory row is shaded.
+                        If menuOne.weaponsDR(12) = WeaponsDataGrid.Rows(row).Cells(12).Value Then
                             WeaponsDataGrid.Rows(row).DefaultCellStyle.BackColor = Color.LightGray
                         End If
                     Next

@@ -23,7 +23,7 @@ Partial Public Class characterUpdater
                     ' row follows two misses that leave counter at 1, giving deleteLocator 2. It
                     ' stays at -1 when nothing matches.
                     For Each menuOne.weaponsDR In menuOne.weaponsDT2.Rows
-                        If menuOne.weaponsDR.Item(1) = whichWeaponIsFocus Then
+                        If menuOne.weaponsDR.Item(0) = whichWeaponIsFocus Then
                             deleteLocator = counter + 1
                         Else
                             counter = counter + 1

@@ -245,6 +245,7 @@ Partial Public Class characterUpdater
                                         skillsDR1(1) = "Activesoft"
                                         skillsDR1(2) = amounts.rating.Value
                                         skillsDR1(3) = ""
+                                        skillsDR1(4) = gearDR1(10)
 
 
                                         skillsDT2.Rows.Add(skillsDR1)
@@ -284,6 +285,7 @@ Partial Public Class characterUpdater
                                     skillsDR1(1) = "Knowsoft"
                                     skillsDR1(2) = amounts.rating.Value
                                     skillsDR1(3) = ""
+                                    skillsDR1(4) = gearDR1(10)
 
                                     skillsDT2.Rows.Add(skillsDR1)
 
@@ -312,6 +314,7 @@ Partial Public Class characterUpdater
                                     skillsDR1(1) = "Linguasoft"
                                     skillsDR1(2) = amounts.rating.Value
                                     skillsDR1(3) = ""
+                                    skillsDR1(4) = gearDR1(10)
 
                                     skillsDT2.Rows.Add(skillsDR1)
 
@@ -441,16 +444,16 @@ Partial Public Class characterUpdater
 
                             If gearDR1(0) = "Skillsoft Jukebox" Then
 
-                                ' The jukebox takes its rating from maxRating, not from rating, as
-                                ' the number of ports.
-                                gearDR1(2) = amounts.maxRating.Value
+                                ' The jukebox takes its rating from maxTotal ("Number of Ports"),
+                                ' not from rating, as the number of ports.
+                                gearDR1(2) = amounts.maxTotal.Value
 
                                 ' The price is ports squared × 20. For example, 4 ports gives 320.
-                                gearDR1(4) = (amounts.maxRating.Value * amounts.maxRating.Value) * 20
+                                gearDR1(4) = (amounts.maxTotal.Value * amounts.maxTotal.Value) * 20
 
                                 gearDR1(8) = "No"
 
-                                gearDR1(7) = "Number of Ports: " & amounts.maxRating.Value
+                                gearDR1(7) = "Number of Ports: " & amounts.maxTotal.Value
 
                             End If
 

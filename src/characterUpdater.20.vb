@@ -189,6 +189,8 @@ Partial Public Class characterUpdater
         gearDR(6) = "Armor"
         gearDR(7) = ""
         gearDR(8) = "No"
+        gearDR(9) = 0
+        gearDR(10) = ""
 
         If whichBL = 0 Then
             gearDR(2) = "0/0"

@@ -44,7 +44,7 @@ Partial Public Class characterUpdater
                     ' so both tables need the same column layout.
                     holder.ItemArray = menuOne.cyberDR.ItemArray
                     ' Grade and discount steps work on these copies. cyberEssModifier goes back
-                    ' into holder(1) after them.
+                    ' into holder(1) and cyberEssCost into holder(5) after them.
                     cyberEssCost = holder(5)
                     cyberEssModifier = holder(1)
                     cyberGradeName = ""
@@ -171,19 +171,19 @@ Partial Public Class characterUpdater
                             If holder(0) = "Skillwires" Then menuOne.whatNeedsARating = "1"
                             If availabilityForm.ShowDialog() = DialogResult.OK Then
                                 If availability = True Then
-                                    If menuOne.gearDR(0) = "RC Encryption Module" Or menuOne.gearDR(0) = "Skillwires" Or menuOne.gearDR(0) = "Eye Laser, Microphone" Or menuOne.gearDR(0) = "Body Compartment Scanner Accessory" Then
+                                    If holder(0) = "RC Encryption Module" Or holder(0) = "Skillwires" Or holder(0) = "Eye Laser, Microphone" Or holder(0) = "Body Compartment Scanner Accessory" Then
                                         If availabilityForm.rating.Value > menuOne.availabilityNumber Then
                                             MsgBox("The availability of this item is too high for a begining character.", MsgBoxStyle.Exclamation, "Warning")
                                             stopHere = True
                                         End If
                                     End If
-                                    If menuOne.gearDR(0) = "Body Compartment Synthetic Fingerprint" Then
+                                    If holder(0) = "Body Compartment Synthetic Fingerprint" Then
                                         If availabilityForm.rating.Value * 2 > menuOne.availabilityNumber Then
                                             MsgBox("The availability of this item is too high for a begining character.", MsgBoxStyle.Exclamation, "Warning")
                                             stopHere = True
                                         End If
                                     End If
-                                    If menuOne.gearDR(0) = "Rigger Decryption Module" Or menuOne.gearDR(0) = "Protocol Emulation Module" Then
+                                    If holder(0) = "Rigger Decryption Module" Or holder(0) = "Protocol Emulation Module" Then
                                         If availabilityForm.rating.Value + 2 > menuOne.availabilityNumber Then
                                             MsgBox("The availability of this item is too high for a begining character.", MsgBoxStyle.Exclamation, "Warning")
                                             stopHere = True
@@ -236,6 +236,8 @@ Partial Public Class characterUpdater
                             ' Tells the grade dialog that the item is cyberware. It is cleared to
                             ' Nothing at the end.
                             menuOne.tempGradeHolder = "cyber"
+                            ' Taken again here, after the rating prices above.
+                            cyberEssCost = holder(5)
                             ' Cancelling this dialog skips every grade and discount step down to
                             ' the write of holder(1). The item then keeps its catalogue essence
                             ' and the purchase continues.
@@ -331,9 +333,10 @@ Partial Public Class characterUpdater
                                     End If
                                 End If
                                 holder(10) = bioGradeForm.cyberGradeComBox.SelectedItem
-                                ' The graded and discounted essence replaces the catalogue value
-                                ' here. Every later essence check and charge reads holder(1).
+                                ' The graded and discounted essence and price replace the catalogue
+                                ' values here. Every later check, charge and refund reads them.
                                 holder(1) = cyberEssModifier
+                                holder(5) = cyberEssCost
                             End If
                             If stopHere = False Then
                                 ' Cancelling this dialog skips charging and adding without a
@@ -477,10 +480,10 @@ Partial Public Class characterUpdater
                                                             spendEssence(totalEssenceUsedInEars - 0.5, 0)
                                                         End If
                                                         ' When the essence could not be spent, the counter
-                                                        ' is lowered by the item's essence to take back what
-                                                        ' was added above.
+                                                        ' is lowered by cyberEssMod to take back what was
+                                                        ' added above.
                                                         If stopHere = True Then
-                                                            totalEssenceUsedInEars = totalEssenceUsedInEars - holder(1)
+                                                            totalEssenceUsedInEars = totalEssenceUsedInEars - cyberEssMod
                                                         End If
 
                                                     End If
@@ -494,13 +497,13 @@ Partial Public Class characterUpdater
                                                         ' new item of 0.4 make 0.7. Since 0.7 - 0.4 = 0.3 is
                                                         ' under 0.5, only 0.7 - 0.5 = 0.2 is spent. With 0.6
                                                         ' already installed, the whole 0.4 is spent.
-                                                        If totalEssenceUsedInEyes - holder(1) >= 0.5 Then
+                                                        If totalEssenceUsedInEyes - cyberEssMod >= 0.5 Then
                                                             spendEssence(holder(1), 0)
                                                         ElseIf totalEssenceUsedInEyes - 0.5 > 0 Then
                                                             spendEssence(totalEssenceUsedInEyes - 0.5, 0)
                                                         End If
                                                         If stopHere = True Then
-                                                            totalEssenceUsedInEyes = totalEssenceUsedInEyes - holder(1)
+                                                            totalEssenceUsedInEyes = totalEssenceUsedInEyes - cyberEssMod
                                                         End If
 
                                                     End If
@@ -512,13 +515,13 @@ Partial Public Class characterUpdater
                                                         ' A single eye allows 0.25. A left eye holding 0.1
                                                         ' plus an item of 0.3 makes 0.4, and 0.4 - 0.25 =
                                                         ' 0.15 is spent.
-                                                        If totalEssenceUsedInLeftEye - holder(1) >= 0.25 Then
+                                                        If totalEssenceUsedInLeftEye - cyberEssMod >= 0.25 Then
                                                             spendEssence(holder(1), 0)
                                                         ElseIf totalEssenceUsedInLeftEye - 0.25 > 0 Then
                                                             spendEssence(totalEssenceUsedInLeftEye - 0.25, 0)
                                                         End If
                                                         If stopHere = True Then
-                                                            totalEssenceUsedInLeftEye = totalEssenceUsedInLeftEye - holder(1)
+                                                            totalEssenceUsedInLeftEye = totalEssenceUsedInLeftEye - cyberEssMod
                                                         End If
                                                     End If
                                                     If eyeside = "right" Then
@@ -526,13 +529,13 @@ Partial Public Class characterUpdater
                                                         If sensSystem = True Or totemsComBox.SelectedIndex = 7 Then
                                                             cyberEssMod = cyberEssMod * 2
                                                         End If
-                                                        If totalEssenceUsedInRightEye - holder(1) >= 0.25 Then
+                                                        If totalEssenceUsedInRightEye - cyberEssMod >= 0.25 Then
                                                             spendEssence(holder(1), 0)
                                                         ElseIf totalEssenceUsedInRightEye - 0.25 > 0 Then
                                                             spendEssence(totalEssenceUsedInRightEye - 0.25, 0)
                                                         End If
                                                         If stopHere = True Then
-                                                            totalEssenceUsedInRightEye = totalEssenceUsedInRightEye - holder(1)
+                                                            totalEssenceUsedInRightEye = totalEssenceUsedInRightEye - cyberEssMod
                                                         End If
                                                     End If
                                                 End If
@@ -871,7 +874,7 @@ Partial Public Class characterUpdater
                                     End If
                                     ' Built-in weapons also get a weapons row copied from
                                     ' cyberWeaponDT. If several rows match, the last one copied
-                                    ' wins.
+                                    ' wins; with none, no row is added.
                                     If cyberware = "Cyber Dartgun" Or cyberware = "Cyber Taser" Or cyberware = "Cyber Hold-Out Pistol" Or cyberware = "Cyber Light Pistol" Or cyberware = "Cyber Machine Pistol" Or cyberware = "Cyber Heavy Pistol" Or cyberware = "Cyber SMG" Or cyberware = "Cyber Shotgun" Or cyberware = "Cybersquirt" Or cyberware = "Fangs, Standard" Or cyberware = "Fangs, Extendable" Or cyberware = "Horns, Standard" Or cyberware = "Horns, Retractable" Or cyberware = "Cyber Shock Hand" Or cyberware = "Oral Dart" Or cyberware = "Oral Gun" Or cyberware = "Oral Slasher" Or cyberware = "Eye Dart" Or cyberware = "Eye Gun" Or cyberware = "Spur" Or cyberware = "Spur, Retractable" Or cyberware = "Hand Blade, Standard" Or cyberware = "Hand Blade, Retractable" Or cyberware = "Hand Razors" Or cyberware = "Hand Razors, Improved" Or cyberware = "Hand Razors, Retractable" Or cyberware = "Hand Razors, Improved, Retractable" Or cyberware = "Eye Tool Laser" Then
                                         Dim weaponHolder As DataRow
                                         weaponHolder = menuOne.weaponsDT2.NewRow
@@ -880,7 +883,7 @@ Partial Public Class characterUpdater
                                                 weaponHolder.ItemArray = weaponDR.ItemArray
                                             End If
                                         Next
-                                        menuOne.weaponsDT2.Rows.Add(weaponHolder)
+                                        If Not IsDBNull(weaponHolder(0)) Then menuOne.weaponsDT2.Rows.Add(weaponHolder)
                                     End If
                                     If holder(0) = "Orientation System" Then
                                         orientationSystem = True
@@ -985,6 +988,11 @@ Partial Public Class characterUpdater
                                 stopHere = True
                             End If
                         End If
+                        If stopHere = False And holder(8) = "Yes" Then
+                            ' The rating is chosen before the half-Body checks below read it;
+                            ' cancelling keeps the catalogue rating.
+                            If availabilityForm.ShowDialog() = DialogResult.OK Then holder(2) = availabilityForm.rating.Value
+                        End If
                         If holder(0) = "Tracheal Filter" Then
                             If oxsys = True Or airFilter = True Then
                                 MsgBox("You already have either the Air Filtration System or an OXSYS Cybergill - you cannot also have Tracheal Filter.", MsgBoxStyle.Exclamation, "Warning")
@@ -1046,10 +1054,28 @@ Partial Public Class characterUpdater
                                     cyberEssModifier = cyberEssModifier - cyberEssModifierModifier
                                 End If
                             End If
-                            If holder(8) = "Yes" Then
-                                ' The rating is chosen after the grade; cancelling keeps the
-                                ' catalogue rating.
-                                If availabilityForm.ShowDialog() = DialogResult.OK Then holder(2) = availabilityForm.rating.Value
+                            ' The graded and discounted price and bio index, the per-level
+                            ' figures times the rating and the gland's chemical are all in the
+                            ' row before it is charged.
+                            holder(5) = cyberEssCost
+                            holder(1) = cyberEssModifier
+                            If holder(0) = "Toxin Extractor" Or holder(0) = "Tracheal Filter" Then holder(1) *= availabilityForm.rating.Value
+                            If holder(0) = "Chemical Gland" Then
+                                menuOne.focusOrCyber = "gland"
+                                If buyAugment.ShowDialog() = DialogResult.OK Then
+                                    ' The chosen gear name is appended to the item name. The
+                                    ' cost grows by 100 times that gear's column 4, so a value
+                                    ' of 50 adds 5000.
+                                    holder(0) = holder(0) + " - " + buyAugment.weaponsForFocus.SelectedItem
+                                    ' The loop variable is the shared field menuOne.gearDR; it
+                                    ' stays on the last gear row after the loop.
+                                    For Each menuOne.gearDR In menuOne.gearDT.Rows
+                                        If menuOne.gearDR(0) = buyAugment.weaponsForFocus.SelectedItem Then
+                                            holder(5) = holder(5) + (100 * menuOne.gearDR(4))
+                                        End If
+                                    Next
+
+                                End If
                             End If
                         End If
                         If stopHere = False Then
@@ -1128,28 +1154,6 @@ Partial Public Class characterUpdater
                                 If holder(0) = "Skin Pigmentation" Then
                                     skinPigment = True
                                 End If
-                                If holder(0) = "Toxin Extractor" Then
-                                    ' The stored essence is the per-level figure times the rating,
-                                    ' so 0.1 at rating 3 becomes 0.3.
-                                    holder(1) *= availabilityForm.rating.Value
-                                End If
-                                If holder(0) = "Chemical Gland" Then
-                                    menuOne.focusOrCyber = "gland"
-                                    If buyAugment.ShowDialog() = DialogResult.OK Then
-                                        ' The chosen gear name is appended to the item name. The
-                                        ' cost grows by 100 times that gear's column 4, so a value
-                                        ' of 50 adds 5000.
-                                        holder(0) = holder(0) + " - " + buyAugment.weaponsForFocus.SelectedItem
-                                        ' The loop variable is the shared field menuOne.gearDR; it
-                                        ' stays on the last gear row after the loop.
-                                        For Each menuOne.gearDR In menuOne.gearDT.Rows
-                                            If menuOne.gearDR(0) = buyAugment.weaponsForFocus.SelectedItem Then
-                                                holder(5) = holder(5) + (100 * menuOne.gearDR(4))
-                                            End If
-                                        Next
-
-                                    End If
-                                End If
                                 If holder(0) = "Muscle Augmentation, Level 1" Then
                                     totalStrAugments = totalStrAugments + 1
                                     muscleAugmentation = True
@@ -1195,7 +1199,6 @@ Partial Public Class characterUpdater
                                 End If
                                 If holder(0) = "Tracheal Filter" Then
                                     trachealFilter = True
-                                    holder(1) *= availabilityForm.rating.Value
                                 End If
                                 holder(9) = cyberGradeName
                                 menuOne.cyberDT2.Rows.Add(holder)

@@ -39,23 +39,13 @@ Partial Public Class characterUpdater
                 Next
                 If Not stopHere Then
                     If spendingCheckBox.Checked Then
+                        ' Column 5 already holds the graded and discounted price that was
+                        ' charged, so it comes back as it was bought: with column 8 and the
+                        ' rating in column 2.
                         cost = CInt(cyberDataGrid.Rows(rowIndex).Cells(5).Value)
-                        If cyberDataGrid.Rows(rowIndex).Cells(7).Value = "Cyberware" Then
-                            If cyberDataGrid.Rows(rowIndex).Cells(7).Value = "Alphaware" Then cost = cost * 2
-                            If cyberDataGrid.Rows(rowIndex).Cells(7).Value = "Betaware" Then cost = cost * 4
-                            If cyberDataGrid.Rows(rowIndex).Cells(7).Value = "Deltaware" Then cost = cost * 8
-                            ' Halving uses CInt, which rounds halves to even: 25 becomes 12
-                            ' and 75 becomes 38.
-                            If cyberDataGrid.Rows(rowIndex).Cells(7).Value = "Used Standard" Then cost = CInt(cost / 2)
-                            If cyberDataGrid.Rows(rowIndex).Cells(7).Value = "Used Betaware" Then cost = cost * 2
-                        End If
-                        If cyberDataGrid.Rows(rowIndex).Cells(7).Value = "Bioware" Then
-                            If cyberDataGrid.Rows(rowIndex).Cells(7).Value = "Basic as Cultured" Then cost = cost * 4
-                            If cyberDataGrid.Rows(rowIndex).Cells(7).Value = "Used" Then cost = CInt(cost * 0.6)
-                        End If
                         ' Money comes back only when spending is tracked. This runs before the
                         ' row is removed because the cost and column 6 are read from the grid.
-                        spendNuyen(0, cost, CDbl(cyberDataGrid.Rows(rowIndex).Cells(6).Value), "No", 0)
+                        spendNuyen(0, cost, CDbl(cyberDataGrid.Rows(rowIndex).Cells(6).Value), cyberDataGrid.Rows(rowIndex).Cells(8).Value, cyberDataGrid.Rows(rowIndex).Cells(2).Value)
                     End If
                     ' Column 11 marks an item mounted inside another, and column 12 names its
                     ' host. Mounted items are refunded against the host's eye or ear totals
@@ -117,6 +107,8 @@ Partial Public Class characterUpdater
                                 spendEssence(0, CDbl(cyberDataGrid.Rows(rowIndex).Cells(1).Value))
                             Else
                                 leftRemainder = cyberDataGrid.Rows(rowIndex).Cells(1).Value - (0.25 - (totalEssenceUsedInLeftEye - leftEss))
+                                ' As for the pair, a removal inside the floor returns nothing.
+                                If leftRemainder < 0 Then leftRemainder = 0
                                 If sensSystem Or totemsComBox.SelectedIndex = 7 Then
                                     spendEssence(0, CDbl(leftRemainder / 2))
                                 Else
@@ -135,6 +127,8 @@ Partial Public Class characterUpdater
                                 spendEssence(0, CDbl(cyberDataGrid.Rows(rowIndex).Cells(1).Value))
                             Else
                                 rightRemainder = cyberDataGrid.Rows(rowIndex).Cells(1).Value - (0.25 - (totalEssenceUsedInRightEye - rightEss))
+                                ' As for the pair, a removal inside the floor returns nothing.
+                                If rightRemainder < 0 Then rightRemainder = 0
                                 If sensSystem Or totemsComBox.SelectedIndex = 7 Then
                                     spendEssence(0, CDbl(rightRemainder / 2))
                                 Else
@@ -208,13 +202,15 @@ Partial Public Class characterUpdater
                     ' Each level subtracts a fixed amount from the running augment totals.
                     ' These amounts must match what was added on install, or the totals drift
                     ' after an install-and-remove cycle.
-                    If My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Boosted Reflexes, Level 1" Then totalInitAugments = totalInitAugments - 1
+                    If My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Boosted Reflexes, Level 1" Then totalInitAugments = totalInitAugments - 1 : boostedReflexes = False
                     If My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Boosted Reflexes, Level 2" Then
                         totalInitAugments = totalInitAugments - 1
+                        boostedReflexes = False
                         totalReactAugments = totalReactAugments - 1
                     End If
                     If My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Boosted Reflexes, Level 3" Then
                         totalInitAugments = totalInitAugments - 2
+                        boostedReflexes = False
                         totalReactAugments = totalReactAugments - 2
                     End If
                     If My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Dermal Sheathing, Level 1" Then
@@ -262,10 +258,10 @@ Partial Public Class characterUpdater
                         totalReactAugments = totalReactAugments - 6
                         wiredReflexes = False
                     End If
-                    If My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Muscle Augmentation, Level 1" Then totalStrAugments = totalStrAugments - 1
-                    If My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Muscle Augmentation, Level 2" Then totalStrAugments = totalStrAugments - 2
-                    If My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Muscle Augmentation, Level 3" Then totalStrAugments = totalStrAugments - 3
-                    If My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Muscle Augmentation, Level 4" Then totalStrAugments = totalStrAugments - 4
+                    If My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Muscle Augmentation, Level 1" Then totalStrAugments = totalStrAugments - 1 : muscleAugmentation = False
+                    If My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Muscle Augmentation, Level 2" Then totalStrAugments = totalStrAugments - 2 : muscleAugmentation = False
+                    If My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Muscle Augmentation, Level 3" Then totalStrAugments = totalStrAugments - 3 : muscleAugmentation = False
+                    If My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Muscle Augmentation, Level 4" Then totalStrAugments = totalStrAugments - 4 : muscleAugmentation = False
                     If My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Cerebral Booster, Level 1" Then totalIntelAugments = totalIntelAugments - 1
                     If My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Cerebral Booster, Level 2" Then totalIntelAugments = totalIntelAugments - 2
                     If My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Muscle Replacement, Rating 1" Then
@@ -294,7 +290,8 @@ Partial Public Class characterUpdater
                         muscleReplace = False
                         muscleReplaceAmount = 0
                     End If
-                    If My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Enhanced Articulation" Then totalReactAugments = totalReactAugments - 1
+                    ' checkCyberlimbs may already have taken the reaction back and cleared the flag.
+                    If My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Enhanced Articulation" And enhancedArticulation Then totalReactAugments = totalReactAugments - 1 : enhancedArticulation = False
                     If My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Synaptic Accelerator, Level 1" Then
                         synapticAccelerator = False
                         totalInitAugments = totalInitAugments - 1
@@ -470,10 +467,10 @@ Partial Public Class characterUpdater
                         deckCounter = -1
                         deckIndex = -1
                         ' deckCounter counts non-matching rows. On a match, deckIndex becomes
-                        ' that row's position when exactly one deck row has the name, and
-                        ' stays -1 when none does.
+                        ' that row's position when exactly one deck row has the name with the
+                        ' " (Cyber)" that buyCyberware adds, and stays -1 when none does.
                         For Each deckDR In deckDT2.Rows
-                            If deckDR(0) = My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) Then
+                            If deckDR(0) = My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) + " (Cyber)" Then
                                 deckIndex = deckCounter + 1
                             Else
                                 deckCounter = deckCounter + 1

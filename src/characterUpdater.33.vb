@@ -184,7 +184,7 @@ Partial Public Class characterUpdater
 
                     If stopHere = False Then
                         menuOne.cyberDT.Rows.Add(cyberwareDR)
-                        populateGear(cyberwareDR(8), False) 'Populate Combo boxes
+                        populateGear(cyberwareDR(7), False) 'Populate Combo boxes
                     Else
                         MsgBox("A piece of -ware with that name already exists...please check for it in one of the drop-down boxes.", MsgBoxStyle.Exclamation, "Warning")
                         stopHere = True

@@ -163,13 +163,24 @@ Partial Public Class characterUpdater
                 ' The index comes from the first selected cell, not from SelectedRows(0) tested
                 ' above.
                 selectedStick = credstickDataGrid.SelectedCells(0).RowIndex
-                ' Plain, Silver, Gold, Platinum and Ebony sticks pass column 2 unchanged. The
-                ' match is on the exact full name.
+                ' The stick that will be selected after the removal pays and takes the refund;
+                ' with no other stick the refund is all the money left.
+                If selectedStick < credstickDataGrid.Rows.Count - 2 Then
+                    credstickDataGrid.Rows(selectedStick + 1).Selected = True
+                ElseIf selectedStick > 0 Then
+                    credstickDataGrid.Rows(selectedStick - 1).Selected = True
+                Else : selectedCredstickFunds = 0
+                End If
+                ' Plain, Silver, Gold, Platinum and Ebony sticks, and forgeries rated 13+ (the stick
+                ' keeps no rating), pass column 2 unchanged. The match is on the exact full name.
+                ' One If/ElseIf chain, so the row that moves up into selectedStick after a removal
+                ' is not tested as well.
                 If (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick" _
                     Or credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Silver" _
                     Or credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Gold" _
                     Or credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Platinum" _
-                    Or credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Ebony") Then
+                    Or credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Ebony" _
+                    Or credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 13+") Then
                     spendNuyen(0, credstickDataGrid.Rows(selectedStick).Cells(2).Value, 1, "No", 0)
                     ' Removal goes through the table using the grid index. This only removes the
                     ' intended row while both orders match.
@@ -184,11 +195,7 @@ Partial Public Class characterUpdater
                         Else : credstickDataGrid.Rows(selectedStick - 1).Cells(0).Selected = True
                         End If
                     End If
-                End If
-                ' These checks are separate Ifs, not ElseIf, and each reads the grid row at
-                ' selectedStick afresh. After a removal above, that index holds whichever row
-                ' moved into it.
-                If (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 1") Then
+                ElseIf (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 1") Then
                     ' Subtracting a negative adds. A Rating 1 stick holding 500 passes 1500.
                     ' Ratings 1 to 12 add 1000, 4000, 9000, 16000, 25000, 30000, 35000, 40000,
                     ' 90000, 100000, 110000 and 120000.
@@ -201,8 +208,7 @@ Partial Public Class characterUpdater
                         Else : credstickDataGrid.Rows(selectedStick - 1).Cells(0).Selected = True
                         End If
                     End If
-                End If
-                If (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 2") Then
+                ElseIf (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 2") Then
                     spendNuyen(0, credstickDataGrid.Rows(selectedStick).Cells(2).Value - -4000, 1, "No", 0) 'subtraction includes cost for the stick itself but we NEED it to be part of it since nuyen values don't reflect it
                     credstickDT2.Rows.Remove(credstickDT2.Rows(selectedStick))
                     ' Next, if the number of credsticks left is greater than zero (which it probably is), we then move the selection up the list
@@ -212,8 +218,7 @@ Partial Public Class characterUpdater
                         Else : credstickDataGrid.Rows(selectedStick - 1).Cells(0).Selected = True
                         End If
                     End If
-                End If
-                If (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 3") Then
+                ElseIf (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 3") Then
                     spendNuyen(0, credstickDataGrid.Rows(selectedStick).Cells(2).Value - -9000, 1, "No", 0) 'subtraction includes cost for the stick itself but we NEED it to be part of it since nuyen values don't reflect it
                     credstickDT2.Rows.Remove(credstickDT2.Rows(selectedStick))
                     ' Next, if the number of credsticks left is greater than zero (which it probably is), we then move the selection up the list
@@ -223,8 +228,7 @@ Partial Public Class characterUpdater
                         Else : credstickDataGrid.Rows(selectedStick - 1).Cells(0).Selected = True
                         End If
                     End If
-                End If
-                If (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 4") Then
+                ElseIf (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 4") Then
                     spendNuyen(0, credstickDataGrid.Rows(selectedStick).Cells(2).Value - -16000, 1, "No", 0) 'subtraction includes cost for the stick itself but we NEED it to be part of it since nuyen values don't reflect it
                     credstickDT2.Rows.Remove(credstickDT2.Rows(selectedStick))
                     ' Next, if the number of credsticks left is greater than zero (which it probably is), we then move the selection up the list
@@ -234,8 +238,7 @@ Partial Public Class characterUpdater
                         Else : credstickDataGrid.Rows(selectedStick - 1).Cells(0).Selected = True
                         End If
                     End If
-                End If
-                If (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 5") Then
+                ElseIf (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 5") Then
                     spendNuyen(0, credstickDataGrid.Rows(selectedStick).Cells(2).Value - -25000, 1, "No", 0) 'subtraction includes cost for the stick itself but we NEED it to be part of it since nuyen values don't reflect it
                     credstickDT2.Rows.Remove(credstickDT2.Rows(selectedStick))
                     ' Next, if the number of credsticks left is greater than zero (which it probably is), we then move the selection up the list
@@ -245,8 +248,7 @@ Partial Public Class characterUpdater
                         Else : credstickDataGrid.Rows(selectedStick - 1).Cells(0).Selected = True
                         End If
                     End If
-                End If
-                If (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 6") Then
+                ElseIf (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 6") Then
                     spendNuyen(0, credstickDataGrid.Rows(selectedStick).Cells(2).Value - -30000, 1, "No", 0) 'subtraction includes cost for the stick itself but we NEED it to be part of it since nuyen values don't reflect it
                     credstickDT2.Rows.Remove(credstickDT2.Rows(selectedStick))
                     ' Next, if the number of credsticks left is greater than zero (which it probably is), we then move the selection up the list
@@ -256,8 +258,7 @@ Partial Public Class characterUpdater
                         Else : credstickDataGrid.Rows(selectedStick - 1).Cells(0).Selected = True
                         End If
                     End If
-                End If
-                If (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 7") Then
+                ElseIf (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 7") Then
                     spendNuyen(0, credstickDataGrid.Rows(selectedStick).Cells(2).Value - -35000, 1, "No", 0) 'subtraction includes cost for the stick itself but we NEED it to be part of it since nuyen values don't reflect it
                     credstickDT2.Rows.Remove(credstickDT2.Rows(selectedStick))
                     ' Next, if the number of credsticks left is greater than zero (which it probably is), we then move the selection up the list
@@ -267,8 +268,7 @@ Partial Public Class characterUpdater
                         Else : credstickDataGrid.Rows(selectedStick - 1).Cells(0).Selected = True
                         End If
                     End If
-                End If
-                If (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 8") Then
+                ElseIf (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 8") Then
                     spendNuyen(0, credstickDataGrid.Rows(selectedStick).Cells(2).Value - -40000, 1, "No", 0) 'subtraction includes cost for the stick itself but we NEED it to be part of it since nuyen values don't reflect it
                     credstickDT2.Rows.Remove(credstickDT2.Rows(selectedStick))
                     ' Next, if the number of credsticks left is greater than zero (which it probably is), we then move the selection up the list
@@ -278,8 +278,7 @@ Partial Public Class characterUpdater
                         Else : credstickDataGrid.Rows(selectedStick - 1).Cells(0).Selected = True
                         End If
                     End If
-                End If
-                If (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 9") Then
+                ElseIf (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 9") Then
                     spendNuyen(0, credstickDataGrid.Rows(selectedStick).Cells(2).Value - -90000, 1, "No", 0) 'subtraction includes cost for the stick itself but we NEED it to be part of it since nuyen values don't reflect it
                     credstickDT2.Rows.Remove(credstickDT2.Rows(selectedStick))
                     ' Next, if the number of credsticks left is greater than zero (which it probably is), we then move the selection up the list
@@ -289,8 +288,7 @@ Partial Public Class characterUpdater
                         Else : credstickDataGrid.Rows(selectedStick - 1).Cells(0).Selected = True
                         End If
                     End If
-                End If
-                If (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 10") Then
+                ElseIf (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 10") Then
                     spendNuyen(0, credstickDataGrid.Rows(selectedStick).Cells(2).Value - -100000, 1, "No", 0) 'subtraction includes cost for the stick itself but we NEED it to be part of it since nuyen values don't reflect it
                     credstickDT2.Rows.Remove(credstickDT2.Rows(selectedStick))
                     ' Next, if the number of credsticks left is greater than zero (which it probably is), we then move the selection up the list
@@ -300,8 +298,7 @@ Partial Public Class characterUpdater
                         Else : credstickDataGrid.Rows(selectedStick - 1).Cells(0).Selected = True
                         End If
                     End If
-                End If
-                If (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 11") Then
+                ElseIf (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 11") Then
                     spendNuyen(0, credstickDataGrid.Rows(selectedStick).Cells(2).Value - -110000, 1, "No", 0) 'subtraction includes cost for the stick itself but we NEED it to be part of it since nuyen values don't reflect it
                     credstickDT2.Rows.Remove(credstickDT2.Rows(selectedStick))
                     ' Next, if the number of credsticks left is greater than zero (which it probably is), we then move the selection up the list
@@ -311,8 +308,7 @@ Partial Public Class characterUpdater
                         Else : credstickDataGrid.Rows(selectedStick - 1).Cells(0).Selected = True
                         End If
                     End If
-                End If
-                If (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 12") Then
+                ElseIf (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 12") Then
                     spendNuyen(0, credstickDataGrid.Rows(selectedStick).Cells(2).Value - -120000, 1, "No", 0) 'subtraction includes cost for the stick itself but we NEED it to be part of it since nuyen values don't reflect it
                     credstickDT2.Rows.Remove(credstickDT2.Rows(selectedStick))
                     ' Next, if the number of credsticks left is greater than zero (which it probably is), we then move the selection up the list

@@ -16,8 +16,8 @@ Public Class multiForm
             ' The loop writes into the shared menuOne.weaponsDR, which still holds the last row
             ' after the loop ends.
             For Each menuOne.weaponsDR In menuOne.weaponsDT.Rows
-                If menuOne.weaponsDR(13) = "Melee" Then
-                    weaponsForFocus.Items.Add(menuOne.weaponsDR(1))
+                If menuOne.weaponsDR(12) = "Melee" Then
+                    weaponsForFocus.Items.Add(menuOne.weaponsDR(0))
                 End If
             Next
             ' Sorting after filling puts the alphabetically first name at index 0.
