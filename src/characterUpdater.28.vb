@@ -385,9 +385,9 @@ Partial Public Class characterUpdater
                     If My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Eye, Camera" Or
                         My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Eye, Cosmetic Modification" Or
                         My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Display Link" Or
-                        My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Eye, Dart" Or
+                        My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Eye Dart" Or
                         My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Eye, Datajack" Or
-                        My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Eye, Gun" Or
+                        My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Eye Gun" Or
                         My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Eye Laser, Low Power" Or
                         My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Eye Laser, Medium Power" Or
                         My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Eye Laser, High Power" Or
@@ -395,7 +395,7 @@ Partial Public Class characterUpdater
                         My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Eye Laser, Microphone" Or
                         My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Optiscan Link" Or
                         My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Optiscan Remote Adapter" Or
-                        My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Eye Laser, Tool" Or
+                        My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Eye Tool Laser" Or
                         My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Eye Light System" Or
                         My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Image Link" Or
                         My.Forms.menuOne.cyberDT2.Rows(rowIndex)(0) = "Lowlight Vision" Or

@@ -9,12 +9,16 @@ Public Class EquipmentTests
     Private ReadOnly form As Jackpoint.characterUpdater
 
     Public Sub New()
+        ' A fresh start: the form loads the cyberweapon list only while the menu has never opened it.
+        Forms.characterUpdater = Nothing
+        Forms.menuOne = Nothing
         menu = Program.Menu()
         menu.Show()
         form = Forms.characterUpdater
         form.Show()
         ' What the race handler gives a human.
         form.essence.Text = "6"
+        form.calculateEssAndBioAndMP()
         form.bodyNat.Value = 4
         For Each page In {1, 5, 6, 7}
             form.TabControl1.SelectedIndex = page
@@ -37,6 +41,7 @@ Public Class EquipmentTests
     Private Shared Sub ShowRowsAsOnWindows(ByVal grid As DataGridView)
         Dim handler = GetType(DataGridView).GetMethod("OnListPositionChanged", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         If handler Is Nothing Then Return
+        Dim created As IntPtr = grid.Handle
         Dim list = DirectCast(grid.BindingContext(grid.DataSource, grid.DataMember), CurrencyManager)
         RemoveHandler list.PositionChanged, DirectCast([Delegate].CreateDelegate(GetType(EventHandler), grid, handler), EventHandler)
     End Sub
@@ -123,26 +128,42 @@ Public Class EquipmentTests
         SelectRow(grid, Array.IndexOf(Names(grid), name))
     End Sub
 
+    ''' <summary>Opens the button's tab, as a user must, and clicks the button.</summary>
+    Private Sub Press(ByVal tab As Integer, ByVal button As Button)
+        form.TabControl1.SelectedIndex = tab
+        button.PerformClick()
+    End Sub
+
+    Private Function Cell(ByVal grid As DataGridView, ByVal name As String, ByVal column As Integer) As Object
+        Return grid.Rows(Array.IndexOf(Names(grid), name)).Cells(column).Value
+    End Function
+
+    ''' <summary>Reaction from the natural attributes: half of Quickness plus Intelligence.</summary>
+    Private Function Reaction() As Integer
+        Return CInt(Math.Floor((form.quickNat.Value + form.intelNat.Value) / 2))
+    End Function
+
     ' ---------------------------------------------------------------- Weapons
 
     <Fact>
     Public Sub BuyWeaponsPaysFromSelectedStick()
         GiveStick(10000)
-        Pick(form.personalWComBox, "Club")
+        Pick(form.personalWComBox, "Combat Knife")
         Pick(form.pistolWComBox, "Light Pistol")
-        Assert.Equal({"Club", "Light Pistol"}, Names(form.WeaponsDataGrid))
-        Assert.Equal(10000 - 100 - 750, Funds(0))
+        Assert.Equal({"Combat Knife", "Light Pistol"}, Names(form.WeaponsDataGrid))
+        Assert.Equal(10000 - 40 - 350, Funds(0))
     End Sub
 
     <Fact>
     Public Sub AccessoryGoesUnderSelectedWeaponAndOnlyAccessoriesAreShaded()
         GiveStick(10000)
-        Pick(form.personalWComBox, "Club")
+        Pick(form.MGWComBox, "Light Machine Gun")
         Pick(form.pistolWComBox, "Light Pistol")
-        SelectRow(form.WeaponsDataGrid, "Club")
+        SelectRow(form.WeaponsDataGrid, "Light Machine Gun")
         Pick(form.WAComBox, "Laser Sight")
-        Assert.Equal({"Club", "Laser Sight", "Light Pistol"}, Names(form.WeaponsDataGrid))
+        Assert.Equal({"Light Machine Gun", "Laser Sight", "Light Pistol"}, Names(form.WeaponsDataGrid))
         Assert.Equal({"Laser Sight"}, Shaded(form.WeaponsDataGrid))
+        Assert.Equal(10000 - 2500 - 350 - 200, Funds(0))
     End Sub
 
     <Fact>
@@ -160,75 +181,72 @@ Public Class EquipmentTests
     <Fact>
     Public Sub RemoveWeaponRefundsIt()
         GiveStick(10000)
-        Pick(form.personalWComBox, "Club")
+        Pick(form.personalWComBox, "Combat Knife")
         Pick(form.pistolWComBox, "Light Pistol")
         SelectRow(form.WeaponsDataGrid, "Light Pistol")
-        form.TabControl1.SelectedIndex = 5
-        form.removeWeapon.PerformClick()
-        Assert.Equal({"Club"}, Names(form.WeaponsDataGrid))
-        Assert.Equal(10000 - 100, Funds(0))
+        Press(5, form.removeWeapon)
+        Assert.Equal({"Combat Knife"}, Names(form.WeaponsDataGrid))
+        Assert.Equal(10000 - 40, Funds(0))
     End Sub
 
+    ''' <summary>Also the Street Index switch: the custom weapon's index 1.5 applies only while it is on.</summary>
     <Fact>
-    Public Sub CustomWeaponIsListedAndBought()
+    Public Sub CustomWeaponIsListedAndBoughtAtItsStreetIndex()
         GiveStick(10000)
         Using New DialogAnswers(Sub(f)
                                     Dim w = DirectCast(f, Jackpoint.newWeapon)
                                     w.newWeaponName.Text = "Shock Baton"
                                     w.newWeaponTypeComBox.SelectedItem = "Melee"
                                     w.newWeaponCost.Value = 400
+                                    w.newWeaponSI.Value = 1.5D
                                     w.OK.PerformClick()
                                 End Sub)
-            form.TabControl1.SelectedIndex = 5
-            form.addWeapon.PerformClick()
+            Press(5, form.addWeapon)
         End Using
-        Assert.Contains("Shock Baton", form.personalWComBox.Items.Cast(Of String)())
-        Assert.Equal({"Shock Baton"}, Names(form.WeaponsDataGrid))
-        Assert.Equal(10000 - 400, Funds(0))
+        form.SICheckBox.Checked = False
+        Pick(form.personalWComBox, "Shock Baton")
+        Assert.Equal({"Shock Baton", "Shock Baton"}, Names(form.WeaponsDataGrid))
+        Assert.Equal(10000 - 600 - 400, Funds(0))
     End Sub
 
-    ' ---------------------------------------------------------------- Settings
-
     <Fact>
-    Public Sub AvailabilityAndStreetIndexSwitchesApply()
+    Public Sub AvailabilitySwitchLetsRareItemsThrough()
         GiveStick(100000)
         Using answers As New DialogAnswers()
-            Pick(form.CLWComBox, "Assault Cannon")
+            Pick(form.CLWComBox, "Missile Launcher")
             Assert.Equal(1, answers.Seen.Count)
         End Using
         form.availCheckBox.Checked = False
-        form.SICheckBox.Checked = False
-        Pick(form.CLWComBox, "Assault Cannon")
-        Pick(form.pistolWComBox, "Light Pistol")
-        Assert.Equal({"Assault Cannon", "Light Pistol"}, Names(form.WeaponsDataGrid))
-        Assert.Equal(100000 - 7000 - 500, Funds(0))
+        Pick(form.CLWComBox, "Missile Launcher")
+        Assert.Equal({"Missile Launcher"}, Names(form.WeaponsDataGrid))
+        Assert.Equal(100000 - 8000, Funds(0))
     End Sub
+
     ' ---------------------------------------------------------------- Gear
 
     <Fact>
     Public Sub BuyGearWithRatingPaysForRating()
         GiveStick(10000)
-        Pick(form.armorComBox, "Armor Vest")
+        Pick(form.armorComBox, "Lined Coat")
         Using New DialogAnswers(Rating(3))
-            Pick(form.miscGearComBox, "Medkit")
+            Pick(form.survivalToolsComBox, "Medkit")
         End Using
-        Assert.Equal({"Armor Vest", "Medkit"}, Names(form.gearDataGrid))
-        Assert.Equal("3", form.gearDataGrid.Rows(1).Cells(2).Value)
-        Assert.Equal(10000 - 100 - 600, Funds(0))
+        Assert.Equal({"Lined Coat", "Medkit"}, Names(form.gearDataGrid))
+        Assert.Equal("3", Cell(form.gearDataGrid, "Medkit", 2))
+        Assert.Equal(10000 - 700 - 300, Funds(0))
     End Sub
 
     <Fact>
     Public Sub RemoveGearRefundsIt()
         GiveStick(10000)
-        Pick(form.armorComBox, "Armor Vest")
+        Pick(form.armorComBox, "Lined Coat")
         Using New DialogAnswers(Rating(3))
-            Pick(form.miscGearComBox, "Medkit")
+            Pick(form.survivalToolsComBox, "Medkit")
         End Using
         SelectRow(form.gearDataGrid, "Medkit")
-        form.TabControl1.SelectedIndex = 6
-        form.removeGear.PerformClick()
-        Assert.Equal({"Armor Vest"}, Names(form.gearDataGrid))
-        Assert.Equal(10000 - 100, Funds(0))
+        Press(6, form.removeGear)
+        Assert.Equal({"Lined Coat"}, Names(form.gearDataGrid))
+        Assert.Equal(10000 - 700, Funds(0))
     End Sub
 
     <Fact>
@@ -241,7 +259,7 @@ Public Class EquipmentTests
                                 End Sub)
             Pick(form.riggingComBox, "Skillsoft Jukebox")
         End Using
-        Assert.Equal({"4", "Number of Ports: 4"}, {form.gearDataGrid.Rows(0).Cells(2).Value, form.gearDataGrid.Rows(0).Cells(7).Value})
+        Assert.Equal({"4", "Number of Ports: 4"}, {Cell(form.gearDataGrid, "Skillsoft Jukebox", 2), Cell(form.gearDataGrid, "Skillsoft Jukebox", 7)})
         Assert.Equal(10000 - 320, Funds(0))
     End Sub
 
@@ -251,17 +269,15 @@ Public Class EquipmentTests
         Dim offered As String() = Nothing
         Using New DialogAnswers(Rating(2), Sub(f)
                                                offered = DirectCast(f, Jackpoint.multiForm).weaponsForFocus.Items.Cast(Of String)().ToArray()
-                                               Choose("Katana")(f)
+                                               Choose("Combat Knife")(f)
                                            End Sub)
             Pick(form.magicGearComBox, "Focus, Weapon")
         End Using
-        Assert.Equal({"Club", "Katana"}, offered)
-        Assert.Equal({"Katana - Weapon Focus"}, Names(form.WeaponsDataGrid))
-        Dim price = (Catalogue(menu.weaponsDT, "Katana", 3) + 1) * 100000 + 2 * 90000
-        Assert.Equal(1000000 - price, Funds(0))
+        Assert.Equal({"Combat Knife"}, offered)
+        Assert.Equal({"Combat Knife - Weapon Focus"}, Names(form.WeaponsDataGrid))
+        Assert.Equal(1000000 - 100000 - 2 * 90000, Funds(0))
         SelectRow(form.gearDataGrid, "Focus, Weapon")
-        form.TabControl1.SelectedIndex = 6
-        form.removeGear.PerformClick()
+        Press(6, form.removeGear)
         Assert.Empty(Names(form.gearDataGrid))
         Assert.Empty(Names(form.WeaponsDataGrid))
         Assert.Equal(1000000, Funds(0))
@@ -277,8 +293,7 @@ Public Class EquipmentTests
                                     g.newGearCost.Value = 250
                                     g.OK.PerformClick()
                                 End Sub)
-            form.TabControl1.SelectedIndex = 6
-            form.addGear.PerformClick()
+            Press(6, form.addGear)
         End Using
         Assert.Contains("Rope Ladder", form.miscGearComBox.Items.Cast(Of String)())
         Assert.Equal({"Rope Ladder"}, Names(form.gearDataGrid))
@@ -305,19 +320,19 @@ Public Class EquipmentTests
             Pick(form.miscGearComBox, "Credstick, Forgery Rating 1")
         End Using
         Assert.Equal("Jane Doe", form.credstickDataGrid.Rows(1).Cells(1).Value)
-        Assert.Equal({10000 - 500 - CInt(Catalogue(menu.gearDT, "Credstick, Forgery Rating 1", 4)), 500}, {Funds(0), Funds(1)})
+        Assert.Equal({10000 - 500 - 1000, 500}, {Funds(0), Funds(1)})
     End Sub
 
     <Fact>
     Public Sub SelectedStickPaysAndKeepsWhatWasSpent()
         GiveStick(5000)
         GiveStick(8000)
-        Pick(form.personalWComBox, "Club")
+        Pick(form.personalWComBox, "Combat Knife")
         SelectRow(form.credstickDataGrid, 0)
-        Pick(form.personalWComBox, "Club")
+        Pick(form.personalWComBox, "Combat Knife")
         SelectRow(form.credstickDataGrid, 1)
-        Pick(form.personalWComBox, "Club")
-        Assert.Equal({4900, 7800}, {Funds(0), Funds(1)})
+        Pick(form.personalWComBox, "Combat Knife")
+        Assert.Equal({4960, 7920}, {Funds(0), Funds(1)})
     End Sub
 
     <Fact>
@@ -330,14 +345,12 @@ Public Class EquipmentTests
         Using New DialogAnswers(Amount(1000, "Jane Doe"))
             Pick(form.miscGearComBox, "Credstick, Forgery Rating 1")
         End Using
-        Dim forgery = CInt(Catalogue(menu.gearDT, "Credstick, Forgery Rating 1", 4))
         SelectRow(form.credstickDataGrid, 1)
-        form.TabControl1.SelectedIndex = 1
-        form.removeCredstick.PerformClick()
+        Press(1, form.removeCredstick)
         Assert.Equal({"Credstick", "Credstick, Forgery Rating 1"}, Names(form.credstickDataGrid))
-        Assert.Equal({10000 - 2000 - 1000 - forgery, 1000 + 2000}, {Funds(0), Funds(1)})
+        Assert.Equal({10000 - 2000 - 1000 - 1000, 1000 + 2000}, {Funds(0), Funds(1)})
         SelectRow(form.credstickDataGrid, 1)
-        form.removeCredstick.PerformClick()
+        Press(1, form.removeCredstick)
         Assert.Equal({"Credstick"}, Names(form.credstickDataGrid))
         Assert.Equal(10000, Funds(0))
     End Sub
@@ -350,8 +363,227 @@ Public Class EquipmentTests
             Pick(form.miscGearComBox, "Credstick, Forgery Rating 13+")
         End Using
         SelectRow(form.credstickDataGrid, 1)
-        form.TabControl1.SelectedIndex = 1
-        form.removeCredstick.PerformClick()
+        Press(1, form.removeCredstick)
         Assert.Equal({"Credstick"}, Names(form.credstickDataGrid))
+    End Sub
+
+    ' ---------------------------------------------------------------- Cyberware, bioware, nanoware
+
+    <Fact>
+    Public Sub CyberwareChargesGradePriceEssenceAndRaisesAttributes()
+        GiveStick(100000)
+        BuyWare("Wired Reflexes, Level 1", Grade("Alphaware"), Install("It's on its Own"))
+        BuyWare("Bone Lacing, Plastic", Grade("Standard"), Install("It's on its Own"))
+        Assert.Equal({"Wired Reflexes, Level 1", "Bone Lacing, Plastic"}, Names(form.cyberDataGrid))
+        Assert.Equal(100000 - 20000 - 10000, Funds(0))
+        Assert.Equal(6 - 0.24 - 0.3, CDbl(form.essence.Text), 6)
+        Assert.Equal({Reaction() + 2, form.bodyNat.Value + 1}, {CInt(form.ReactAug.Text), CInt(form.BodAug.Text)})
+        Assert.Equal({"Bone Lacing Armor"}, Names(form.gearDataGrid))
+        Assert.False(DirectCast(form.gearDataGrid.DataSource, DataTable).Rows(0).ItemArray.Any(Function(v) IsDBNull(v)))
+    End Sub
+
+    <Fact>
+    Public Sub BiowareChargesGradePriceAndBioIndex()
+        GiveStick(100000)
+        BuyWare("Muscle Augmentation, Level 1", Grade("Basic as Cultured"))
+        Assert.Equal(100000 - 40000, Funds(0))
+        Assert.Equal(0.15, CDbl(form.bioIndex.Text), 6)
+        Assert.Equal(form.strNat.Value + 1, CInt(form.StrAug.Text))
+    End Sub
+
+    <Fact>
+    Public Sub RemoveWareRefundsWhatWasPaidAtItsGradeAndRating()
+        GiveStick(100000)
+        BuyWare("Wired Reflexes, Level 1", Grade("Alphaware"), Install("It's on its Own"))
+        BuyWare("Tracheal Filter", Rating(2), Grade("Default"))
+        Assert.Equal(100000 - 20000 - 2000, Funds(0))
+        Assert.Equal(0.4, CDbl(form.bioIndex.Text), 6)
+        For Each ware In {"Wired Reflexes, Level 1", "Tracheal Filter"}
+            SelectRow(form.cyberDataGrid, ware)
+            Press(6, form.removeCyberware)
+        Next
+        Assert.Empty(Names(form.cyberDataGrid))
+        Assert.Equal(100000, Funds(0))
+        Assert.Equal({6.0, 0.0}, {CDbl(form.essence.Text), Math.Round(CDbl(form.bioIndex.Text), 6)})
+    End Sub
+
+    <Fact>
+    Public Sub TrachealFilterAboveHalfNaturalBodyIsRefused()
+        GiveStick(100000)
+        Using answers As New DialogAnswers(Rating(3))
+            Pick(form.CyberComBox, "Tracheal Filter")
+            Assert.Equal(2, answers.Seen.Count)
+        End Using
+        Assert.Empty(Names(form.cyberDataGrid))
+        Assert.Equal(100000, Funds(0))
+    End Sub
+
+    <Fact>
+    Public Sub ChemicalGlandIsChargedWithItsChemical()
+        GiveStick(100000)
+        BuyWare("Chemical Gland", Grade("Default"), Choose("Acid, 1 Dose"))
+        Assert.Equal({"Chemical Gland - Acid, 1 Dose"}, Names(form.cyberDataGrid))
+        Assert.Equal(100000 - 10000 - 100 * 20, Funds(0))
+        SelectRow(form.cyberDataGrid, 0)
+        Press(6, form.removeCyberware)
+        Assert.Equal(100000, Funds(0))
+    End Sub
+
+    <Fact>
+    Public Sub WareInstalledInAnEyeUsesItsAllowanceAndLeavesItFree()
+        GiveStick(100000)
+        BuyWare("Eye, Cyber Replacement - Left", Grade("Standard"), Install("It's on its Own"))
+        BuyWare("Eye Dart", Grade("Standard"), Install("Eye, Cyber Replacement - Left"))
+        Assert.Equal({"Eye, Cyber Replacement - Left", "Eye Dart"}, Names(form.cyberDataGrid))
+        Assert.Equal({"Eye Dart"}, Names(form.WeaponsDataGrid))
+        Assert.Equal(5.8, CDbl(form.essence.Text), 6)
+        SelectRow(form.cyberDataGrid, "Eye Dart")
+        Press(6, form.removeCyberware)
+        Assert.Empty(Names(form.WeaponsDataGrid))
+        Assert.Equal(5.8, CDbl(form.essence.Text), 6)
+    End Sub
+
+    <Fact>
+    Public Sub EyeDartCountsAsAnEyeModification()
+        GiveStick(100000)
+        BuyWare("Eye Dart", Grade("Standard"), Install("It's on its Own"))
+        Using answers As New DialogAnswers()
+            Pick(form.CyberComBox, "Cat's Eyes")
+            Assert.Equal(1, answers.Seen.Count)
+        End Using
+        Assert.Equal({"Eye Dart"}, Names(form.cyberDataGrid))
+    End Sub
+
+    <Fact>
+    Public Sub WareWithNoEcuFigureGoesIntoARightSyntheticHand()
+        GiveStick(100000)
+        BuyWare("Hand, Cyber-Synthetic, Right", Grade("Standard"), Install("It's on its Own"))
+        BuyWare("Cyber Taser", Grade("Standard"), Install("Hand, Cyber-Synthetic, Right"), Sub(f)
+                                                                                                   DirectCast(f, Jackpoint.ecuEssence).newCyberECU.Text = "3"
+                                                                                                   DirectCast(f, Jackpoint.ecuEssence).newCyberEssence.Text = "0.1"
+                                                                                                   DirectCast(f, Jackpoint.ecuEssence).OK.PerformClick()
+                                                                                               End Sub)
+        Assert.Equal({"Hand, Cyber-Synthetic, Right", "Cyber Taser"}, Names(form.cyberDataGrid))
+        Assert.Equal("1", CStr(Cell(form.cyberDataGrid, "Hand, Cyber-Synthetic, Right", 3)))
+        Assert.Equal({"Cyber Taser"}, Names(form.WeaponsDataGrid))
+        Assert.Equal(6 - 0.25 - 0.1, CDbl(form.essence.Text), 6)
+    End Sub
+
+    <Fact>
+    Public Sub CyberdeckImplantBringsItsDeckAndTakesItAway()
+        GiveStick(100000)
+        BuyWare("Allegiance Sigma", Grade("Standard"), Install("It's on its Own"))
+        Assert.Equal({"Allegiance Sigma (Cyber)"}, Names(form.cyberdeckDataGrid))
+        Assert.Equal(100000 - 90000, Funds(0))
+        SelectRow(form.cyberDataGrid, 0)
+        Press(6, form.removeCyberware)
+        Assert.Empty(Names(form.cyberdeckDataGrid))
+        Assert.Equal(100000, Funds(0))
+    End Sub
+
+    <Fact>
+    Public Sub RemovedAugmentationsNoLongerBlockOrCount()
+        GiveStick(1000000)
+        BuyWare("Muscle Augmentation, Level 1", Grade("Default"))
+        BuyWare("Enhanced Articulation", Grade("Default"))
+        For Each ware In {"Muscle Augmentation, Level 1", "Enhanced Articulation"}
+            SelectRow(form.cyberDataGrid, ware)
+            Press(6, form.removeCyberware)
+        Next
+        For Each ware In {"Muscle Replacement, Rating 1", "Full Leg, Cyber-Obvious, Left", "Full Leg, Cyber-Obvious, Right"}
+            BuyWare(ware, Grade("Standard"), Install("It's on its Own"))
+        Next
+        Assert.Equal({"Muscle Replacement, Rating 1", "Full Leg, Cyber-Obvious, Left", "Full Leg, Cyber-Obvious, Right"}, Names(form.cyberDataGrid))
+        Assert.Equal(Reaction(), CInt(form.ReactAug.Text))
+    End Sub
+
+    <Fact>
+    Public Sub CustomWareIsListedAndBoughtAndItsRatingMeetsAvailability()
+        GiveStick(100000)
+        Using New DialogAnswers(Sub(f)
+                                    Dim w = DirectCast(f, Jackpoint.newWare)
+                                    w.newCyberName.Text = "Rigger Decryption Module"
+                                    w.essCost.Value = 0.2D
+                                    w.cost.Value = 500
+                                    w.multiRating.SelectedItem = "Yes"
+                                    w.rating.Value = 1
+                                    w.OK.PerformClick()
+                                End Sub, Rating(6), Grade("Standard"), Install("It's on its Own"))
+            Press(6, form.addCyberware)
+        End Using
+        Assert.Contains("Rigger Decryption Module", form.CyberComBox.Items.Cast(Of String)())
+        Assert.Equal({"Rigger Decryption Module"}, Names(form.cyberDataGrid))
+        Assert.Equal(100000 - 500 * 6, Funds(0))
+        Using answers As New DialogAnswers(Rating(7))
+            Pick(form.CyberComBox, "Rigger Decryption Module")
+            Assert.Equal(2, answers.Seen.Count)
+        End Using
+        Assert.Single(Names(form.cyberDataGrid))
+    End Sub
+
+    ' ---------------------------------------------------------------- Cyberdecks and vehicles
+
+    <Fact>
+    Public Sub BuyDecksAndRemoveOne()
+        GiveStick(200000)
+        Pick(form.deckingComBox, "Allegiance Sigma")
+        Pick(form.deckingComBox, "Sony CTY-360-D")
+        Assert.Equal({"Allegiance Sigma", "Sony CTY-360-D"}, Names(form.cyberdeckDataGrid))
+        SelectRow(form.cyberdeckDataGrid, "Sony CTY-360-D")
+        Press(7, form.removeDeck)
+        Assert.Equal({"Allegiance Sigma"}, Names(form.cyberdeckDataGrid))
+        Assert.Equal(200000 - 45000, Funds(0))
+    End Sub
+
+    <Fact>
+    Public Sub CustomDeckIsListedAndBought()
+        GiveStick(200000)
+        Using New DialogAnswers(Sub(f)
+                                    Dim d = DirectCast(f, Jackpoint.newDeck)
+                                    d.newDeckName.Text = "Homebrew Deck"
+                                    For Each box In {d.rating, d.hardening, d.activeMem, d.storageMem, d.IOSpeed, d.availNumBox}
+                                        box.Value = 2
+                                    Next
+                                    d.cost.Value = 30000
+                                    d.OK.PerformClick()
+                                End Sub)
+            Press(7, form.addDeck)
+        End Using
+        Assert.Contains("Homebrew Deck", form.deckingComBox.Items.Cast(Of String)())
+        Assert.Equal({"Homebrew Deck"}, Names(form.cyberdeckDataGrid))
+        Assert.Equal(200000 - 30000, Funds(0))
+    End Sub
+
+    <Fact>
+    Public Sub BuyVehiclesAndRemoveOne()
+        GiveStick(100000)
+        Pick(form.carsComBox, "Compact Sedan")
+        Pick(form.dronesComBox, "Quadrotor Drone")
+        Assert.Equal({"Compact Sedan", "Quadrotor Drone"}, Names(form.vehiclesDataGrid))
+        SelectRow(form.vehiclesDataGrid, "Compact Sedan")
+        Press(7, form.removeVehicle)
+        Assert.Equal({"Quadrotor Drone"}, Names(form.vehiclesDataGrid))
+        Assert.Equal(100000 - 5000, Funds(0))
+    End Sub
+
+    <Fact>
+    Public Sub CustomVehicleIsListedAndBought()
+        GiveStick(100000)
+        Using New DialogAnswers(Sub(f)
+                                    Dim v = DirectCast(f, Jackpoint.newVehicle)
+                                    v.newVehicleName.Text = "Scrap Buggy"
+                                    v.handel.Text = "4/6"
+                                    v.Type.SelectedItem = "Car"
+                                    For Each box In {v.speed, v.accel, v.body, v.sig}
+                                        box.Value = 2
+                                    Next
+                                    v.cost.Value = 8000
+                                    v.OK.PerformClick()
+                                End Sub)
+            Press(7, form.addVehicle)
+        End Using
+        Assert.Contains("Scrap Buggy", form.carsComBox.Items.Cast(Of String)())
+        Assert.Equal({"Scrap Buggy"}, Names(form.vehiclesDataGrid))
+        Assert.Equal(100000 - 8000, Funds(0))
     End Sub
 End Class
