@@ -451,7 +451,14 @@ Public Class EquipmentTests
             Pick(form.CyberComBox, "Cat's Eyes")
             Assert.Equal(1, answers.Seen.Count)
         End Using
-        Assert.Equal({"Eye Dart"}, Names(form.cyberDataGrid))
+        SelectRow(form.cyberDataGrid, "Eye Dart")
+        Press(6, form.removeCyberware)
+        BuyWare("Cat's Eyes", Grade("Default"))
+        Using answers As New DialogAnswers()
+            Pick(form.CyberComBox, "Eye Dart")
+            Assert.Equal(1, answers.Seen.Count)
+        End Using
+        Assert.Equal({"Cat's Eyes"}, Names(form.cyberDataGrid))
     End Sub
 
     <Fact>
@@ -484,15 +491,17 @@ Public Class EquipmentTests
     <Fact>
     Public Sub RemovedAugmentationsNoLongerBlockOrCount()
         GiveStick(1000000)
-        BuyWare("Muscle Augmentation, Level 1", Grade("Default"))
-        BuyWare("Enhanced Articulation", Grade("Default"))
         For Each ware In {"Muscle Augmentation, Level 1", "Enhanced Articulation"}
+            BuyWare(ware, Grade("Default"))
             SelectRow(form.cyberDataGrid, ware)
             Press(6, form.removeCyberware)
         Next
         For Each ware In {"Muscle Replacement, Rating 1", "Full Leg, Cyber-Obvious, Left", "Full Leg, Cyber-Obvious, Right"}
             BuyWare(ware, Grade("Standard"), Install("It's on its Own"))
         Next
+        BuyWare("Enhanced Articulation", Grade("Default"))
+        SelectRow(form.cyberDataGrid, "Enhanced Articulation")
+        Press(6, form.removeCyberware)
         Assert.Equal({"Muscle Replacement, Rating 1", "Full Leg, Cyber-Obvious, Left", "Full Leg, Cyber-Obvious, Right"}, Names(form.cyberDataGrid))
         Assert.Equal(Reaction(), CInt(form.ReactAug.Text))
     End Sub
