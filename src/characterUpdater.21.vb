@@ -239,8 +239,8 @@ Partial Public Class characterUpdater
                             ' Taken again here, after the rating prices above.
                             cyberEssCost = holder(5)
                             ' Cancelling this dialog skips every grade and discount step down to
-                            ' the write of holder(1). The item then keeps its catalogue essence
-                            ' and the purchase continues.
+                            ' the writes of holder(1) and holder(5). The item then keeps its
+                            ' catalogue essence and price and the purchase continues.
                             If bioGradeForm.ShowDialog() = DialogResult.OK Then
                                 If bioGradeForm.cyberGradeComBox.SelectedItem = "Alphaware" Then
                                     cyberEssCost = cyberEssCost * 2
