@@ -200,7 +200,7 @@ Partial Public Class characterUpdater
                 ' Each Infirm level adds its own number back to the body, quickness and strength
                 ' maxima, and resets the three limits to their stored originals. Race index 19
                 ' also has animal attributes, which get the same treatment.
-                If infirmOne = True Then
+                If edgesFlawsDT2.Rows(myLoop).Item(0) = "Infirm -1" Then
                     bodyMax = bodyMax + 1
                     quickMax = quickMax + 1
                     strMax = strMax + 1
@@ -212,12 +212,12 @@ Partial Public Class characterUpdater
                         animalQuickMax = animalQuickMax + 1
                         animalStrMax = animalStrMax + 1
                         animalBodyLimitNum = originalAnimalBodyLimitNum
-                        animalQuickLimitNum = originalAnimalStrLimitNum
-                        animalStrLimitNum = originalAnimalQuickLimitNum
+                        animalQuickLimitNum = originalAnimalQuickLimitNum
+                        animalStrLimitNum = originalAnimalStrLimitNum
                     End If
                     infirmOne = False
                 End If
-                If infirmTwo = True Then
+                If edgesFlawsDT2.Rows(myLoop).Item(0) = "Infirm -2" Then
                     bodyMax = bodyMax + 2
                     quickMax = quickMax + 2
                     strMax = strMax + 2
@@ -229,12 +229,12 @@ Partial Public Class characterUpdater
                         animalQuickMax = animalQuickMax + 2
                         animalStrMax = animalStrMax + 2
                         animalBodyLimitNum = originalAnimalBodyLimitNum
-                        animalQuickLimitNum = originalAnimalStrLimitNum
-                        animalStrLimitNum = originalAnimalQuickLimitNum
+                        animalQuickLimitNum = originalAnimalQuickLimitNum
+                        animalStrLimitNum = originalAnimalStrLimitNum
                     End If
                     infirmTwo = False
                 End If
-                If infirmThree = True Then
+                If edgesFlawsDT2.Rows(myLoop).Item(0) = "Infirm -3" Then
                     bodyMax = bodyMax + 3
                     quickMax = quickMax + 3
                     strMax = strMax + 3
@@ -246,12 +246,12 @@ Partial Public Class characterUpdater
                         animalQuickMax = animalQuickMax + 3
                         animalStrMax = animalStrMax + 3
                         animalBodyLimitNum = originalAnimalBodyLimitNum
-                        animalQuickLimitNum = originalAnimalStrLimitNum
-                        animalStrLimitNum = originalAnimalQuickLimitNum
+                        animalQuickLimitNum = originalAnimalQuickLimitNum
+                        animalStrLimitNum = originalAnimalStrLimitNum
                     End If
                     infirmThree = False
                 End If
-                If infirmFour = True Then
+                If edgesFlawsDT2.Rows(myLoop).Item(0) = "Infirm -4" Then
                     bodyMax = bodyMax + 4
                     quickMax = quickMax + 4
                     strMax = strMax + 4
@@ -263,12 +263,12 @@ Partial Public Class characterUpdater
                         animalQuickMax = animalQuickMax + 4
                         animalStrMax = animalStrMax + 4
                         animalBodyLimitNum = originalAnimalBodyLimitNum
-                        animalQuickLimitNum = originalAnimalStrLimitNum
-                        animalStrLimitNum = originalAnimalQuickLimitNum
+                        animalQuickLimitNum = originalAnimalQuickLimitNum
+                        animalStrLimitNum = originalAnimalStrLimitNum
                     End If
                     infirmFour = False
                 End If
-                If infirmFive = True Then
+                If edgesFlawsDT2.Rows(myLoop).Item(0) = "Infirm -5" Then
                     bodyMax = bodyMax + 5
                     quickMax = quickMax + 5
                     strMax = strMax + 5
@@ -280,8 +280,8 @@ Partial Public Class characterUpdater
                         animalQuickMax = animalQuickMax + 5
                         animalStrMax = animalStrMax + 5
                         animalBodyLimitNum = originalAnimalBodyLimitNum
-                        animalQuickLimitNum = originalAnimalStrLimitNum
-                        animalStrLimitNum = originalAnimalQuickLimitNum
+                        animalQuickLimitNum = originalAnimalQuickLimitNum
+                        animalStrLimitNum = originalAnimalStrLimitNum
                     End If
                     infirmFive = False
                 End If
@@ -369,9 +369,8 @@ Partial Public Class characterUpdater
                     ' flaw appears there, and it is then bought straight away.
                     populateEdgesFlaws(newEdgeFlawDR.Item(2), False)
                     buyEdgeFlaw(newEdgeFlawDR.Item(0))
-                    ' Count − 2 is the last real row, since the final grid row is the blank
-                    ' new-row entry.
-                    edgesFlawsDataGrid.Rows(edgesFlawsDataGrid.Rows.Count - 2).Cells(0).Selected = True
+                    ' The table's last row is the one just taken, at the same index in the grid.
+                    edgesFlawsDataGrid.Rows(edgesFlawsDT2.Rows.Count - 1).Cells(0).Selected = True
                 Else
                     MsgBox("An edge or a flaw with that name already exists...please check for it in one of the drop-down boxes.", MsgBoxStyle.Exclamation, "Warning")
                     stopHere = True
@@ -528,6 +527,14 @@ Partial Public Class characterUpdater
             End If
             If Not stopHere = True Then
                 contactsDT2.Rows.Add(addContact)
+            Else
+                ' With no name, whatever this contact was charged above is given back.
+                If contactsComBox.SelectedIndex = 0 Then
+                    If contactsCount > freeContactsAmount Then spendNuyen(0, 5000, 1, "No", 1)
+                    contactsCount = contactsCount - 1
+                End If
+                If contactsComBox.SelectedIndex = 1 Then spendNuyen(0, 10000, 1, "No", 1)
+                If contactsComBox.SelectedIndex = 2 Then spendNuyen(0, 200000, 1, "No", 1)
             End If
         End If
         My.Forms.menuOne.tempTypeHolder = Nothing

@@ -40,7 +40,8 @@ Partial Public Class characterUpdater
                         End If
                     End If
                 End If
-                contactsDataGrid.Rows.Remove(contactsDataGrid.Rows(selectedRowIndex))
+                ' The table row goes, and with it the grid's (Mono's grid leaves its table untouched).
+                contactsDT2.Rows.RemoveAt(selectedRowIndex)
             Else
                 MsgBox("You must first select a contact/enemy to remove.", MsgBoxStyle.Exclamation, "Warning")
             End If

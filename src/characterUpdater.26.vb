@@ -1,5 +1,7 @@
 Partial Public Class characterUpdater
     Inherits System.Windows.Forms.Form
+    ' True from the ghoul's essence charge until a failed purchase gives it back.
+    Private ghoulEssencePaid As Boolean = False
 
     ''' <summary>
     ''' Handles both checking and unchecking the box. Setting GhoulCheckBox.Checked inside this
@@ -22,6 +24,7 @@ Partial Public Class characterUpdater
                     If goodKarma.Value - menuOne.raceCostGhoul < 0 Then
                         MsgBox("You do not have enough points left to become a Ghoul.", MsgBoxStyle.Exclamation, "Warning")
                         stopHere = True
+                        skipGhoul = True
                     Else
                         goodKarma.Value = goodKarma.Value - menuOne.raceCostGhoul
                         totalPointsSpent = totalPointsSpent + menuOne.raceCostGhoul
@@ -78,6 +81,7 @@ Partial Public Class characterUpdater
                         ' stopHere, so the flag is checked again straight after.
                         spendEssence(0.5, 0.0)
                         If stopHere = False Then
+                            ghoulEssencePaid = True
                             autoChanged = True
                             spendingCheckBox.Checked = False
                             Dim rollArray(willAugNum + 2) As Integer
@@ -145,6 +149,7 @@ Partial Public Class characterUpdater
                                     ' attribute back past the penalty.
                                     intelNat.Minimum = intelNat.Minimum - 2
                                     intelNat.Value = intelNat.Value - 2
+                                    altAttributeIs = "Intelligence"
                                 End If
                                 ' The Charisma step runs only if the Intelligence step did not
                                 ' cancel.
@@ -175,9 +180,9 @@ Partial Public Class characterUpdater
                                         Else
                                             MsgBox("Your attributes are too low to become a ghoul...if you were to become infected with HMHVV, you'd die.", MsgBoxStyle.Exclamation, "Warning")
                                             stopHere = True
-                                            ' Cancelling the Charisma dialog undoes only the
-                                            ' substitute attribute picked in the Intelligence
-                                            ' step, as recorded in altAttributeIs.
+                                            ' Cancelling the Charisma dialog undoes the
+                                            ' Intelligence step (Intelligence or the substitute
+                                            ' picked for it), as recorded in altAttributeIs.
                                             If altAttributeIs = "Body" Then
                                                 bodyNat.Minimum = bodyNat.Minimum + 2
                                                 bodyNat.Value = bodyNat.Value + 2
@@ -198,6 +203,12 @@ Partial Public Class characterUpdater
                                                 willNat.Minimum = willNat.Minimum + 2
                                                 willNat.Value = willNat.Value + 2
                                             End If
+                                            If altAttributeIs = "Intelligence" Then
+                                                intelNat.Value = intelNat.Value + 2
+                                                intelNat.Minimum = intelNat.Minimum + 2
+                                            End If
+                                            ' Each attribute's handler clears stopHere, so it is set again.
+                                            stopHere = True
                                             altAttributeIs = ""
                                         End If
                                     Else
@@ -243,6 +254,7 @@ Partial Public Class characterUpdater
                                 Else
                                     intelNat.Minimum = intelNat.Minimum - 1
                                     intelNat.Value = intelNat.Value - 1
+                                    altAttributeIs = "Intelligence"
                                 End If
                                 If stopHere = False Then
                                     If charNat.Value - 1 <= 0 Then
@@ -291,6 +303,12 @@ Partial Public Class characterUpdater
                                                 willNat.Minimum = willNat.Minimum + 1
                                                 willNat.Value = willNat.Value + 1
                                             End If
+                                            If altAttributeIs = "Intelligence" Then
+                                                intelNat.Value = intelNat.Value + 1
+                                                intelNat.Minimum = intelNat.Minimum + 1
+                                            End If
+                                            ' Each attribute's handler clears stopHere, so it is set again.
+                                            stopHere = True
                                             altAttributeIs = ""
                                         End If
                                     Else
@@ -413,7 +431,8 @@ Partial Public Class characterUpdater
                 ' ghoulOn is cleared just before the box is unchecked.
                 If ghoulOn = False Then
                     ghoulText = ""
-                    spendEssence(0.0, 0.5)
+                    If ghoulEssencePaid = True Then spendEssence(0.0, 0.5)
+                    ghoulEssencePaid = False
                     ' Subtracting the negated cost refunds raceCostGhoul, undoing the charge made
                     ' when the box was checked.
                     goodKarma.Value = goodKarma.Value - -menuOne.raceCostGhoul
@@ -444,7 +463,7 @@ Partial Public Class characterUpdater
                         For edgeFlawThree = (edgesFlawsDT2.Rows.Count) - 1 To 0 Step -1
                             If skipFlawArray(edgeFlawTwo) <> "nOneWEsetTSNtwoThis" Then
                                 If edgesFlawsDT2.Rows(edgeFlawThree).Item(0) = skipFlawArray.GetValue(edgeFlawTwo) Then
-                                    If edgesFlawsDT2.Rows(edgeFlawThree).Item(0) = "Sensitive System Non-Magical - Albinism" Or edgesFlawsDT2.Rows(edgeFlawThree).Item(0) = "Sensitive System Magical - Albinism" Then
+                                    If edgesFlawsDT2.Rows(edgeFlawThree).Item(0) = "Sensitive System Non-Magical - Ghoul" Or edgesFlawsDT2.Rows(edgeFlawThree).Item(0) = "Sensitive System Magical - Ghoul" Then
                                         sensSystem = False
                                     End If
                                     edgesFlawsDT2.Rows.Remove(edgesFlawsDT2.Rows(edgeFlawThree))

@@ -55,7 +55,8 @@ Partial Public Class characterUpdater
             xWrite.WriteAttributeString("level", powersDR(1))
             xWrite.WriteAttributeString("cost", powersDR(2))
             xWrite.WriteAttributeString("specialCost", powersDR(3))
-            xWrite.WriteAttributeString("book", powersDR(4))
+            ' An unset book (DBNull) is written empty instead of stopping the save halfway.
+            xWrite.WriteAttributeString("book", powersDR(4).ToString)
             xWrite.WriteEndElement()
             xWrite.Flush()
         Next
