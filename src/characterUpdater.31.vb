@@ -33,6 +33,11 @@ Partial Public Class characterUpdater
         xw.WriteElementString("realName", playerName.Text)
 
 
+        ' Race and magic type come from the boxes on Personal Info. 1, as save and load use them;
+        ' only when a box is empty are they built from the drop-downs.
+        If raceTextBox.Text <> Nothing Then
+            xw.WriteElementString("race", raceTextBox.Text)
+        Else
         If raceComBox.SelectedItem = "Other" Then 'the race
             xw.WriteElementString("race", raceOtherNameText.Text)
         ElseIf raceComBox.SelectedItem = "Shapeshifter" Then
@@ -40,10 +45,14 @@ Partial Public Class characterUpdater
         Else
             xw.WriteElementString("race", raceComBox.SelectedItem)
         End If
+        End If
         xw.WriteElementString("gender", GenderTextBox.Text) 'gender
         xw.WriteElementString("age", AgeTextBox.Text) 'age
 
 
+        If magicTypeTextBox.Text <> Nothing Then
+            xw.WriteElementString("magicType", magicTypeTextBox.Text)
+        Else
         ' Exactly one magicType element is written. The three adept checks exclude each other, and
         ' the block further down runs only when none of them matched.
         If magicComBox.SelectedItem = "Hermetic Adept" Then 'the type of magic they play
@@ -81,6 +90,7 @@ Partial Public Class characterUpdater
                 xw.WriteElementString("magicType", magicComBox.SelectedItem) 'the type of magic they play
             End If
         End If
+        End If
 
 
         xw.WriteElementString("descrip", descriptTextBox.Text) 'the description of the character written by the player
@@ -108,7 +118,7 @@ Partial Public Class characterUpdater
         xw.WriteElementString("augReact", ReactAug.Text)
 
         'these are just the natural attributes of the animal form they can take
-        If raceComBox.SelectedItem = "Shapeshifter" Then
+        If raceComBox.SelectedItem = "Shapeshifter" Or raceTextBox.Text Like "Shapeshifter*" Then
             xw.WriteElementString("animalBody", animalBodyNat.Value)
             xw.WriteElementString("animalStr", animalStrNat.Value)
             xw.WriteElementString("animalQuick", animalQuickNat.Value)
@@ -142,7 +152,7 @@ Partial Public Class characterUpdater
         xw.WriteElementString("combatPoolUsed", 0)
         ' As with the animal attributes, non-shapeshifters get 0 here rather than a missing
         ' element.
-        If raceComBox.SelectedItem = "Shapeshifter" Then
+        If raceComBox.SelectedItem = "Shapeshifter" Or raceTextBox.Text Like "Shapeshifter*" Then
             xw.WriteElementString("animalCombatPool", animalCombatP.Text)
         Else
             xw.WriteElementString("animalCombatPool", 0)
@@ -1073,8 +1083,13 @@ Partial Public Class characterUpdater
         ' reads the whole document.
         xw.Close() 'closes the file
         ' Process.Start opens the file with whatever program is registered for .xml; the
-        ' stylesheet is applied only if that program honours the processing instruction.
+        ' stylesheet is applied only if that program honours the processing instruction. Mono
+        ' opens no document itself, so on Linux the file is handed to xdg-open by name.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", """" & AppDomain.CurrentDomain.BaseDirectory & "Jackpoint Files/Characters/" & nameOfFile & ".xml""")
+        Else
         Process.Start(AppDomain.CurrentDomain.BaseDirectory & "Jackpoint Files\Characters\" & nameOfFile & ".xml") 'opens with the xsl for display
+        End If
 
         ' With OkOnly the box can only return Ok, so the sheet is always deleted once the prompt
         ' is dismissed. The prompt is what keeps the file in place while the viewer reads it.
