@@ -1,0 +1,386 @@
+''' <summary>
+''' The character form's edges and flaws, contacts and enemies, becoming a ghoul, the printed sheet and the stock lists.
+''' Mono's grid may not show a bound table's newest row yet, so the tests read the rows from the grids' tables.
+''' </summary>
+Public Class EdgesTests
+
+    Private Shared ReadOnly files As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Jackpoint Files")
+    Private Shared ReadOnly stuffPath As String = Path.Combine(files, "DBs", "Stuff.jpf")
+
+    ''' <summary>
+    ''' Opens the character form as the menu does, with 30 karma (Stats! tab) and 6 essence. Mono's grid backs its
+    ''' blank entry row with a pending row of the bound table's view, which hides the table's newest row and is
+    ''' written into the table as an empty row when another row is removed; the grids used here go without it.
+    ''' </summary>
+    Private Shared Function OpenForm() As Jackpoint.characterUpdater
+        Program.Menu()
+        Dim form As Jackpoint.characterUpdater = Forms.characterUpdater
+        form.Show()
+        For Each grid In {form.edgesFlawsDataGrid, form.contactsDataGrid, form.credstickDataGrid}
+            grid.AllowUserToAddRows = False
+        Next
+        form.goodKarma.Value = 30
+        form.essence.Text = "6"
+        Return form
+    End Function
+
+    ''' <summary>
+    ''' Chooses an item in a drop-down on its tab, which commits the choice as a user's click does, answering the
+    ''' windows it opens with the steps given (any other gets Cancel). Returns the windows seen.
+    ''' </summary>
+    Private Shared Function Pick(ByVal box As ComboBox, ByVal item As Object, ByVal ParamArray steps() As Action(Of Form)) As List(Of String)
+        OnTab(box)
+        box.SelectedItem = item
+        Assert.Equal(item, box.SelectedItem)
+        Using answers As New DialogAnswers(steps)
+            GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
+            Assert.Equal(0, answers.Unused)
+            Return answers.Seen
+        End Using
+    End Function
+
+    ''' <summary>Ticks or clears the ghoul box, answering the windows it opens as Pick does.</summary>
+    Private Shared Sub Ghoul(ByVal form As Jackpoint.characterUpdater, ByVal checked As Boolean, ByVal ParamArray steps() As Action(Of Form))
+        OnTab(form.GhoulCheckBox)
+        Using answers As New DialogAnswers(steps)
+            form.GhoulCheckBox.Checked = checked
+            Assert.Equal(0, answers.Unused)
+        End Using
+    End Sub
+
+    Private Shared Sub OnTab(ByVal control As Control)
+        Dim page As Control = control
+        While Not TypeOf page Is TabPage
+            page = page.Parent
+        End While
+        DirectCast(page.Parent, TabControl).SelectedTab = DirectCast(page, TabPage)
+    End Sub
+
+    Private Shared Function Rows(ByVal grid As DataGridView) As DataRow()
+        Return DirectCast(grid.DataSource, DataTable).Rows.Cast(Of DataRow)().ToArray()
+    End Function
+
+    Private Shared Function Names(ByVal grid As DataGridView) As String()
+        Return Rows(grid).Select(Function(r) r(0).ToString()).ToArray()
+    End Function
+
+    ''' <summary>Selects row i of a grid and clicks its Remove button.</summary>
+    Private Shared Sub Remove(ByVal grid As DataGridView, ByVal i As Integer, ByVal button As Button)
+        OnTab(grid)
+        grid.ClearSelection()
+        grid.Rows(i).Selected = True
+        Using answers As New DialogAnswers()
+            button.PerformClick()
+            Assert.Empty(answers.Seen)
+        End Using
+    End Sub
+
+    Private Shared Function Named(ByVal name As String) As Action(Of Form)
+        Return Sub(f)
+                   DirectCast(f, Jackpoint.contacts).SStypeName.Text = name
+                   DirectCast(f, Jackpoint.contacts).OK.PerformClick()
+               End Sub
+    End Function
+
+    ''' <summary>Sets Intelligence, Charisma and Willpower; with Willpower 0 the ghoul's roll counts no dice, so no sixes.</summary>
+    Private Shared Sub SetAttributes(ByVal form As Jackpoint.characterUpdater, ByVal intel As Integer, ByVal charisma As Integer, ByVal will As Integer)
+        form.intelNat.Value = intel
+        form.charNat.Value = charisma
+        form.willNat.Value = will
+    End Sub
+
+    ''' <summary>
+    ''' Clicks Save and Print Character with the xdg-open stand-in on the PATH and returns the printed sheet's XML as
+    ''' it was while the sheet was open. Stuff.jpf and the character file are put back by the caller.
+    ''' </summary>
+    Private Shared Function SaveAndPrint(ByVal form As Jackpoint.characterUpdater) As String
+        Dim path0 As String = Environment.GetEnvironmentVariable("PATH")
+        Dim sheet As String = Nothing
+        Dim sheetPath As String = Path.Combine(files, "Characters", form.characterName.Text & ".xml")
+        Try
+            Environment.SetEnvironmentVariable("PATH", Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs")) & ":" & path0)
+            Using answers As New DialogAnswers(DialogAnswers.Press(DialogResult.OK), Sub(f)
+                                                                                        sheet = File.ReadAllText(sheetPath)
+                                                                                        f.DialogResult = DialogResult.OK
+                                                                                    End Sub)
+                form.saveCharacter.PerformClick()
+                Assert.Equal(0, answers.Unused)
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("PATH", path0)
+        End Try
+        Assert.False(File.Exists(sheetPath))
+        Return sheet
+    End Function
+
+    Private Shared Sub CloseAndRestore(ByVal form As Jackpoint.characterUpdater, ByVal stuff As String)
+        form.Close()
+        ' A save that stopped halfway leaves its writer open on the file, so the file is replaced, not rewritten.
+        File.Delete(stuffPath)
+        File.WriteAllText(stuffPath, stuff)
+        File.Delete(Path.Combine(files, "Characters", "Edges Test.jpf"))
+    End Sub
+
+    <Fact>
+    Public Sub EdgesAndFlawsAreTakenFromTheirDropDownsAndRemoved()
+        Dim form = OpenForm()
+        Try
+            Pick(form.EFAttribComBox, "Exceptional Body")
+            Pick(form.EFPhysicalComBox, "Infirm -1")
+            Assert.Equal({"Exceptional Body", "Infirm -1"}, Names(form.edgesFlawsDataGrid))
+            Assert.Equal(30 - Rows(form.edgesFlawsDataGrid).Sum(Function(r) CInt(r(1))), form.goodKarma.Value)
+            Assert.Equal(7, form.bodyNat.Maximum)
+            Remove(form.edgesFlawsDataGrid, 0, form.removeEdgeFlaw)
+            Assert.Equal({"Infirm -1"}, Names(form.edgesFlawsDataGrid))
+            Assert.Equal(30 - CInt(Rows(form.edgesFlawsDataGrid)(0)(1)), form.goodKarma.Value)
+            Assert.Equal(6, form.bodyNat.Maximum)
+        Finally
+            form.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AptitudeAndAllergyAskForWhatTheyAreFor()
+        Dim form = OpenForm()
+        Dim skill As String = Nothing
+        Try
+            Pick(form.EFSkillsComBox, "Aptitude", Sub(f)
+                                                      Dim picker = DirectCast(f, Jackpoint.pickASkill)
+                                                      picker.EFSkillComBox.SelectedIndex = picker.EFSkillComBox.Items.Count - 1
+                                                      skill = picker.EFSkillComBox.SelectedItem
+                                                      picker.OK.PerformClick()
+                                                  End Sub)
+            Pick(form.EFPhysicalComBox, "Allergy", Sub(f)
+                                                       Dim allergy = DirectCast(f, Jackpoint.allergyPhobia)
+                                                       allergy.allergyPhobName.Text = "Pollen"
+                                                       allergy.severeComBox.SelectedItem = "Moderate"
+                                                       allergy.OK.PerformClick()
+                                                   End Sub)
+            Assert.Equal({"Aptitude - " & skill, "Moderate Allergy to Pollen"}, Names(form.edgesFlawsDataGrid))
+        Finally
+            form.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub NewEdgeFlawIsListedUnderItsTypeAndTaken()
+        Dim stuff As String = File.ReadAllText(stuffPath)
+        Dim form = OpenForm()
+        Try
+            OnTab(form.addEdgeFlaw)
+            Using answers As New DialogAnswers(Sub(f)
+                                                   Dim edge = DirectCast(f, Jackpoint.newEdgeFlaw)
+                                                   edge.newEFName.Text = "Lucky Streak"
+                                                   edge.newEFRatingComBox.SelectedItem = "2"
+                                                   edge.newEFTypeComBox.SelectedItem = "Social"
+                                                   edge.bookTextBox.Text = "Home"
+                                                   edge.OK.PerformClick()
+                                               End Sub)
+                form.addEdgeFlaw.PerformClick()
+            End Using
+            Assert.Contains("Lucky Streak", form.EFSocialComBox.Items.Cast(Of String)().ToArray())
+            Assert.Equal({"Lucky Streak"}, Names(form.edgesFlawsDataGrid))
+            Assert.Equal(28, form.goodKarma.Value)
+        Finally
+            CloseAndRestore(form, stuff)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SensitiveSystemBarsBioRejection()
+        Dim form = OpenForm()
+        Try
+            Pick(form.EFPhysicalComBox, "Sensitive System Non-Magical")
+            Assert.Single(Pick(form.EFPhysicalComBox, "Bio-Rejection Non-Magical"))
+            Assert.Equal({"Sensitive System Non-Magical"}, Names(form.edgesFlawsDataGrid))
+        Finally
+            form.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RemovingAnotherEdgeKeepsInfirmLimit()
+        Dim form = OpenForm()
+        Try
+            form.limitsCheckBox.Checked = False
+            Pick(form.EFAttribComBox, "Exceptional Body")
+            Pick(form.EFPhysicalComBox, "Infirm -1")
+            Assert.Equal(8, form.bodyNat.Maximum)
+            Remove(form.edgesFlawsDataGrid, 0, form.removeEdgeFlaw)
+            Assert.Equal({"Infirm -1"}, Names(form.edgesFlawsDataGrid))
+            Assert.Equal(8, form.bodyNat.Maximum)
+        Finally
+            form.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ContactsAndEnemiesAreAddedByNameAndRemoved()
+        Dim form = OpenForm()
+        Try
+            Pick(form.contactsComBox, "Contact", Named("Fixer Joe"))
+            Pick(form.contactsComBox, "Enemy, Level 2", Named("Lone Star Cop"))
+            Assert.Equal({"Fixer Joe|1|Contact", "Lone Star Cop|2|Enemy"}, Rows(form.contactsDataGrid).Select(Function(r) r(0) & "|" & r(1) & "|" & r(2)).ToArray())
+            Remove(form.contactsDataGrid, 0, form.removeContact)
+            Assert.Equal({"Lone Star Cop"}, Names(form.contactsDataGrid))
+        Finally
+            form.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ContactWithNoNameCostsNothing()
+        Dim form = OpenForm()
+        Try
+            Dim sticks = DirectCast(form.credstickDataGrid.DataSource, DataTable)
+            sticks.Rows.Add("Credstick", "Edges Test", "10000", "")
+            sticks.Rows.Add("Credstick", "Edges Test", "0", "")
+            OnTab(form.credstickDataGrid)
+            form.credstickDataGrid.ClearSelection()
+            form.credstickDataGrid.Rows(0).Selected = True
+            Pick(form.contactsComBox, "Buddy", DialogAnswers.Press(DialogResult.Cancel))
+            Pick(form.contactsComBox, "Contact", DialogAnswers.Press(DialogResult.Cancel))
+            Pick(form.contactsComBox, "Buddy", Named("Buddy Bob"))
+            Pick(form.contactsComBox, "Contact", Named("One"))
+            Pick(form.contactsComBox, "Contact", Named("Two"))
+            Assert.Equal({"Buddy Bob", "One", "Two"}, Names(form.contactsDataGrid))
+        Finally
+            form.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub BecomingAGhoulAddsItsFlawsTraitsAndCost()
+        Dim form = OpenForm()
+        Try
+            SetAttributes(form, 5, 5, 0)
+            form.goodKarma.Value = 30
+            Ghoul(form, True, DialogAnswers.Press(DialogResult.OK))
+            Assert.Equal({"Sensitive System Non-Magical - Ghoul", "Mild Allergy to Sunlight - Ghoul", "Blind - Ghoul", "Enhanced Hearing and Smell - Ghoul"}, Names(form.edgesFlawsDataGrid))
+            Assert.Equal(30 - Program.Menu().raceCostGhoul, form.goodKarma.Value)
+            Assert.Equal(5.0, CDbl(form.essence.Text))
+            Assert.Equal(3, form.intelNat.Value)
+            Assert.StartsWith("Dietary Requirement", form.notesTextBox.Text)
+            Ghoul(form, False)
+            Assert.True(form.GhoulCheckBox.Checked)
+        Finally
+            form.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub GhoulRefusedForKarmaGivesNothingBack()
+        Dim form = OpenForm()
+        Try
+            form.goodKarma.Value = Program.Menu().raceCostGhoul - 1
+            Ghoul(form, True, DialogAnswers.Press(DialogResult.OK))
+            Assert.False(form.GhoulCheckBox.Checked)
+            Assert.Equal(Program.Menu().raceCostGhoul - 1, form.goodKarma.Value)
+            Assert.Equal("6", form.essence.Text)
+        Finally
+            form.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub GhoulRefusedForEssenceGivesBackKarmaAndItsFlawOnly()
+        Dim form = OpenForm()
+        Try
+            SetAttributes(form, 5, 5, 0)
+            form.goodKarma.Value = 30
+            form.essence.Text = "0.8"
+            Ghoul(form, True, DialogAnswers.Press(DialogResult.OK))
+            Assert.False(form.GhoulCheckBox.Checked)
+            Assert.Equal(30, form.goodKarma.Value)
+            Assert.Equal(0.8, CDbl(form.essence.Text))
+            Assert.Empty(Names(form.edgesFlawsDataGrid))
+            Pick(form.EFPhysicalComBox, "Bio-Rejection Non-Magical")
+            Assert.Equal({"Bio-Rejection Non-Magical"}, Names(form.edgesFlawsDataGrid))
+        Finally
+            form.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub GhoulRefusedAtCharismaPutsIntelligenceBack()
+        Dim form = OpenForm()
+        Try
+            SetAttributes(form, 3, 1, 0)
+            form.goodKarma.Value = 30
+            Ghoul(form, True, DialogAnswers.Press(DialogResult.OK))
+            Assert.False(form.GhoulCheckBox.Checked)
+            Assert.Equal(3, form.intelNat.Value)
+            Assert.Equal(30, form.goodKarma.Value)
+        Finally
+            form.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SaveWritesTheSheetWithRaceAndMagicTypeAndOpensIt()
+        Dim stuff As String = File.ReadAllText(stuffPath)
+        Dim form = OpenForm()
+        Try
+            form.characterName.Text = "Edges Test"
+            form.raceTextBox.Text = "Ork"
+            form.magicTypeTextBox.Text = "Hermetic Mage"
+            Pick(form.EFAttribComBox, "Exceptional Body")
+            Dim sheet As String = SaveAndPrint(form)
+            Assert.Contains("href=""characterSheet.xsl""", sheet)
+            Assert.Contains("<race>Ork</race>", sheet)
+            Assert.Contains("<magicType>Hermetic Mage</magicType>", sheet)
+            Dim page As New StringWriter
+            Dim stylesheet As New Xml.Xsl.XslCompiledTransform
+            stylesheet.Load(Path.Combine(files, "Characters", "characterSheet.xsl"))
+            stylesheet.Transform(Xml.XmlReader.Create(New StringReader(sheet)), Nothing, page)
+            For Each shown In {"Edges Test", "Ork", "Hermetic Mage", "Exceptional Body"}
+                Assert.Contains("<td>" & shown & "</td>", page.ToString().Replace("<h1>", "<td>").Replace("</h1>", "</td>"))
+            Next
+        Finally
+            CloseAndRestore(form, stuff)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CustomStockItemsAreSavedAndReadAtNextOpening()
+        Dim stuff As String = File.ReadAllText(stuffPath)
+        Dim form = OpenForm()
+        Try
+            form.characterName.Text = "Edges Test"
+            OnTab(form.addEdgeFlaw)
+            Using answers As New DialogAnswers(Sub(f)
+                                                   Dim edge = DirectCast(f, Jackpoint.newEdgeFlaw)
+                                                   edge.newEFName.Text = "Night Owl"
+                                                   edge.newEFTypeComBox.SelectedItem = "Mental"
+                                                   edge.OK.PerformClick()
+                                               End Sub)
+                form.addEdgeFlaw.PerformClick()
+            End Using
+            SaveAndPrint(form)
+            form.Close()
+            form = OpenForm()
+            Assert.Contains("Night Owl", form.EFMentalComBox.Items.Cast(Of String)().ToArray())
+        Finally
+            CloseAndRestore(form, stuff)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CustomPowerWithoutBookIsSavedWithTheWholeStockList()
+        Dim stuff As String = File.ReadAllText(stuffPath)
+        Dim form = OpenForm()
+        Try
+            form.characterName.Text = "Edges Test"
+            ' As New Power leaves a power with levels: no book.
+            Dim powers = DirectCast(GetType(Jackpoint.characterUpdater).GetField("powersDT", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(form), DataTable)
+            powers.Rows.Add("Custom Power", "", "1", "Yes")
+            SaveAndPrint(form)
+            Dim saved As New DataSet
+            saved.ReadXml(stuffPath, XmlReadMode.InferSchema)
+            Assert.Contains("Custom Power", saved.Tables("power").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+            Assert.NotNull(saved.Tables("ward"))
+        Finally
+            CloseAndRestore(form, stuff)
+        End Try
+    End Sub
+End Class
