@@ -39,6 +39,12 @@ Public Class EdgesTests
         End Using
     End Function
 
+    ''' <summary>Takes an edge or flaw from whichever of the eight drop-downs lists it.</summary>
+    Private Shared Function PickEdge(ByVal form As Jackpoint.characterUpdater, ByVal name As String, ByVal ParamArray steps() As Action(Of Form)) As List(Of String)
+        Dim boxes = {form.EFAttribComBox, form.EFSkillsComBox, form.EFPhysicalComBox, form.EFMentalComBox, form.EFSocialComBox, form.EFMagicalComBox, form.EFMatrixComBox, form.EFMiscComBox}
+        Return Pick(boxes.First(Function(box) box.Items.Contains(name)), name, steps)
+    End Function
+
     ''' <summary>Ticks or clears the ghoul box, answering the windows it opens as Pick does.</summary>
     Private Shared Sub Ghoul(ByVal form As Jackpoint.characterUpdater, ByVal checked As Boolean, ByVal ParamArray steps() As Action(Of Form))
         OnTab(form.GhoulCheckBox)
@@ -125,8 +131,8 @@ Public Class EdgesTests
     Public Sub EdgesAndFlawsAreTakenFromTheirDropDownsAndRemoved()
         Dim form = OpenForm()
         Try
-            Pick(form.EFAttribComBox, "Exceptional Body")
-            Pick(form.EFPhysicalComBox, "Infirm -1")
+            PickEdge(form, "Exceptional Body")
+            PickEdge(form, "Infirm -1")
             Assert.Equal({"Exceptional Body", "Infirm -1"}, Names(form.edgesFlawsDataGrid))
             Assert.Equal(30 - Rows(form.edgesFlawsDataGrid).Sum(Function(r) CInt(r(1))), form.goodKarma.Value)
             Assert.Equal(7, form.bodyNat.Maximum)
@@ -144,18 +150,18 @@ Public Class EdgesTests
         Dim form = OpenForm()
         Dim skill As String = Nothing
         Try
-            Pick(form.EFSkillsComBox, "Aptitude", Sub(f)
-                                                      Dim picker = DirectCast(f, Jackpoint.pickASkill)
-                                                      picker.EFSkillComBox.SelectedIndex = picker.EFSkillComBox.Items.Count - 1
-                                                      skill = picker.EFSkillComBox.SelectedItem
-                                                      picker.OK.PerformClick()
-                                                  End Sub)
-            Pick(form.EFPhysicalComBox, "Allergy", Sub(f)
-                                                       Dim allergy = DirectCast(f, Jackpoint.allergyPhobia)
-                                                       allergy.allergyPhobName.Text = "Pollen"
-                                                       allergy.severeComBox.SelectedItem = "Moderate"
-                                                       allergy.OK.PerformClick()
-                                                   End Sub)
+            PickEdge(form, "Aptitude", Sub(f)
+                                           Dim picker = DirectCast(f, Jackpoint.pickASkill)
+                                           picker.EFSkillComBox.SelectedIndex = picker.EFSkillComBox.Items.Count - 1
+                                           skill = picker.EFSkillComBox.SelectedItem
+                                           picker.OK.PerformClick()
+                                       End Sub)
+            PickEdge(form, "Allergy", Sub(f)
+                                          Dim allergy = DirectCast(f, Jackpoint.allergyPhobia)
+                                          allergy.allergyPhobName.Text = "Pollen"
+                                          allergy.severeComBox.SelectedItem = "Moderate"
+                                          allergy.OK.PerformClick()
+                                      End Sub)
             Assert.Equal({"Aptitude - " & skill, "Moderate Allergy to Pollen"}, Names(form.edgesFlawsDataGrid))
         Finally
             form.Close()
@@ -190,8 +196,8 @@ Public Class EdgesTests
     Public Sub SensitiveSystemBarsBioRejection()
         Dim form = OpenForm()
         Try
-            Pick(form.EFPhysicalComBox, "Sensitive System Non-Magical")
-            Assert.Single(Pick(form.EFPhysicalComBox, "Bio-Rejection Non-Magical"))
+            PickEdge(form, "Sensitive System Non-Magical")
+            Assert.Single(PickEdge(form, "Bio-Rejection Non-Magical"))
             Assert.Equal({"Sensitive System Non-Magical"}, Names(form.edgesFlawsDataGrid))
         Finally
             form.Close()
@@ -203,8 +209,8 @@ Public Class EdgesTests
         Dim form = OpenForm()
         Try
             form.limitsCheckBox.Checked = False
-            Pick(form.EFAttribComBox, "Exceptional Body")
-            Pick(form.EFPhysicalComBox, "Infirm -1")
+            PickEdge(form, "Exceptional Body")
+            PickEdge(form, "Infirm -1")
             Assert.Equal(8, form.bodyNat.Maximum)
             Remove(form.edgesFlawsDataGrid, 0, form.removeEdgeFlaw)
             Assert.Equal({"Infirm -1"}, Names(form.edgesFlawsDataGrid))
@@ -294,7 +300,7 @@ Public Class EdgesTests
             Assert.Equal(30, form.goodKarma.Value)
             Assert.Equal(0.8, CDbl(form.essence.Text))
             Assert.Empty(Names(form.edgesFlawsDataGrid))
-            Pick(form.EFPhysicalComBox, "Bio-Rejection Non-Magical")
+            PickEdge(form, "Bio-Rejection Non-Magical")
             Assert.Equal({"Bio-Rejection Non-Magical"}, Names(form.edgesFlawsDataGrid))
         Finally
             form.Close()
@@ -324,7 +330,7 @@ Public Class EdgesTests
             form.characterName.Text = "Edges Test"
             form.raceTextBox.Text = "Ork"
             form.magicTypeTextBox.Text = "Hermetic Mage"
-            Pick(form.EFAttribComBox, "Exceptional Body")
+            PickEdge(form, "Exceptional Body")
             Dim sheet As String = SaveAndPrint(form)
             Assert.Contains("href=""characterSheet.xsl""", sheet)
             Assert.Contains("<race>Ork</race>", sheet)
