@@ -289,7 +289,7 @@ Partial Public Class characterUpdater
         InitAug.Text = InitNat.Text + totalInitAugments
     End Sub
 
-    Private Sub bodyNat_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bodyNat2.ValueChanged
+    Private Sub bodyNat_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bodyNat.ValueChanged
         If autoChanged = False Then
             If bodyNat.Value > bodyPts Then
 

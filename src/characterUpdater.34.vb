@@ -38,7 +38,7 @@ Partial Public Class characterUpdater
         descriptTextBox.Text = characterDT.Rows(0).Item("descrip")
         notesTextBox.Text = characterDT.Rows(0).Item("notes")
         ' Put attribute info into the correct fields
-        bodyNat2.Value = characterDT.Rows(0).Item("body")
+        bodyNat.Value = characterDT.Rows(0).Item("body")
         BodAug.Text = characterDT.Rows(0).Item("augBody")
         quickNat.Text = characterDT.Rows(0).Item("quick")
         QuickAug.Text = characterDT.Rows(0).Item("augQuick")

@@ -336,7 +336,7 @@ Partial Class characterUpdater
         '
         'lSkillPts
         '
-        Me.lSkillPts.Location = New System.Drawing.Point(389, 225)
+        Me.lSkillPts.Location = New System.Drawing.Point(400, 225)
         Me.lSkillPts.Margin = New System.Windows.Forms.Padding(3, 0, 3, 1)
         Me.lSkillPts.Name = "lSkillPts"
         Me.lSkillPts.ReadOnly = True
@@ -347,7 +347,7 @@ Partial Class characterUpdater
         '
         'kSkillPts
         '
-        Me.kSkillPts.Location = New System.Drawing.Point(389, 198)
+        Me.kSkillPts.Location = New System.Drawing.Point(400, 198)
         Me.kSkillPts.Margin = New System.Windows.Forms.Padding(3, 1, 3, 1)
         Me.kSkillPts.Name = "kSkillPts"
         Me.kSkillPts.ReadOnly = True
@@ -625,7 +625,7 @@ Partial Class characterUpdater
         '
         Me.animalLabel1.AutoSize = True
         Me.animalLabel1.BackColor = System.Drawing.Color.Transparent
-        Me.animalLabel1.Location = New System.Drawing.Point(209, 76)
+        Me.animalLabel1.Location = New System.Drawing.Point(209, 72)
         Me.animalLabel1.Margin = New System.Windows.Forms.Padding(3, 2, 3, 3)
         Me.animalLabel1.Name = "animalLabel1"
         Me.animalLabel1.Size = New System.Drawing.Size(85, 13)

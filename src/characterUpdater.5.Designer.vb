@@ -172,7 +172,7 @@ Partial Class characterUpdater
         '
         Me.Label33.AutoSize = True
         Me.Label33.BackColor = System.Drawing.Color.Transparent
-        Me.Label33.Location = New System.Drawing.Point(87, 77)
+        Me.Label33.Location = New System.Drawing.Point(87, 72)
         Me.Label33.Name = "Label33"
         Me.Label33.Size = New System.Drawing.Size(51, 13)
         Me.Label33.TabIndex = 115
