@@ -33,7 +33,7 @@ Partial Public Class characterUpdater
             willPts = willNat.Value
             calculate()
         End If
-        ' The will handler is the only one of these that clears stopHere.
+        ' Clearing the flag means it blocks only this one change.
         stopHere = False
     End Sub
 
@@ -49,6 +49,7 @@ Partial Public Class characterUpdater
             animalBodyPts = animalBodyNat.Value
             calculate()
         End If
+        stopHere = False
     End Sub
 
     Private Sub animalQuickNat_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles animalQuickNat.ValueChanged
@@ -63,6 +64,7 @@ Partial Public Class characterUpdater
             animalQuickPts = animalQuickNat.Value
             calculate()
         End If
+        stopHere = False
     End Sub
 
     Private Sub animalStrNat_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles animalStrNat.ValueChanged
@@ -77,5 +79,6 @@ Partial Public Class characterUpdater
             animalStrPts = animalStrNat.Value
             calculate()
         End If
+        stopHere = False
     End Sub
 End Class

@@ -272,6 +272,7 @@ Partial Public Class characterUpdater
                     If skillsDataGrid.Rows(selectedRow).Cells(1).Value = "Knowledge" Then
 
                     End If
+                End If
 
                     If skillsDataGrid.Rows(selectedRow).Cells(1).Value = "Language" Then
                         Dim temp1 As Integer = Math.Floor(skillsDataGrid.Rows(selectedRow).Cells(2).Value / 2)
@@ -295,7 +296,6 @@ Partial Public Class characterUpdater
 
                         End If
                     End If
-                End If
 
 
                 ' DT2 rows are looked up by grid row index, so the grid must show skillsDT2 rows

@@ -172,9 +172,8 @@ Partial Public Class characterUpdater
         gearDataGrid.Columns(9).ReadOnly = True
 
         menuOne.cyberDT = stuffDS.Tables("cyber")
+        cyberWeaponDT = stuffDS.Tables("cyberWeapon")
         If menuOne.characterCreatorOpened = False And menuOne.characterUpdaterOpened = False Then
-            ' cyberWeaponDT is loaded only on the first opening of either form.
-            cyberWeaponDT = stuffDS.Tables("cyberWeapon")
             menuOne.cyberDT2.Columns.Add("Name")
             menuOne.cyberDT2.Columns.Add("Ess")
             menuOne.cyberDT2.Columns.Add("Rating")
@@ -385,19 +384,21 @@ Partial Public Class characterUpdater
                         ' goodKarma.Value never goes negative here.
                         If (goodKarma.Value + pointsthen) - pointsnow < 0 Then
                             MsgBox("Sorry - you don't have enough points left to raise this skill to that level.", MsgBoxStyle.Exclamation, "Warning")
+                            stopHere = True
                         Else
                             goodKarma.Value = (goodKarma.Value + pointsthen) - pointsnow
                             totalPointsSpent = totalPointsSpent + pointsnow - pointsthen
                         End If
                     Else
                         MsgBox("You cannot start the game with a skill higher than 6 in level.", MsgBoxStyle.Exclamation, "Warning")
-                        ' stopHere tells the caller to abandon the change. On a skill shortfall
-                        ' the karma is left unchanged and only the message is shown.
+                        ' stopHere tells the caller to abandon the change, here as on a skill
+                        ' shortfall.
                         stopHere = True
                     End If
                 Else
                     If (goodKarma.Value + pointsthen) - pointsnow < 0 Then
                         MsgBox("Sorry...you don't have enough points left for that.", MsgBoxStyle.Exclamation, "Warning")
+                        stopHere = True
                     Else
                         goodKarma.Value = (goodKarma.Value + pointsthen) - pointsnow
                         totalPointsSpent = totalPointsSpent + pointsnow - pointsthen

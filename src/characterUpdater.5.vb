@@ -53,7 +53,7 @@ Partial Public Class characterUpdater
                     ElseIf skillsDT2.Rows(ii).Item(1) = "Language" Then
                         ' Language skills are charged against the knowledge pool, not the skill
                         ' pool.
-                        If intelNat.Value < skillsDataGrid.Rows(ii).Cells(3).Value Then
+                        If intelNat.Value < skillsDataGrid.Rows(ii).Cells(2).Value Then
                             availableKnowledgePoints = availableKnowledgePoints - ((menuOne.skillCostAboveLA * (skillsDataGrid.Rows(ii).Cells(2).Value - intelnumber)) + (intelnumber * menuOne.skillCostUnderLA))
                         Else
                             availableKnowledgePoints = availableKnowledgePoints - (skillsDataGrid.Rows(ii).Cells(2).Value * menuOne.skillCostUnderLA)
@@ -81,6 +81,7 @@ Partial Public Class characterUpdater
             ' is, but stopHere is still set.
             If goodKarma.Value - points < 0 Then
                 MsgBox("Sorry - you don't have enough points left to raise that attribute.", MsgBoxStyle.Exclamation, "Warning")
+                autoChanged = True
                 If origin = "body" Then
                     bodyNat.Value = bodyPts
                 End If
@@ -108,6 +109,7 @@ Partial Public Class characterUpdater
                 If origin = "aStr" Then
                     animalStrNat.Value = animalStrPts
                 End If
+                autoChanged = False
                 stopHere = True
             Else
                 ' A negative points value refunds karma and lowers totalPointsSpent by the same

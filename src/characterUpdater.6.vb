@@ -9,7 +9,7 @@ Partial Public Class characterUpdater
         'or it has to do withthe fact that teh SRII character created datagrids in the pdf as a custom datagrid object,
         'and I simply can't get this thing to match it.  So I go with this hack.
         'Did that, and then realized I just as easily could have set my own tool tips.... DANGIT.
-        If TabControl1.SelectedIndex = 2 Then 'contacts
+        If TabControl1.SelectedIndex = 1 Then 'contacts
             ' The index tests tie each block to a tab's position in TabControl1. Moving or
             ' inserting a tab means renumbering these tests. Column indices are fixed as well, so
             ' a grid with fewer columns than named here throws on select.
@@ -24,7 +24,7 @@ Partial Public Class characterUpdater
             credstickDataGrid.Columns(3).Width = 114
         End If
 
-        If TabControl1.SelectedIndex = 3 Then 'edges/flaws
+        If TabControl1.SelectedIndex = 2 Then 'edges/flaws
             edgesFlawsDataGrid.Columns(0).Width = 150
             edgesFlawsDataGrid.Columns(1).Width = 40
             edgesFlawsDataGrid.Columns(2).Visible = False 'make sure refrence isn't seen
@@ -37,7 +37,7 @@ Partial Public Class characterUpdater
 
         ' Columns 3 and 4 are hidden before skillToolTips runs, so any tooltip text comes from
         ' data that is not shown.
-        If TabControl1.SelectedIndex = 4 Then 'skills
+        If TabControl1.SelectedIndex = 3 Then 'skills
             skillsDataGrid.Columns(0).Width = 131
             skillsDataGrid.Columns(1).Width = 80
             skillsDataGrid.Columns(2).Width = 34
@@ -48,7 +48,7 @@ Partial Public Class characterUpdater
         End If
         ' Spells, powers, spirits and geasa all sit on this one tab, so all four grids must be
         ' bound before it is picked.
-        If TabControl1.SelectedIndex = 5 Then 'magicians
+        If TabControl1.SelectedIndex = 4 Then 'magicians
             spellsDataGrid.Columns(0).Width = 125 'name
             spellsDataGrid.Columns(1).Width = 40 'type
             spellsDataGrid.Columns(2).Width = 41 'Range
@@ -75,7 +75,7 @@ Partial Public Class characterUpdater
         End If
         ' Of the sixteen weapon columns only eight stay visible. Columns 2 and 10 to 15 are
         ' hidden, and the widths shown add up to 504.
-        If TabControl1.SelectedIndex = 6 Then 'weapons
+        If TabControl1.SelectedIndex = 5 Then 'weapons
             WeaponsDataGrid.Columns(0).Width = 127 'name
             WeaponsDataGrid.Columns(1).Width = 53 'type
             WeaponsDataGrid.Columns(2).Visible = False 'damage
@@ -97,7 +97,7 @@ Partial Public Class characterUpdater
         End If
 
         ' Gear and cyber grids share this tab, and both tooltip calls run on every select of it.
-        If TabControl1.SelectedIndex = 7 Then 'techs
+        If TabControl1.SelectedIndex = 6 Then 'techs
             gearDataGrid.Columns(0).Width = 102 'Name 
             gearDataGrid.Columns(1).Width = 47 'type
             gearDataGrid.Columns(2).Width = 40 'rating 
@@ -134,7 +134,7 @@ Partial Public Class characterUpdater
 
         ' Deck and vehicle grids share this tab. Each needs its table loaded before selection,
         ' because the tooltip calls walk their rows.
-        If TabControl1.SelectedIndex = 8 Then 'deck
+        If TabControl1.SelectedIndex = 7 Then 'deck
             cyberdeckDataGrid.Columns(0).Width = 150 'name
             cyberdeckDataGrid.Columns(1).Width = 40 'type
             cyberdeckDataGrid.Columns(2).Width = 60
