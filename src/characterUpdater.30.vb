@@ -13,18 +13,20 @@ Partial Public Class characterUpdater
     ''' </summary>
     Private Sub saveCharacter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles saveCharacter.Click
         Dim filePath As String = ""
-        ' XmlWriter.Create opens the file here and replaces any existing file of the same name.
-        ' The folder must already exist, and the name must be valid in a file name, or this
-        ' throws. An empty name gives a file called only ".jpf".
-        Dim writer As XmlWriter = XmlWriter.Create(System.AppDomain.CurrentDomain.BaseDirectory & "Jackpoint Files\Characters\" & characterName.Text & ".jpf")
+        Dim writer As XmlWriter
         Dim x As Integer
         ' filePath is the bare character name, not a path; it is passed to printCharacter at the
-        ' end.
+        ' end. An empty name is saved as "noName", the name written below.
         filePath = characterName.Text
+        If filePath = "" Then filePath = "noName"
 
         ' When stopHere is True nothing is written. It is reset at the end of this handler either
         ' way, so it blocks only a single click.
         If stopHere = False Then
+            ' XmlWriter.Create opens the file here and replaces any existing file of the same name.
+            ' The folder must already exist, and the name must be valid in a file name, or this
+            ' throws.
+            writer = XmlWriter.Create(System.AppDomain.CurrentDomain.BaseDirectory & "Jackpoint Files\Characters\" & filePath & ".jpf")
 #Region "Player & his/her stuff"
             writer.WriteStartDocument()
             writer.WriteStartElement("aCharacter")
@@ -34,7 +36,7 @@ Partial Public Class characterUpdater
             writer.WriteElementString("id", 0)
             writer.WriteElementString("type", "PC")
             ' Comparing a String with Nothing treats Nothing as "", so an empty name is written as
-            ' "noName" here, while the file name above still uses the empty text.
+            ' "noName" here, as in the file name above.
             If characterName.Text <> Nothing Then
                 writer.WriteElementString("name", (characterName.Text))
             Else

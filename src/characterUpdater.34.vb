@@ -17,6 +17,7 @@ Partial Public Class characterUpdater
             ' With InferSchema, table and column names come from the file's element names and
             ' every inferred column is a String. Each assignment below therefore converts text to
             ' the control's type.
+            characterDS = New DataSet
             characterDS.ReadXml(OpenFileDialog1.FileName, XmlReadMode.InferSchema)
             characterDT = characterDS.Tables("character")
         Else
@@ -40,15 +41,15 @@ Partial Public Class characterUpdater
         ' Put attribute info into the correct fields
         bodyNat.Value = characterDT.Rows(0).Item("body")
         BodAug.Text = characterDT.Rows(0).Item("augBody")
-        quickNat.Text = characterDT.Rows(0).Item("quick")
+        quickNat.Value = characterDT.Rows(0).Item("quick")
         QuickAug.Text = characterDT.Rows(0).Item("augQuick")
-        strNat.Text = characterDT.Rows(0).Item("str")
+        strNat.Value = characterDT.Rows(0).Item("str")
         StrAug.Text = characterDT.Rows(0).Item("augStr")
-        charNat.Text = characterDT.Rows(0).Item("char")
+        charNat.Value = characterDT.Rows(0).Item("char")
         CharAug.Text = characterDT.Rows(0).Item("augChar")
-        intelNat.Text = characterDT.Rows(0).Item("intel")
+        intelNat.Value = characterDT.Rows(0).Item("intel")
         IntelAug.Text = characterDT.Rows(0).Item("augIntel")
-        willNat.Text = characterDT.Rows(0).Item("will")
+        willNat.Value = characterDT.Rows(0).Item("will")
         WillAug.Text = characterDT.Rows(0).Item("augWill")
         ReactNat.Text = characterDT.Rows(0).Item("react")
         ReactAug.Text = characterDT.Rows(0).Item("augReact")
@@ -77,7 +78,8 @@ Partial Public Class characterUpdater
         animalCombatP.Text = characterDT.Rows(0).Item("animalCombatPool")
         ' ------------filling datasets------------
         'Skills
-        skillsDataGrid.DataSource = characterDS.Tables("skill").DefaultView
+        skillsDT2 = characterDS.Tables("skill")
+        skillsDataGrid.DataSource = skillsDT2
         ' Coloring runs only when the grid shows more than two rows.
         If (skillsDataGrid.Rows.Count > 2) Then
             For Each skillsDR In skillsDT.Rows
@@ -100,32 +102,41 @@ Partial Public Class characterUpdater
         End If
         'Credsticks
         credstickDT2 = characterDS.Tables("credstick")
+        credstickDataGrid.DataSource = credstickDT2
         'weapons
         menuOne.weaponsDT2 = characterDS.Tables("weapon")
+        WeaponsDataGrid.DataSource = menuOne.weaponsDT2
         'Spells
         spellsDT2 = characterDS.Tables("spell")
+        spellsDataGrid.DataSource = spellsDT2
         'geas
         geasDT2 = characterDS.Tables("geas")
+        geasaDataGrid.DataSource = geasDT2
         'cyberware
         menuOne.cyberDT2 = characterDS.Tables("cyber")
+        cyberDataGrid.DataSource = menuOne.cyberDT2
         'edges and flaws
         edgesFlawsDT2 = characterDS.Tables("edgeFlaw")
+        edgesFlawsDataGrid.DataSource = edgesFlawsDT2
         'Contacts
         contactsDT2 = characterDS.Tables("contact")
+        contactsDataGrid.DataSource = contactsDT2
         'powers
         powersDT2 = characterDS.Tables("power")
+        powersDataGrid.DataSource = powersDT2
         'spirits
         Dim tempDS As DataSet = New DataSet
         ' The file is read a second time into a new DataSet. This way the table count below
         ' reflects only this file, not tables left in characterDS from earlier reads.
         tempDS.ReadXml(OpenFileDialog1.FileName, XmlReadMode.InferSchema)
+        spiritsDT2.Clear()
         ' The "spirit" table is read only when the file yields more than 13 tables. If the count
         ' passes but no "spirit" table exists, Tables("spirit") returns Nothing.
         If (tempDS.Tables.Count > 13) Then
             For Each sirDR As DataRow In tempDS.Tables("spirit").Rows
                 ' Columns are filled by position, so spiritsDT2 must have at least four columns in
-                ' the order name, type, animalBody, animalStr. Rows are appended to whatever
-                ' spiritsDT2 already holds.
+                ' the order name, type, animalBody, animalStr. The spirits of an earlier
+                ' character were cleared above.
                 Dim spiritDR As DataRow = spiritsDT2.NewRow
                 spiritDR(0) = sirDR.Item("name")
                 spiritDR(1) = sirDR.Item("type")
@@ -136,10 +147,13 @@ Partial Public Class characterUpdater
         End If
         'decks
         deckDT2 = characterDS.Tables("deck")
+        cyberdeckDataGrid.DataSource = deckDT2
         'vehicles
         vehiclesDT2 = characterDS.Tables("vehicle")
+        vehiclesDataGrid.DataSource = vehiclesDT2
         'gear
         menuOne.gearDT2 = characterDS.Tables("gear")
+        gearDataGrid.DataSource = menuOne.gearDT2
         autoChanged = False
         spendingCheckBox.Checked = True
         limitsCheckBox.Checked = True
