@@ -42,12 +42,8 @@ Public Class CharacterTests
         End Using
     End Sub
 
-    Private Shared Function Active(ByVal form As Jackpoint.characterUpdater) As String
-        Return form.aSkillsComBox.Items(0)
-    End Function
-
-    Private Shared Function Knowledge(ByVal form As Jackpoint.characterUpdater, ByVal index As Integer) As String
-        Return form.kSkillsComBox.Items.Cast(Of String)().Where(Function(s) Not s.Contains(" by ")).ElementAt(index)
+    Private Shared Function Active(ByVal form As Jackpoint.characterUpdater, Optional ByVal index As Integer = 0) As String
+        Return form.aSkillsComBox.Items(index)
     End Function
 
     Private Shared Function Written(ByVal form As Jackpoint.characterUpdater) As String
@@ -586,23 +582,23 @@ Public Class CharacterTests
         Dim form = Open()
         Try
             form.characterName.Text = "First Loaded"
-            AddSkill(form.kSkillsComBox, Knowledge(form, 0), 2)
+            AddSkill(form.aSkillsComBox, Active(form, 0), 2)
             Save(form)
             form.characterName.Text = "Second Loaded"
             form.skillsDataGrid.Rows(0).Selected = True
             form.removeSkill.PerformClick()
-            AddSkill(form.kSkillsComBox, Knowledge(form, 1), 3)
+            AddSkill(form.aSkillsComBox, Active(form, 1), 3)
             Save(form)
             Load(form, "First Loaded")
             form.characterName.Text = "Saved Again"
             Save(form)
             Dim again As New DataSet
             again.ReadXml(Path.Combine(charactersPath, "Saved Again.jpf"))
-            Assert.Equal(Knowledge(form, 0), again.Tables("skill").Rows(0)("name"))
+            Assert.Equal(Active(form, 0), again.Tables("skill").Rows(0)("name"))
             Load(form, "Second Loaded")
             Assert.Equal("Second Loaded", form.characterName.Text)
             Assert.Equal(1, Rows(form, "skillsDT2").Count)
-            Assert.Equal(Knowledge(form, 1), Rows(form, "skillsDT2")(0)(0))
+            Assert.Equal(Active(form, 1), Rows(form, "skillsDT2")(0)(0))
         Finally
             form.Close()
             CleanUp(stuff, "First Loaded", "Second Loaded", "Saved Again")
