@@ -537,6 +537,7 @@ Public Class CharacterTests
         menu.characterCreatorBtn.PerformClick()
         Dim form = Forms.characterUpdater
         Dim weapon As String = ""
+        Dim funds As String = ""
         Try
             form.TabControl1.SelectedIndex = 3
             form.goodKarma.Value = 100
@@ -553,6 +554,7 @@ Public Class CharacterTests
             AddSkill(form.lSkillscomBox, Written(form), 2)
             weapon = form.pistolWComBox.Items(0)
             Commit(form.pistolWComBox, weapon)
+            funds = Rows(form, "credstickDT2")(0)(2)
             Save(form)
             form.Close()
             Dim saved As New DataSet
@@ -566,7 +568,7 @@ Public Class CharacterTests
             Assert.Equal({2D, 0D, 1D, 1D}, {form.bodyNat.Value, form.quickNat.Value, form.intelNat.Value, form.willNat.Value})
             Assert.Equal(3, form.skillsDataGrid.Rows.Count - 1)
             Assert.Equal(Active(form), Rows(form, "skillsDT2")(0)(0))
-            Assert.Equal("Resources", form.credstickDataGrid.Rows(0).Cells(0).Value)
+            Assert.Equal({"Resources", funds}, {form.credstickDataGrid.Rows(0).Cells(0).Value, form.credstickDataGrid.Rows(0).Cells(2).Value})
             Assert.Equal(weapon, form.WeaponsDataGrid.Rows(0).Cells(0).Value)
             Assert.Equal(1, menu.weaponsDT2.Rows.Count)
         Finally
