@@ -156,6 +156,8 @@ Partial Public Class characterUpdater
                 showInitiateStuff()
                 showgeasastuff()
             End If
+            ' Magic, spell points and power points follow from Essence.
+            calculateEssAndBioAndMP()
         End If
         stopHere = False
     End Sub

@@ -863,6 +863,7 @@ Partial Class characterUpdater
         Me.essence.Size = New System.Drawing.Size(41, 20)
         Me.essence.TabIndex = 196
         Me.essence.TabStop = False
+        Me.essence.Text = "6"
         '
         'InitAug
         '
