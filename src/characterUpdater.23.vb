@@ -717,9 +717,9 @@ Partial Public Class characterUpdater
                 setMax()
                 edgesFlawsDT2.Rows.Add(newEFRow)
                 edgesFlawsDataGrid.ClearSelection()
-                ' The row just added is the table's last; the grid shows it at the same index, before
-                ' its blank entry row (Mono's grid may not show it yet, so the grid count is not used).
-                edgesFlawsDataGrid.Rows(edgesFlawsDT2.Rows.Count - 1).Cells(0).Selected = True
+                ' Count - 2 picks the row before the grid's last one. With the grid's blank entry
+                ' row shown last, that is the row just added.
+                edgesFlawsDataGrid.Rows(edgesFlawsDataGrid.Rows.Count - 2).Cells(0).Selected = True
             End If
         End If
         ' No branch leaves the method early, so both dialogs are always disposed here.

@@ -369,8 +369,9 @@ Partial Public Class characterUpdater
                     ' flaw appears there, and it is then bought straight away.
                     populateEdgesFlaws(newEdgeFlawDR.Item(2), False)
                     buyEdgeFlaw(newEdgeFlawDR.Item(0))
-                    ' The table's last row is the one just taken, at the same index in the grid.
-                    edgesFlawsDataGrid.Rows(edgesFlawsDT2.Rows.Count - 1).Cells(0).Selected = True
+                    ' Count − 2 is the last real row, since the final grid row is the blank
+                    ' new-row entry.
+                    edgesFlawsDataGrid.Rows(edgesFlawsDataGrid.Rows.Count - 2).Cells(0).Selected = True
                 Else
                     MsgBox("An edge or a flaw with that name already exists...please check for it in one of the drop-down boxes.", MsgBoxStyle.Exclamation, "Warning")
                     stopHere = True

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' The character form's edges and flaws, contacts and enemies, becoming a ghoul, the printed sheet and the stock lists.
-''' Mono's grid may not show a bound table's newest row yet, so the tests read the rows from the grids' tables.
+''' The lists are read from the tables behind the grids.
 ''' </summary>
 Public Class EdgesTests
 
@@ -8,19 +8,13 @@ Public Class EdgesTests
     Private Shared ReadOnly stuffPath As String = Path.Combine(files, "DBs", "Stuff.jpf")
 
     ''' <summary>
-    ''' Opens the character form as the menu does, with 30 karma (Stats! tab) and 6 essence. Mono's grid backs its
-    ''' blank entry row with a pending row of the bound table's view, which hides the table's newest row and is
-    ''' written into the table as an empty row when another row is removed; the grids used here go without it.
+    ''' Opens the character form as the menu does, with 30 karma (raised on the Stats! tab).
     ''' </summary>
     Private Shared Function OpenForm() As Jackpoint.characterUpdater
         Program.Menu()
         Dim form As Jackpoint.characterUpdater = Forms.characterUpdater
         form.Show()
-        For Each grid In {form.edgesFlawsDataGrid, form.contactsDataGrid, form.credstickDataGrid}
-            grid.AllowUserToAddRows = False
-        Next
         form.goodKarma.Value = 30
-        form.essence.Text = "6"
         Return form
     End Function
 
