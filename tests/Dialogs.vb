@@ -22,15 +22,20 @@ Public Class DialogAnswers
     End Function
 
     Private Sub answerOpenDialog(ByVal sender As Object, ByVal e As EventArgs)
-        answered.RemoveWhere(Function(f) Not f.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If f.Modal AndAlso f.Visible AndAlso Not answered.Contains(f) Then
                 answered.Add(f)
+                AddHandler f.FormClosed, AddressOf dialogClosed
                 Seen.Add(f.Text & ": " & String.Join(" ", allText(f)))
                 If steps.Count > 0 Then steps.Dequeue()(f) Else f.DialogResult = DialogResult.Cancel
                 Exit For
             End If
         Next
+    End Sub
+
+    Private Sub dialogClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs)
+        RemoveHandler DirectCast(sender, Form).FormClosed, AddressOf dialogClosed
+        answered.Remove(DirectCast(sender, Form))
     End Sub
 
     Private Shared Function allText(ByVal c As Control) As IEnumerable(Of String)
