@@ -11,7 +11,7 @@ Partial Public Class characterUpdater
             ' Passes the spell's current force (column 1) to the dialog. It is cleared again after
             ' the dialog closes.
             menuOne.tempChangeHolder = CInt(spellsDataGrid.SelectedRows(0).Cells(1).Value)
-            If Not changeForce.ShowDialog() = System.Windows.Forms.DialogResult.None Then
+            If changeForce.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 spellRow = spellsDataGrid.SelectedCells.Item(0).RowIndex
                 ' Must run before column 1 is overwritten, because the old force is read from that
                 ' cell.
@@ -162,7 +162,7 @@ Partial Public Class characterUpdater
             End If
         End If
         If totemsComBox.SelectedIndex = 3 Then  ''cat
-            totemText = "Cat Totem Advantages: +2 dice for Illusion spells and City spirits  Disadvantages: +1 to all mental TNs if unkempt. If unwounded, make a Willpower(6) test to cast any damage spell - if test fails, cast weakest damage spell at lowest level."""
+            totemText = "Cat Totem Advantages: +2 dice for Illusion spells and City spirits  Disadvantages: +1 to all mental TNs if unkempt. If unwounded, make a Willpower(6) test to cast any damage spell - if test fails, cast weakest damage spell at lowest level."
             If magicType = "shamanist" Then
                 spiritsComBox.Items.Clear()
                 spiritsComBox.Items.Add("City Spirit")
@@ -230,9 +230,10 @@ Partial Public Class characterUpdater
             ' at the end of the handler.
             If Not stopHere Then
                 ' spendEssence runs once per cyberware row, and only after the whole doubled total
-                ' has passed the check above.
+                ' has passed the check above. It doubles under Eagle, so half of each row is passed
+                ' and the extra charge is the plain cyberware total, which leaving Eagle refunds.
                 For Each menuOne.cyberDR In menuOne.cyberDT2.Rows
-                    spendEssence(menuOne.cyberDR.Item(1), 0)
+                    spendEssence(menuOne.cyberDR.Item(1) / 2, 0)
                 Next
 
                 totemText = "Eagle Totem Advantages: +2 dice for Detection spells and for all spirits of the sky  Disadvantages: Cyberware costs double Essence."

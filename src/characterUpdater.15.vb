@@ -104,6 +104,8 @@ Partial Public Class characterUpdater
                                     gearDR(6) = "Armor"
                                     gearDR(7) = ""
                                     gearDR(8) = "No"
+                                    gearDR(9) = ""
+                                    gearDR(10) = tempDR(4)
                                     menuOne.gearDT2.Rows.Add(gearDR)
                                     gearDataGrid.ClearSelection()
                                     ' With the grid's blank new-row line last, Count - 2 is the

@@ -22,6 +22,7 @@ Partial Public Class characterUpdater
                             ' the level dialog opens. Cancelling that dialog or running short of
                             ' points still leaves them erased.
                             spellsDT2.Clear()
+                            totalMagicPointsSpent = 0
                             If changePowerForm.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                                 spendPowerPoints(changePowerForm.howManyPoints.Value, powersDataGrid.Rows(row).Cells(1).Value, powersDataGrid.Rows(row).Cells(2).Value)
                                 If stopHere = False Then
@@ -29,6 +30,7 @@ Partial Public Class characterUpdater
                                     ' Six spell points per level of Magical Power, so level 3
                                     ' gives 18.
                                     spellPoints.Text = (changePowerForm.howManyPoints.Value * 6)
+                                    adeptMagic.Text = changePowerForm.howManyPoints.Value
                                 End If
                             End If
                         End If
@@ -189,9 +191,8 @@ Partial Public Class characterUpdater
                 stopHere = True
             Else
                 PowerPoints.Text = PowerPoints.Text + toBeAdded - howManyPoints
-                ' The text was just updated, so this works out to the balance before the change
-                ' (3.5 + 1.5 - 1 = 4), stored as an Integer.
-                totalPowerPointsSpent = PowerPoints.Text + howManyPoints - toBeAdded
+                ' The running total moves by the same net amount that PowerPoints loses.
+                totalPowerPointsSpent = totalPowerPointsSpent + howManyPoints - toBeAdded
             End If
         End If
 

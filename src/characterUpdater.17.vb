@@ -527,6 +527,7 @@ Partial Public Class characterUpdater
                     ' newSpell is already in spellsDT, so its values are copied into a row owned
                     ' by spellsDT2.
                     theSpell.ItemArray = newSpell.ItemArray
+                    theSpell(1) = newGear.newSpellLevel.Value
                     spellsDT2.Rows.Add(theSpell)
                     ' After the row is added, Rows.Count - 2 is the new spell.
                     spellsDataGrid.Rows(spellsDataGrid.Rows.Count - 2).Cells(1).Selected = True

@@ -132,7 +132,7 @@ Partial Public Class characterUpdater
                     tempDR.Item(0) = myNewPower.newPowerNameTextBox.Text
                     tempDR.Item(1) = ""
                     tempDR.Item(2) = myNewPower.newPowerCost.Text
-                    tempDR.Item(3) = "Yes"
+                    tempDR.Item(3) = "No"
                     tempDR.Item(4) = myNewPower.bookTextBox.Text
 
 
@@ -161,6 +161,7 @@ Partial Public Class characterUpdater
                         ' tempDR already belongs to powersDT and a DataRow can only be in one
                         ' table, so its values are copied into a row of powersDT2.
                         tempDR2.ItemArray = tempDR.ItemArray
+                        tempDR2.Item(1) = 1
 
                         Call powersDT2.Rows.Add(tempDR2)
                         ' Count - 2 skips the trailing blank row and selects the power just added.
@@ -181,7 +182,8 @@ Partial Public Class characterUpdater
                     tempDR.Item(0) = myNewPower.newPowerNameTextBox.Text
                     tempDR.Item(1) = ""
                     tempDR.Item(2) = myNewPower.newPowerCost.Text
-                    tempDR.Item(3) = "No"
+                    tempDR.Item(3) = "Yes"
+                    tempDR.Item(4) = myNewPower.bookTextBox.Text
 
 
                     For Each powersDR In powersDT.Rows
@@ -203,6 +205,7 @@ Partial Public Class characterUpdater
 
                     If stopHere <> True Then
                         tempDR2.ItemArray = tempDR.ItemArray
+                        tempDR2.Item(1) = myNewPower.newPowerLevelTextBox.Text
 
                         Call powersDT2.Rows.Add(tempDR2)
                         powersDataGrid.Rows(powersDataGrid.Rows.Count - 2).Cells(1).Selected = True

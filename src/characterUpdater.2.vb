@@ -14,7 +14,7 @@ Partial Public Class characterUpdater
     ''' </summary>
     Private totalNuyenSpent As Integer = 0
     Private totalMagicPointsSpent As Integer = 0
-    Private totalPowerPointsSpent As Integer = 0
+    Private totalPowerPointsSpent As Double = 0
     ''' <summary>
     ''' Essence totals are Double, so sums of fractional costs can drift. For example, 0.1 + 0.2
     ''' gives 0.30000000000000004, and an exact equality test against 0.3 fails. Round first, or

@@ -305,6 +305,39 @@ Partial Public Class characterUpdater
         spiritOrSpell = ""
     End Sub
 
+    ''' <summary>
+    ''' The spirit twin of changeForce_Click. The binding's cost is force plus two points per
+    ''' service; the services stay, so only the old and new force are passed.
+    ''' </summary>
+    Private Sub changeSpiritForce_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles changeSpiritForce.Click
+        Dim changeForce As New changeANumber()
+        Dim spiritRow As Integer
+
+        If spiritsDataGrid.SelectedCells.Count.Equals(0) Then
+            MsgBox("You have to select a spirit first", vbExclamation, "Warning")
+        ElseIf spiritsDataGrid.SelectedRows(0).Cells(0).Value <> Nothing Then
+            menuOne.tempChangeHolder = CInt(spiritsDataGrid.SelectedRows(0).Cells(2).Value)
+            If changeForce.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                spiritRow = spiritsDataGrid.SelectedCells.Item(0).RowIndex
+                If changeForce.howManyPoints.Value < 7 Then
+                    spiritOrSpell = "Spirit"
+                    spendSpellPoints(changeForce.howManyPoints.Value, spiritsDataGrid.Rows(spiritRow).Cells(2).Value)
+                    If Not stopHere Then
+                        spiritsDataGrid.Rows(spiritRow).Cells(2).Value = changeForce.howManyPoints.Value
+                    End If
+                    stopHere = False
+                    spiritOrSpell = ""
+                Else
+                    MsgBox("You cannot start the game with a spirit higher in force than 6.", MsgBoxStyle.Exclamation, "Warning")
+                End If
+            End If
+        Else
+            MsgBox("You have to select a spirit first", vbExclamation, "Warning")
+        End If
+        changeForce.Dispose()
+        menuOne.tempChangeHolder = Nothing
+    End Sub
+
 #End Region
 
 #Region "Availability Check"

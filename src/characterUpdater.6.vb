@@ -235,7 +235,7 @@ Partial Public Class characterUpdater
             ' zeros. "SC.42" matches when i is 42, but "SC.042", "SC.501" or a bare "SC" never do,
             ' so those skills are always kept. The menuOne flags are read again on every pass.
             If menuOne.allowMitS = False Then
-                If book = "MitM." & i.ToString Then
+                If book = "MitS." & i.ToString Then
                     skipItemFromDisallowedBook = True
                 End If
             End If

@@ -258,7 +258,7 @@ Partial Public Class characterUpdater
             End If
             If totemsComBox.SelectedIndex = 16 Then
                 addSpellsOfType("Detection", "yes")
-                addSpellsOfType("Illusion", "yes")
+                addSpellsOfType("Illusion", "no")
                 addSpellsOfType("Health", "no")
             End If
             If totemsComBox.SelectedIndex = 17 Then
