@@ -1,0 +1,677 @@
+''' <summary>
+''' The character form's Magic tab: spells, aspects and totems, adept powers, spirits, geasa and initiation.
+''' Each test opens the form from the main menu, gives the character a magic tradition, and closes both forms again.
+''' </summary>
+Public Class MagicTests
+
+    Private Shared ReadOnly stuffPath As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Jackpoint Files", "DBs", "Stuff.jpf")
+    Private menu As Jackpoint.menuOne
+
+    ''' <summary>Opens the form as a character of the tradition ("full", "shaman", "adept" or an aspect's name).</summary>
+    Private Function Open(ByVal tradition As String) As Jackpoint.characterUpdater
+        menu = Program.Menu()
+        menu.Show()
+        menu.characterCreatorBtn.PerformClick()
+        Dim form As Jackpoint.characterUpdater = Forms.characterUpdater
+        For Each grid In {form.spellsDataGrid, form.powersDataGrid, form.spiritsDataGrid, form.geasaDataGrid, form.gearDataGrid, form.credstickDataGrid}
+            MonoGrid(form, grid)
+        Next
+        form.essence.Text = "6"
+        ' The state the magic tradition handler leaves (magicType is private).
+        Dim magicType = If(tradition = "adept", "adept", "full")
+        GetType(Jackpoint.characterUpdater).GetField("magicType", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(form, magicType)
+        If tradition = "adept" Then
+            form.showAdeptStuff()
+            form.populatePowers()
+        ElseIf tradition = "shaman" Then
+            form.showTotemStuff()
+        ElseIf tradition = "full" Then
+            form.showSpellStuff()
+            form.showSpiritStuff()
+            form.populateSpirits("Elementals")
+            form.showInitiateStuff()
+            form.showgeasastuff()
+        Else
+            form.aspectedComBox.Show()
+            Commit(form.aspectedComBox, tradition)
+        End If
+        form.populateSpells()
+        form.calculateEssAndBioAndMP()
+        Try
+            form.TabControl1.SelectedTab = form.TabPage4
+        Catch ex As ArgumentOutOfRangeException
+            ' character-1.md S3, mended by issue 6
+        End Try
+        Application.DoEvents()
+        Return form
+    End Function
+
+    Private Sub Done(ByVal form As Jackpoint.characterUpdater)
+        form.Close()
+        menu.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Mono's grid follows its list's position onto the new-row line when the first row is added, and then adds a
+    ''' blank row to the list (Windows does not). The tests stop the grid following, after every binding.
+    ''' </summary>
+    Private Shared Sub MonoGrid(ByVal form As Form, ByVal grid As DataGridView)
+        Dim follow = DirectCast([Delegate].CreateDelegate(GetType(EventHandler), grid, GetType(DataGridView).GetMethod("OnListPositionChanged", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)), EventHandler)
+        Dim unfollow = Sub() RemoveHandler DirectCast(form.BindingContext(grid.DataSource), CurrencyManager).PositionChanged, follow
+        unfollow()
+        AddHandler grid.DataBindingComplete, Sub(s, e) unfollow()
+    End Sub
+
+    ''' <summary>Picks an item as a user does, which raises SelectionChangeCommitted.</summary>
+    Private Shared Sub Commit(ByVal box As ComboBox, ByVal item As String)
+        box.SelectedItem = item
+        GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
+    End Sub
+
+    Private Shared Function Number(ByVal n As Integer) As Action(Of Form)
+        Return Sub(f)
+                   DirectCast(f, Jackpoint.changeANumber).howManyPoints.Value = n
+                   DirectCast(f, Jackpoint.changeANumber).OK.PerformClick()
+               End Sub
+    End Function
+
+    Private Shared Function Spirit(ByVal name As String, ByVal force As Integer, ByVal services As Integer) As Action(Of Form)
+        Return Sub(f)
+                   Dim stats = DirectCast(f, Jackpoint.getSpiritStats)
+                   stats.nameOFSpirit.Text = name
+                   stats.forceOfSpirit.Value = force
+                   stats.numberOfServices.Value = services
+                   stats.OK.PerformClick()
+               End Sub
+    End Function
+
+    Private Shared Sub Pick(ByVal grid As DataGridView, ByVal row As Integer)
+        grid.ClearSelection()
+        grid.Rows(row).Selected = True
+    End Sub
+
+    Private Shared Function Column(ByVal grid As DataGridView, ByVal col As Integer) As String()
+        Return grid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells(col).Value.ToString).ToArray()
+    End Function
+
+    Private Shared Function Items(ByVal box As ComboBox) As String()
+        Return box.Items.Cast(Of Object)().Select(Function(o) o.ToString).OrderBy(Function(s) s).ToArray()
+    End Function
+
+    ''' <summary>Names of the stock rows of a table (in Stuff.jpf) whose column has the value.</summary>
+    Private Shared Function Stock(ByVal table As String, ByVal columnName As String, ByVal value As String) As String()
+        Dim stuff As New DataSet
+        stuff.ReadXml(stuffPath, XmlReadMode.InferSchema)
+        Return stuff.Tables(table).Rows.Cast(Of DataRow)().Where(Function(r) r(columnName).ToString.StartsWith(value)).Select(Function(r) r("name").ToString).OrderBy(Function(s) s).ToArray()
+    End Function
+
+    Private Shared Function Power(ByVal name As String) As DataRow
+        Dim stuff As New DataSet
+        stuff.ReadXml(stuffPath, XmlReadMode.InferSchema)
+        Return stuff.Tables("power").Select("name = '" & name & "'")(0)
+    End Function
+
+    Private Shared Function Cost(ByVal name As String) As Double
+        Return CDbl(Power(name)("cost"))
+    End Function
+
+    ' ---- Spells (J11-J15) ----
+
+    <Fact>
+    Public Sub BuySpellPointPaysFromSelectedCredstick()
+        Dim form = Open("full")
+        Try
+            DirectCast(form.credstickDataGrid.DataSource, DataTable).Rows.Add("Credstick", "Me", 30000, "")
+            Pick(form.credstickDataGrid, 0)
+            form.buySpellPt.PerformClick()
+            Using answers As New DialogAnswers(DialogAnswers.Press(DialogResult.OK))
+                form.buySpellPt.PerformClick()
+                Assert.Equal(1, answers.Seen.Count)
+            End Using
+            Assert.Equal("7", form.spellPoints.Text)
+        Finally
+            Done(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LearnSpellChargesItsForce()
+        Dim form = Open("full")
+        Try
+            Dim spell = form.spellsComBox.Items(0).ToString
+            Using answers As New DialogAnswers(Number(4))
+                Commit(form.spellsComBox, spell)
+            End Using
+            Assert.Equal({spell}, Column(form.spellsDataGrid, 0))
+            Assert.Equal({"4"}, Column(form.spellsDataGrid, 1))
+            Assert.Equal("2", form.spellPoints.Text)
+        Finally
+            Done(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub QualifiedSpellTakesItsTarget()
+        Dim form = Open("full")
+        Try
+            Using answers As New DialogAnswers(Sub(f)
+                                                   DirectCast(f, Jackpoint.contacts).SStypeName.Text = "Elves"
+                                                   DirectCast(f, Jackpoint.contacts).OK.PerformClick()
+                                               End Sub, Number(2))
+                Commit(form.spellsComBox, "Detect (Life Form)")
+            End Using
+            Assert.Equal({"Detect (Life Form) - Elves"}, Column(form.spellsDataGrid, 0))
+            Assert.Equal("4", form.spellPoints.Text)
+        Finally
+            Done(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ChangeSpellForceChargesTheDifference()
+        Dim form = Open("full")
+        Try
+            Using answers As New DialogAnswers(Number(2), Number(5))
+                Commit(form.spellsComBox, form.spellsComBox.Items(0).ToString)
+                Pick(form.spellsDataGrid, 0)
+                form.changeSpellForce.PerformClick()
+            End Using
+            Assert.Equal({"5"}, Column(form.spellsDataGrid, 1))
+            Assert.Equal("1", form.spellPoints.Text)
+        Finally
+            Done(form)
+        End Try
+    End Sub
+
+    ''' <summary>S10: Cancel on Change Force applied the change.</summary>
+    <Fact>
+    Public Sub CancelOnChangeForceKeepsTheForce()
+        Dim form = Open("full")
+        Try
+            Using answers As New DialogAnswers(Number(2), Sub(f)
+                                                              DirectCast(f, Jackpoint.changeANumber).howManyPoints.Value = 5
+                                                              f.DialogResult = DialogResult.Cancel
+                                                          End Sub)
+                Commit(form.spellsComBox, form.spellsComBox.Items(0).ToString)
+                Pick(form.spellsDataGrid, 0)
+                form.changeSpellForce.PerformClick()
+            End Using
+            Assert.Equal({"2"}, Column(form.spellsDataGrid, 1))
+            Assert.Equal("4", form.spellPoints.Text)
+        Finally
+            Done(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RemoveSpellRefundsItsForce()
+        Dim form = Open("full")
+        Try
+            Using answers As New DialogAnswers(Number(3))
+                Commit(form.spellsComBox, form.spellsComBox.Items(0).ToString)
+            End Using
+            Pick(form.spellsDataGrid, 0)
+            form.removeSpell.PerformClick()
+            Assert.Empty(Column(form.spellsDataGrid, 0))
+            Assert.Equal("6", form.spellPoints.Text)
+        Finally
+            Done(form)
+        End Try
+    End Sub
+
+    ''' <summary>Also S9: the custom spell was stored without its force, so removing it threw.</summary>
+    <Fact>
+    Public Sub CustomSpellIsLearnedAtItsForce()
+        Dim form = Open("full")
+        Try
+            Using answers As New DialogAnswers(Sub(f)
+                                                   Dim spell = DirectCast(f, Jackpoint.newSpell)
+                                                   spell.newSpellNameTextBox.Text = "Test Bolt"
+                                                   spell.newSpellLevel.Value = 3
+                                                   spell.newSpellTypeComBox.SelectedItem = "Mana"
+                                                   spell.newSpellTarget.Text = "4"
+                                                   spell.newSpellDuration.SelectedItem = "Instant"
+                                                   spell.newSpellDrainNum.SelectedItem = "+1"
+                                                   spell.newSpellDrainLevel.SelectedItem = "(M)"
+                                                   spell.newSpellType2ComBox.SelectedItem = "Combat"
+                                                   spell.bookTextBox.Text = "SR.1"
+                                                   spell.Ok1.PerformClick()
+                                               End Sub)
+                form.addSpell.PerformClick()
+            End Using
+            Assert.Contains("Test Bolt", Items(form.spellsComBox))
+            Assert.Equal({"3"}, Column(form.spellsDataGrid, 1))
+            Assert.Equal("3", form.spellPoints.Text)
+            Pick(form.spellsDataGrid, 0)
+            form.removeSpell.PerformClick()
+            Assert.Equal("6", form.spellPoints.Text)
+        Finally
+            Done(form)
+        End Try
+    End Sub
+
+    ''' <summary>S5: the MitS book filter looked for "MitM." and never hid anything.</summary>
+    <Fact>
+    Public Sub BooksOfMitSAreLeftOutWhenNotAllowed()
+        Program.Menu().Show()
+        Program.Menu().allowMitS = False
+        Dim form = Open("adept")
+        Try
+            Assert.NotEmpty(Stock("power", "book", "MitS."))
+            Assert.Empty(Items(form.powersComBox).Intersect(Stock("power", "book", "MitS.")))
+            Assert.NotEmpty(Items(form.powersComBox))
+        Finally
+            Done(form)
+        End Try
+    End Sub
+
+    ' ---- Aspects and totems (J16, J17) ----
+
+    <Fact>
+    Public Sub AspectLimitsSpellsAndSpirits()
+        Dim form = Open("Fire Elementalist")
+        Try
+            Assert.Equal(Stock("spell", "type2", "Combat"), Items(form.spellsComBox))
+            Assert.Equal({"Fire Elemental"}, Items(form.spiritsComBox))
+            Assert.True(form.spellsComBox.Visible)
+        Finally
+            Done(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TotemGivesItsSpellsSpiritsAndNotes()
+        Dim form = Open("Shamanist")
+        Try
+            Commit(form.totemsComBox, "Bear")
+            Assert.Equal(Stock("spell", "type2", "Health"), Items(form.spellsComBox))
+            Assert.Equal({"Forest Spirit"}, Items(form.spiritsComBox))
+            Assert.StartsWith("Bear Totem", form.notesTextBox.Text)
+        Finally
+            Done(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub GatorAsksForWildernessOrCity()
+        Dim form = Open("Shamanist")
+        Try
+            ' One DialogAnswers for each showing of the reused default instance.
+            Using answers As New DialogAnswers(Sub(f) DirectCast(f, Jackpoint.wildOrUrbanTotem).OK.PerformClick())
+                Commit(form.totemsComBox, "Gator")
+            End Using
+            Assert.Equal({"Lake Spirit", "River Spirit", "Swamp Spirit"}, Items(form.spiritsComBox))
+            Using answers As New DialogAnswers(Sub(f)
+                                                   DirectCast(f, Jackpoint.wildOrUrbanTotem).wildOrUrbanComBox.SelectedItem = "Urban"
+                                                   DirectCast(f, Jackpoint.wildOrUrbanTotem).OK.PerformClick()
+                                               End Sub)
+                Commit(form.totemsComBox, "Gator")
+            End Using
+            Assert.Equal({"City Spirit"}, Items(form.spiritsComBox))
+        Finally
+            Done(form)
+        End Try
+    End Sub
+
+    ''' <summary>S6 (Snake lost its Detection spells) and S21 (stray quote at the end of the Cat text).</summary>
+    <Fact>
+    Public Sub SnakeKeepsDetectionAndCatTextEndsClean()
+        Dim form = Open("Shamanist")
+        Try
+            Using answers As New DialogAnswers(Sub(f) DirectCast(f, Jackpoint.wildOrUrbanTotem).OK.PerformClick())
+                Commit(form.totemsComBox, "Snake")
+            End Using
+            Dim granted = Stock("spell", "type2", "Detection").Concat(Stock("spell", "type2", "Illusion")).Concat(Stock("spell", "type2", "Health"))
+            Assert.Equal(granted.OrderBy(Function(s) s), Items(form.spellsComBox))
+            Commit(form.totemsComBox, "Cat")
+            Assert.EndsWith("lowest level.", form.notesTextBox.Text)
+        Finally
+            Done(form)
+        End Try
+    End Sub
+
+    ''' <summary>S17: Eagle charged twice the cyberware essence and refunded it once.</summary>
+    <Fact>
+    Public Sub EagleRefundsTheEssenceItCharges()
+        Dim form = Open("shaman")
+        Try
+            Dim ware = menu.cyberDT2.NewRow()
+            ware(0) = "Datajack"
+            ware(1) = "0.5"
+            menu.cyberDT2.Rows.Add(ware)
+            form.essence.Text = "5.5"
+            form.calculateEssAndBioAndMP()
+            Commit(form.totemsComBox, "Eagle")
+            Assert.Equal("5", form.essence.Text)
+            Commit(form.totemsComBox, "Bear")
+            Assert.Equal("5.5", form.essence.Text)
+        Finally
+            menu.cyberDT2.Clear()
+            Done(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CustomTotemGivesAllSpellsAndNatureSpirits()
+        Dim form = Open("shaman")
+        Try
+            Commit(form.totemsComBox, "Use Custom Totem")
+            Assert.Equal(Stock("spell", "name", ""), Items(form.spellsComBox))
+            Assert.Contains("Sea Spirit", Items(form.spiritsComBox))
+        Finally
+            Done(form)
+        End Try
+    End Sub
+
+    ' ---- Adept powers (J18-J20, J25, J28) ----
+
+    <Fact>
+    Public Sub BuyImprovedQuicknessRaisesTheAttribute()
+        Dim form = Open("adept")
+        Try
+            Dim quickness = form.quickNat.Value
+            Dim least = form.quickNat.Minimum
+            Using answers As New DialogAnswers(Number(2))
+                Commit(form.powersComBox, "Improved Quickness")
+            End Using
+            Assert.Equal({"2"}, Column(form.powersDataGrid, 1))
+            Assert.Equal({quickness + 2, least + 2}, {form.quickNat.Value, form.quickNat.Minimum})
+            Assert.Equal(6 - 2 * Cost("Improved Quickness"), CDbl(form.PowerPoints.Text))
+        Finally
+            Done(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RemovePowerRefundsAndUndoesIt()
+        Dim form = Open("adept")
+        Try
+            form.InitNat.Text = "1"
+            Commit(form.powersComBox, "Improved Reflexes Level 1")
+            Assert.Equal("2", form.InitNat.Text)
+            Pick(form.powersDataGrid, 0)
+            form.removePower.PerformClick()
+            Assert.Empty(Column(form.powersDataGrid, 0))
+            Assert.Equal("1", form.InitNat.Text)
+            Assert.Equal("6", form.PowerPoints.Text)
+        Finally
+            Done(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ChangePowerLevelChargesTheDifference()
+        Dim form = Open("adept")
+        Try
+            Using answers As New DialogAnswers(Number(1), Number(3))
+                Commit(form.powersComBox, "Mystic Armor")
+                Pick(form.powersDataGrid, 0)
+                form.changePowerLevel.PerformClick()
+            End Using
+            Assert.Equal({"3"}, Column(form.powersDataGrid, 1))
+            Assert.Equal(6 - 3 * Cost("Mystic Armor"), CDbl(form.PowerPoints.Text))
+        Finally
+            Done(form)
+        End Try
+    End Sub
+
+    ''' <summary>S11: the power point total was overwritten with the old balance, so the next essence change reset the points.</summary>
+    <Fact>
+    Public Sub PowerPointsSurviveTheNextEssenceChange()
+        Dim form = Open("adept")
+        Try
+            Using answers As New DialogAnswers(Number(3))
+                Commit(form.powersComBox, "Mystic Armor")
+            End Using
+            Dim left = form.PowerPoints.Text
+            form.calculateEssAndBioAndMP()
+            Assert.Equal(left, form.PowerPoints.Text)
+            Assert.Equal(6 - 3 * Cost("Mystic Armor"), CDbl(left))
+        Finally
+            Done(form)
+        End Try
+    End Sub
+
+    ''' <summary>S18: Mystic Armor's gear row had no avail and no book, which broke the gear tooltips.</summary>
+    <Fact>
+    Public Sub MysticArmorGearRowHasAvailAndBook()
+        Dim form = Open("adept")
+        Try
+            Using answers As New DialogAnswers(Number(2))
+                Commit(form.powersComBox, "Mystic Armor")
+            End Using
+            Dim armor = menu.gearDT2.Rows(0)
+            Assert.Equal({"Mystic Armor", "0/2", "", Power("Mystic Armor")("book")}, {armor(0), armor(2), armor(9), armor(10)})
+            form.gearToolTips()
+        Finally
+            Done(form)
+        End Try
+    End Sub
+
+    ''' <summary>S19: relevelling Magical Power left the spell total and adeptMagic stale.</summary>
+    <Fact>
+    Public Sub MagicalPowerRelevelSetsSpellPointsThatLast()
+        Dim form = Open("full")
+        Try
+            form.showAdeptStuff()
+            form.populatePowers()
+            form.magicComBox.SelectedItem = "Hermetic Adapt"
+            form.adeptMagic.Text = "0"
+            form.calculateEssAndBioAndMP()
+            Using answers As New DialogAnswers(Number(1), DialogAnswers.Press(DialogResult.OK), Number(2), Number(3), DialogAnswers.Press(DialogResult.OK), Number(1))
+                Commit(form.powersComBox, "Magical Power")
+                Pick(form.powersDataGrid, 0)
+                form.changePowerLevel.PerformClick()
+                Assert.Equal("12", form.spellPoints.Text)
+                Commit(form.spellsComBox, form.spellsComBox.Items(0).ToString)
+                Pick(form.powersDataGrid, 0)
+                form.changePowerLevel.PerformClick()
+            End Using
+            Assert.Empty(Column(form.spellsDataGrid, 0))
+            form.calculateEssAndBioAndMP()
+            Assert.Equal("6", form.spellPoints.Text)
+        Finally
+            Done(form)
+        End Try
+    End Sub
+
+    ''' <summary>S23/A20: the multi-path adept items are spelt "Adapt"; the code looked for "Adept".</summary>
+    <Fact>
+    Public Sub MultiPathAdeptGetsPowerAndSpellPoints()
+        Dim form = Open("full")
+        Try
+            form.magicComBox.SelectedItem = "Shamanic Adapt"
+            form.adeptMagic.Text = "2"
+            form.calculateEssAndBioAndMP()
+            Assert.Equal({"6", "12"}, {form.PowerPoints.Text, form.spellPoints.Text})
+        Finally
+            Done(form)
+        End Try
+    End Sub
+
+    ''' <summary>Also A21: a custom power was stored with no level, its levels flag inverted and no book in one branch.</summary>
+    <Fact>
+    Public Sub CustomPowersAreBoughtOnceOrInLevels()
+        Dim form = Open("adept")
+        Try
+            Dim custom = Function(name As String, levels As String) As Action(Of Form)
+                             Return Sub(f)
+                                        Dim power = DirectCast(f, Jackpoint.newPower)
+                                        power.newPowerNameTextBox.Text = name
+                                        power.newPowerCost.Text = "0.5"
+                                        power.newPowerLSComBox.SelectedIndex = If(levels = "", 0, 1)
+                                        power.newPowerLevelTextBox.Text = levels
+                                        power.bookTextBox.Text = "SR.2"
+                                        power.Ok1.PerformClick()
+                                    End Sub
+                         End Function
+            Using answers As New DialogAnswers(custom("Test Once", ""), custom("Test Levels", "2"), DialogAnswers.Press(DialogResult.OK), Number(4))
+                form.addPower.PerformClick()
+                form.addPower.PerformClick()
+                Pick(form.powersDataGrid, 0)
+                form.changePowerLevel.PerformClick()
+                Pick(form.powersDataGrid, 1)
+                form.changePowerLevel.PerformClick()
+            End Using
+            Assert.Equal({"1", "4"}, Column(form.powersDataGrid, 1))
+            Assert.Equal({"No", "Yes"}, Column(form.powersDataGrid, 3))
+            Assert.Equal({"SR.2", "SR.2"}, Column(form.powersDataGrid, 4))
+            Assert.Equal("3.5", form.PowerPoints.Text)
+            Pick(form.powersDataGrid, 1)
+            form.removePower.PerformClick()
+            Assert.Equal("5.5", form.PowerPoints.Text)
+        Finally
+            Done(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub GeasBuysTheNextPowerForLess()
+        Dim form = Open("adept")
+        Try
+            form.goodKarma.Value = 50
+            form.willNat.Value = 2
+            form.showgeasastuff()
+            Using answers As New DialogAnswers(Sub(f)
+                                                   DirectCast(f, Jackpoint.geasa).TextBox1.Text = "Needs a fetish"
+                                                   DirectCast(f, Jackpoint.geasa).OK.PerformClick()
+                                               End Sub, Number(2))
+                form.buyGeasaBtn.PerformClick()
+                Pick(form.geasaDataGrid, 0)
+                form.buyGeasPowerCheckBox.Checked = True
+                Commit(form.powersComBox, "Improved Quickness")
+            End Using
+            Dim full = 2 * Cost("Improved Quickness")
+            Assert.Equal(6 - Math.Ceiling(full * 0.75 * 4) / 4, CDbl(form.PowerPoints.Text))
+            Assert.False(form.buyGeasPowerCheckBox.Checked)
+        Finally
+            Done(form)
+        End Try
+    End Sub
+
+    ' ---- Spirits (J26, J27 and Change Force) ----
+
+    <Fact>
+    Public Sub BindSpiritCostsForcePlusTwiceServices()
+        Dim form = Open("full")
+        Try
+            Using answers As New DialogAnswers(Spirit("Gust", 2, 1))
+                Commit(form.spiritsComBox, "Air Elemental")
+            End Using
+            Using answers As New DialogAnswers(Spirit("Gale", 7, 0), DialogAnswers.Press(DialogResult.OK))
+                Commit(form.spiritsComBox, "Air Elemental")
+            End Using
+            Assert.Equal({"Gust"}, Column(form.spiritsDataGrid, 0))
+            Assert.Equal({"Air Elemental", "2", "1"}, {Column(form.spiritsDataGrid, 1)(0), Column(form.spiritsDataGrid, 2)(0), Column(form.spiritsDataGrid, 3)(0)})
+            Assert.Equal("2", form.spellPoints.Text)
+        Finally
+            Done(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ReleaseSpiritRefundsItsCost()
+        Dim form = Open("full")
+        Try
+            Using answers As New DialogAnswers(Spirit("Gust", 2, 1))
+                Commit(form.spiritsComBox, "Air Elemental")
+            End Using
+            Pick(form.spiritsDataGrid, 0)
+            form.removeSpirit.PerformClick()
+            Assert.Empty(Column(form.spiritsDataGrid, 0))
+            Assert.Equal("6", form.spellPoints.Text)
+        Finally
+            Done(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ChangeSpiritForceChargesTheDifference()
+        Dim form = Open("full")
+        Try
+            Using answers As New DialogAnswers(Spirit("Gust", 2, 1), Number(4), Sub(f) f.DialogResult = DialogResult.Cancel, Number(7), DialogAnswers.Press(DialogResult.OK))
+                Commit(form.spiritsComBox, "Air Elemental")
+                Pick(form.spiritsDataGrid, 0)
+                form.changeSpiritForce.PerformClick()
+                Assert.Equal({"4"}, Column(form.spiritsDataGrid, 2))
+                Assert.Equal("0", form.spellPoints.Text)
+                form.changeSpiritForce.PerformClick()
+                form.changeSpiritForce.PerformClick()
+                Assert.Equal(1, answers.Seen.Where(Function(s) s.StartsWith("Warning")).Count())
+            End Using
+            Assert.Equal({"4"}, Column(form.spiritsDataGrid, 2))
+            Assert.Equal("0", form.spellPoints.Text)
+        Finally
+            Done(form)
+        End Try
+    End Sub
+
+    ' ---- Geasa and initiation (J22-J24) ----
+
+    <Fact>
+    Public Sub GeasaAreLimitedByWillpower()
+        Dim form = Open("full")
+        Try
+            form.goodKarma.Value = 50
+            form.willNat.Value = 1
+            Dim geas = Sub(f As Form)
+                           DirectCast(f, Jackpoint.geasa).TextBox1.Text = "Only at night"
+                           DirectCast(f, Jackpoint.geasa).OK.PerformClick()
+                       End Sub
+            Using answers As New DialogAnswers(geas, DialogAnswers.Press(DialogResult.OK))
+                form.buyGeasaBtn.PerformClick()
+                form.buyGeasaBtn.PerformClick()
+                Assert.StartsWith("Warning", answers.Seen(1))
+            End Using
+            Assert.Equal({"Only at night"}, Column(form.geasaDataGrid, 0))
+            Assert.Equal({"MitS.31"}, Column(form.geasaDataGrid, 1))
+        Finally
+            Done(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RemoveGeas()
+        Dim form = Open("full")
+        Try
+            form.goodKarma.Value = 50
+            form.willNat.Value = 3
+            Using answers As New DialogAnswers(Sub(f)
+                                                   DirectCast(f, Jackpoint.geasa).TextBox1.Text = "Only at night"
+                                                   DirectCast(f, Jackpoint.geasa).OK.PerformClick()
+                                               End Sub)
+                form.buyGeasaBtn.PerformClick()
+            End Using
+            Pick(form.geasaDataGrid, 0)
+            form.removeGeas.PerformClick()
+            Assert.Empty(Column(form.geasaDataGrid, 0))
+        Finally
+            Done(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub InitiateChargesSpellPointsAndLearnsMetamagic()
+        Dim form = Open("full")
+        Try
+            form.spellPoints.Text = "20"
+            Using answers As New DialogAnswers(Sub(f)
+                                                   Dim choice = DirectCast(f, Jackpoint.initiation)
+                                                   choice.RadioButton2.Checked = True
+                                                   choice.RadioButton4.Checked = True
+                                                   choice.Button1.PerformClick()
+                                               End Sub,
+                                               Sub(f)
+                                                   DirectCast(f, Jackpoint.pickAMetamagic).ComboBox1.SelectedItem = "Centering"
+                                                   DirectCast(f, Jackpoint.pickAMetamagic).Button1.PerformClick()
+                                               End Sub)
+                form.initiateBtn.PerformClick()
+            End Using
+            Assert.Equal({"11", "1", "7"}, {form.spellPoints.Text, form.initiateGrade.Text, form.magic.Text})
+            Dim metamagic = DirectCast(form.skillsDataGrid.DataSource, DataTable).Rows(0)
+            Assert.Equal({"Centering", "Metamagic", "MitS.72"}, {metamagic(0), metamagic(1), metamagic(4)})
+        Finally
+            Done(form)
+        End Try
+    End Sub
+End Class
