@@ -114,6 +114,7 @@ Partial Public Class characterUpdater
 
         ' The only populateSpells call that sees the magicType chosen in this pass.
         populateSpells()
+        calculateEssAndBioAndMP()
     End Sub
 
     Private Sub totemsComBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles totemsComBox.SelectionChangeCommitted

@@ -70,7 +70,7 @@ Partial Public Class characterUpdater
             magic.Text = magicNumber
             If magicType = "adept" Then
                 PowerPoints.Text = magicNumber - totalPowerPointsSpent
-            ElseIf magicComBox.SelectedItem = "Hermetic Adapt" Or magicComBox.SelectedItem = "Shamanic Adapt" Or magicComBox.SelectedItem = "Aspected Magician Adapt" Then
+            ElseIf magicComBox.SelectedItem = "Hermetic Adept" Or magicComBox.SelectedItem = "Shamanic Adept" Or magicComBox.SelectedItem = "Aspected Magical Adept" Then
                 PowerPoints.Text = magicNumber - totalPowerPointsSpent
                 'for the multi path adepts have both adept and spell points
                 spellPoints.Text = (adeptMagic.Text * 6) - totalMagicPointsSpent

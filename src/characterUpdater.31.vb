@@ -46,15 +46,15 @@ Partial Public Class characterUpdater
 
         ' Exactly one magicType element is written. The three adept checks exclude each other, and
         ' the block further down runs only when none of them matched.
-        If magicComBox.SelectedItem = "Hermetic Adapt" Then 'the type of magic they play
+        If magicComBox.SelectedItem = "Hermetic Adept" Then 'the type of magic they play
             xw.WriteElementString("magicType", "Magical Adedpt - Hermetic Mage")
         End If
 
-        If magicComBox.SelectedItem = "Shamanic Adapt" Then 'the type of magic they play
+        If magicComBox.SelectedItem = "Shamanic Adept" Then 'the type of magic they play
             xw.WriteElementString("magicType", "Magical Adedpt - " & totemsComBox.SelectedItem & " Shaman")
         End If
 
-        If magicComBox.SelectedItem = "Aspected Magician Adapt" Then 'the type of magic they play
+        If magicComBox.SelectedItem = "Aspected Magical Adept" Then 'the type of magic they play
             ' Only the three shamanic aspects get the totem name in front, as "<totem> Shamanist";
             ' every other aspect is written alone after the prefix.
             If aspectedComBox.SelectedItem = "Shamanist" Or aspectedComBox.SelectedItem = "Shamanic Conjurer" Or aspectedComBox.SelectedItem = "Shamanic Sorcerer" Then
@@ -65,9 +65,9 @@ Partial Public Class characterUpdater
 
         End If
 
-        ' This branch also takes "Aspected Magician" (without "Adapt"), which writes the aspect
+        ' This branch also takes "Aspected Magician" (without "Adept"), which writes the aspect
         ' with no adept prefix.
-        If magicComBox.SelectedItem <> "Hermetic Adapt" And magicComBox.SelectedItem <> "Shamanic Adapt" And magicComBox.SelectedItem <> "Aspected Magician Adapt" Then
+        If magicComBox.SelectedItem <> "Hermetic Adept" And magicComBox.SelectedItem <> "Shamanic Adept" And magicComBox.SelectedItem <> "Aspected Magical Adept" Then
             If magicComBox.SelectedItem = "Aspected Magician" Then 'the type of magic they play
                 If aspectedComBox.SelectedItem = "Shamanist" Or aspectedComBox.SelectedItem = "Shamanic Conjurer" Or aspectedComBox.SelectedItem = "Shamanic Sorcerer" Then
                     xw.WriteElementString("magicType", totemsComBox.SelectedItem & " " & aspectedComBox.SelectedItem)

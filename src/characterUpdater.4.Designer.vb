@@ -120,6 +120,7 @@ Partial Class characterUpdater
         Me.adeptMagic.Size = New System.Drawing.Size(22, 20)
         Me.adeptMagic.TabIndex = 294
         Me.adeptMagic.TabStop = False
+        Me.adeptMagic.Text = "0"
         '
         'Label110
         '

@@ -45,7 +45,7 @@ Partial Class characterUpdater
         'magicComBox
         '
         Me.magicComBox.FormattingEnabled = True
-        Me.magicComBox.Items.AddRange(New Object() {"Non-Magical", "Hermetic Mage", "Shaman", "Aspected Magician", "Physical Adept", "Hermetic Adapt", "Shamanic Adapt", "Aspected Magician Adapt"})
+        Me.magicComBox.Items.AddRange(New Object() {"Non-Magical", "Hermetic Mage", "Shaman", "Aspected Magician", "Physical Adept", "Hermetic Adept", "Shamanic Adept", "Aspected Magical Adept"})
         Me.magicComBox.Location = New System.Drawing.Point(163, 22)
         Me.magicComBox.Margin = New System.Windows.Forms.Padding(3, 3, 3, 2)
         Me.magicComBox.Name = "magicComBox"

@@ -7,59 +7,22 @@ Public Class MagicTests
     Private Shared ReadOnly stuffPath As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Jackpoint Files", "DBs", "Stuff.jpf")
     Private menu As Jackpoint.menuOne
 
-    ''' <summary>Opens the form as a character of the tradition ("full", "shaman", "adept" or an aspect's name).</summary>
+    ''' <summary>Opens the form from the main menu and picks the magic tradition (and the aspect after a ":").</summary>
     Private Function Open(ByVal tradition As String) As Jackpoint.characterUpdater
         menu = Program.Menu()
         menu.Show()
         menu.characterCreatorBtn.PerformClick()
         Dim form As Jackpoint.characterUpdater = Forms.characterUpdater
-        For Each grid In {form.spellsDataGrid, form.powersDataGrid, form.spiritsDataGrid, form.geasaDataGrid, form.gearDataGrid, form.credstickDataGrid}
-            MonoGrid(form, grid)
-        Next
-        form.essence.Text = "6"
-        ' The state the magic tradition handler leaves (magicType is private).
-        Dim magicType = If(tradition = "adept", "adept", "full")
-        GetType(Jackpoint.characterUpdater).GetField("magicType", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(form, magicType)
-        If tradition = "adept" Then
-            form.showAdeptStuff()
-            form.populatePowers()
-        ElseIf tradition = "shaman" Then
-            form.showTotemStuff()
-        ElseIf tradition = "full" Then
-            form.showSpellStuff()
-            form.showSpiritStuff()
-            form.populateSpirits("Elementals")
-            form.showInitiateStuff()
-            form.showgeasastuff()
-        Else
-            form.aspectedComBox.Show()
-            Commit(form.aspectedComBox, tradition)
-        End If
-        form.populateSpells()
-        form.calculateEssAndBioAndMP()
-        Try
-            form.TabControl1.SelectedTab = form.TabPage4
-        Catch ex As ArgumentOutOfRangeException
-            ' character-1.md S3, mended by issue 6
-        End Try
-        Application.DoEvents()
+        form.goodKarma.Value = 100
+        form.TabControl1.SelectedTab = form.TabPage4
+        Commit(form.magicComBox, tradition.Split(":"c)(0))
+        If tradition.Contains(":") Then Commit(form.aspectedComBox, tradition.Split(":"c)(1))
         Return form
     End Function
 
     Private Sub Done(ByVal form As Jackpoint.characterUpdater)
         form.Close()
         menu.Close()
-    End Sub
-
-    ''' <summary>
-    ''' Mono's grid follows its list's position onto the new-row line when the first row is added, and then adds a
-    ''' blank row to the list (Windows does not). The tests stop the grid following, after every binding.
-    ''' </summary>
-    Private Shared Sub MonoGrid(ByVal form As Form, ByVal grid As DataGridView)
-        Dim follow = DirectCast([Delegate].CreateDelegate(GetType(EventHandler), grid, GetType(DataGridView).GetMethod("OnListPositionChanged", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)), EventHandler)
-        Dim unfollow = Sub() RemoveHandler DirectCast(form.BindingContext(grid.DataSource), CurrencyManager).PositionChanged, follow
-        unfollow()
-        AddHandler grid.DataBindingComplete, Sub(s, e) unfollow()
     End Sub
 
     ''' <summary>Picks an item as a user does, which raises SelectionChangeCommitted.</summary>
@@ -98,6 +61,24 @@ Public Class MagicTests
         Return box.Items.Cast(Of Object)().Select(Function(o) o.ToString).OrderBy(Function(s) s).ToArray()
     End Function
 
+    ''' <summary>Fills newPower: bought once when levels is empty, else in that many levels.</summary>
+    Private Shared Function CustomPower(ByVal name As String, ByVal levels As String, ByVal book As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim power = DirectCast(f, Jackpoint.newPower)
+                   power.newPowerNameTextBox.Text = name
+                   power.newPowerCost.Text = "0.5"
+                   power.newPowerLSComBox.SelectedIndex = If(levels = "", 0, 1)
+                   power.newPowerLevelTextBox.Text = levels
+                   power.bookTextBox.Text = book
+                   power.Ok1.PerformClick()
+               End Sub
+    End Function
+
+    ''' <summary>The first spell in the list that asks for no target.</summary>
+    Private Shared Function Plain(ByVal form As Jackpoint.characterUpdater) As String
+        Return form.spellsComBox.Items.Cast(Of String)().First(Function(s) Not s.Contains("(Race)") And Not s.Contains("(Object)") And Not s.Contains("(Life Form)") And Not s.Contains("(Sense)") And Not s.Contains("(Skill)") And Not s.Contains("(Element)"))
+    End Function
+
     ''' <summary>Names of the stock rows of a table (in Stuff.jpf) whose column has the value.</summary>
     Private Shared Function Stock(ByVal table As String, ByVal columnName As String, ByVal value As String) As String()
         Dim stuff As New DataSet
@@ -119,7 +100,7 @@ Public Class MagicTests
 
     <Fact>
     Public Sub BuySpellPointPaysFromSelectedCredstick()
-        Dim form = Open("full")
+        Dim form = Open("Hermetic Mage")
         Try
             DirectCast(form.credstickDataGrid.DataSource, DataTable).Rows.Add("Credstick", "Me", 30000, "")
             Pick(form.credstickDataGrid, 0)
@@ -136,9 +117,9 @@ Public Class MagicTests
 
     <Fact>
     Public Sub LearnSpellChargesItsForce()
-        Dim form = Open("full")
+        Dim form = Open("Hermetic Mage")
         Try
-            Dim spell = form.spellsComBox.Items(0).ToString
+            Dim spell = Plain(form)
             Using answers As New DialogAnswers(Number(4))
                 Commit(form.spellsComBox, spell)
             End Using
@@ -152,7 +133,7 @@ Public Class MagicTests
 
     <Fact>
     Public Sub QualifiedSpellTakesItsTarget()
-        Dim form = Open("full")
+        Dim form = Open("Hermetic Mage")
         Try
             Using answers As New DialogAnswers(Sub(f)
                                                    DirectCast(f, Jackpoint.contacts).SStypeName.Text = "Elves"
@@ -169,10 +150,10 @@ Public Class MagicTests
 
     <Fact>
     Public Sub ChangeSpellForceChargesTheDifference()
-        Dim form = Open("full")
+        Dim form = Open("Hermetic Mage")
         Try
             Using answers As New DialogAnswers(Number(2), Number(5))
-                Commit(form.spellsComBox, form.spellsComBox.Items(0).ToString)
+                Commit(form.spellsComBox, Plain(form))
                 Pick(form.spellsDataGrid, 0)
                 form.changeSpellForce.PerformClick()
             End Using
@@ -186,13 +167,13 @@ Public Class MagicTests
     ''' <summary>S10: Cancel on Change Force applied the change.</summary>
     <Fact>
     Public Sub CancelOnChangeForceKeepsTheForce()
-        Dim form = Open("full")
+        Dim form = Open("Hermetic Mage")
         Try
             Using answers As New DialogAnswers(Number(2), Sub(f)
                                                               DirectCast(f, Jackpoint.changeANumber).howManyPoints.Value = 5
                                                               f.DialogResult = DialogResult.Cancel
                                                           End Sub)
-                Commit(form.spellsComBox, form.spellsComBox.Items(0).ToString)
+                Commit(form.spellsComBox, Plain(form))
                 Pick(form.spellsDataGrid, 0)
                 form.changeSpellForce.PerformClick()
             End Using
@@ -205,10 +186,10 @@ Public Class MagicTests
 
     <Fact>
     Public Sub RemoveSpellRefundsItsForce()
-        Dim form = Open("full")
+        Dim form = Open("Hermetic Mage")
         Try
             Using answers As New DialogAnswers(Number(3))
-                Commit(form.spellsComBox, form.spellsComBox.Items(0).ToString)
+                Commit(form.spellsComBox, Plain(form))
             End Using
             Pick(form.spellsDataGrid, 0)
             form.removeSpell.PerformClick()
@@ -222,7 +203,7 @@ Public Class MagicTests
     ''' <summary>Also S9: the custom spell was stored without its force, so removing it threw.</summary>
     <Fact>
     Public Sub CustomSpellIsLearnedAtItsForce()
-        Dim form = Open("full")
+        Dim form = Open("Hermetic Mage")
         Try
             Using answers As New DialogAnswers(Sub(f)
                                                    Dim spell = DirectCast(f, Jackpoint.newSpell)
@@ -255,11 +236,14 @@ Public Class MagicTests
     Public Sub BooksOfMitSAreLeftOutWhenNotAllowed()
         Program.Menu().Show()
         Program.Menu().allowMitS = False
-        Dim form = Open("adept")
+        Dim form = Open("Physical Adept")
         Try
-            Assert.NotEmpty(Stock("power", "book", "MitS."))
-            Assert.Empty(Items(form.powersComBox).Intersect(Stock("power", "book", "MitS.")))
-            Assert.NotEmpty(Items(form.powersComBox))
+            Using answers As New DialogAnswers(CustomPower("Test MitS", "", "MitS.20"), CustomPower("Test SR", "", "SR.20"))
+                form.addPower.PerformClick()
+                form.addPower.PerformClick()
+            End Using
+            Assert.DoesNotContain("Test MitS", Items(form.powersComBox))
+            Assert.Contains("Test SR", Items(form.powersComBox))
         Finally
             Done(form)
         End Try
@@ -269,11 +253,12 @@ Public Class MagicTests
 
     <Fact>
     Public Sub AspectLimitsSpellsAndSpirits()
-        Dim form = Open("Fire Elementalist")
+        Dim form = Open("Aspected Magician:Fire Elementalist")
         Try
             Assert.Equal(Stock("spell", "type2", "Combat"), Items(form.spellsComBox))
             Assert.Equal({"Fire Elemental"}, Items(form.spiritsComBox))
             Assert.True(form.spellsComBox.Visible)
+            Assert.Equal("6", form.spellPoints.Text)
         Finally
             Done(form)
         End Try
@@ -281,7 +266,7 @@ Public Class MagicTests
 
     <Fact>
     Public Sub TotemGivesItsSpellsSpiritsAndNotes()
-        Dim form = Open("Shamanist")
+        Dim form = Open("Aspected Magician:Shamanist")
         Try
             Commit(form.totemsComBox, "Bear")
             Assert.Equal(Stock("spell", "type2", "Health"), Items(form.spellsComBox))
@@ -294,7 +279,7 @@ Public Class MagicTests
 
     <Fact>
     Public Sub GatorAsksForWildernessOrCity()
-        Dim form = Open("Shamanist")
+        Dim form = Open("Aspected Magician:Shamanist")
         Try
             ' One DialogAnswers for each showing of the reused default instance.
             Using answers As New DialogAnswers(Sub(f) DirectCast(f, Jackpoint.wildOrUrbanTotem).OK.PerformClick())
@@ -316,7 +301,7 @@ Public Class MagicTests
     ''' <summary>S6 (Snake lost its Detection spells) and S21 (stray quote at the end of the Cat text).</summary>
     <Fact>
     Public Sub SnakeKeepsDetectionAndCatTextEndsClean()
-        Dim form = Open("Shamanist")
+        Dim form = Open("Aspected Magician:Shamanist")
         Try
             Using answers As New DialogAnswers(Sub(f) DirectCast(f, Jackpoint.wildOrUrbanTotem).OK.PerformClick())
                 Commit(form.totemsComBox, "Snake")
@@ -333,7 +318,7 @@ Public Class MagicTests
     ''' <summary>S17: Eagle charged twice the cyberware essence and refunded it once.</summary>
     <Fact>
     Public Sub EagleRefundsTheEssenceItCharges()
-        Dim form = Open("shaman")
+        Dim form = Open("Shaman")
         Try
             Dim ware = menu.cyberDT2.NewRow()
             ware(0) = "Datajack"
@@ -353,7 +338,7 @@ Public Class MagicTests
 
     <Fact>
     Public Sub CustomTotemGivesAllSpellsAndNatureSpirits()
-        Dim form = Open("shaman")
+        Dim form = Open("Shaman")
         Try
             Commit(form.totemsComBox, "Use Custom Totem")
             Assert.Equal(Stock("spell", "name", ""), Items(form.spellsComBox))
@@ -367,7 +352,7 @@ Public Class MagicTests
 
     <Fact>
     Public Sub BuyImprovedQuicknessRaisesTheAttribute()
-        Dim form = Open("adept")
+        Dim form = Open("Physical Adept")
         Try
             Dim quickness = form.quickNat.Value
             Dim least = form.quickNat.Minimum
@@ -384,7 +369,7 @@ Public Class MagicTests
 
     <Fact>
     Public Sub RemovePowerRefundsAndUndoesIt()
-        Dim form = Open("adept")
+        Dim form = Open("Physical Adept")
         Try
             form.InitNat.Text = "1"
             Commit(form.powersComBox, "Improved Reflexes Level 1")
@@ -401,7 +386,7 @@ Public Class MagicTests
 
     <Fact>
     Public Sub ChangePowerLevelChargesTheDifference()
-        Dim form = Open("adept")
+        Dim form = Open("Physical Adept")
         Try
             Using answers As New DialogAnswers(Number(1), Number(3))
                 Commit(form.powersComBox, "Mystic Armor")
@@ -418,7 +403,7 @@ Public Class MagicTests
     ''' <summary>S11: the power point total was overwritten with the old balance, so the next essence change reset the points.</summary>
     <Fact>
     Public Sub PowerPointsSurviveTheNextEssenceChange()
-        Dim form = Open("adept")
+        Dim form = Open("Physical Adept")
         Try
             Using answers As New DialogAnswers(Number(3))
                 Commit(form.powersComBox, "Mystic Armor")
@@ -435,7 +420,7 @@ Public Class MagicTests
     ''' <summary>S18: Mystic Armor's gear row had no avail and no book, which broke the gear tooltips.</summary>
     <Fact>
     Public Sub MysticArmorGearRowHasAvailAndBook()
-        Dim form = Open("adept")
+        Dim form = Open("Physical Adept")
         Try
             Using answers As New DialogAnswers(Number(2))
                 Commit(form.powersComBox, "Mystic Armor")
@@ -451,19 +436,14 @@ Public Class MagicTests
     ''' <summary>S19: relevelling Magical Power left the spell total and adeptMagic stale.</summary>
     <Fact>
     Public Sub MagicalPowerRelevelSetsSpellPointsThatLast()
-        Dim form = Open("full")
+        Dim form = Open("Hermetic Adept")
         Try
-            form.showAdeptStuff()
-            form.populatePowers()
-            form.magicComBox.SelectedItem = "Hermetic Adapt"
-            form.adeptMagic.Text = "0"
-            form.calculateEssAndBioAndMP()
             Using answers As New DialogAnswers(Number(1), DialogAnswers.Press(DialogResult.OK), Number(2), Number(3), DialogAnswers.Press(DialogResult.OK), Number(1))
                 Commit(form.powersComBox, "Magical Power")
                 Pick(form.powersDataGrid, 0)
                 form.changePowerLevel.PerformClick()
                 Assert.Equal("12", form.spellPoints.Text)
-                Commit(form.spellsComBox, form.spellsComBox.Items(0).ToString)
+                Commit(form.spellsComBox, Plain(form))
                 Pick(form.powersDataGrid, 0)
                 form.changePowerLevel.PerformClick()
             End Using
@@ -475,15 +455,14 @@ Public Class MagicTests
         End Try
     End Sub
 
-    ''' <summary>S23/A20: the multi-path adept items are spelt "Adapt"; the code looked for "Adept".</summary>
+    ''' <summary>S23/A20: the items read "Adapt" and the code "Adept", so a multi-path adept got no powers or points.</summary>
     <Fact>
-    Public Sub MultiPathAdeptGetsPowerAndSpellPoints()
-        Dim form = Open("full")
+    Public Sub MultiPathAdeptGetsPowersAndSpells()
+        Dim form = Open("Shamanic Adept")
         Try
-            form.magicComBox.SelectedItem = "Shamanic Adapt"
-            form.adeptMagic.Text = "2"
-            form.calculateEssAndBioAndMP()
-            Assert.Equal({"6", "12"}, {form.PowerPoints.Text, form.spellPoints.Text})
+            Assert.Equal({"6", "0"}, {form.PowerPoints.Text, form.spellPoints.Text})
+            Assert.True(form.powersComBox.Visible)
+            Assert.True(form.totemsComBox.Visible)
         Finally
             Done(form)
         End Try
@@ -492,20 +471,9 @@ Public Class MagicTests
     ''' <summary>Also A21: a custom power was stored with no level, its levels flag inverted and no book in one branch.</summary>
     <Fact>
     Public Sub CustomPowersAreBoughtOnceOrInLevels()
-        Dim form = Open("adept")
+        Dim form = Open("Physical Adept")
         Try
-            Dim custom = Function(name As String, levels As String) As Action(Of Form)
-                             Return Sub(f)
-                                        Dim power = DirectCast(f, Jackpoint.newPower)
-                                        power.newPowerNameTextBox.Text = name
-                                        power.newPowerCost.Text = "0.5"
-                                        power.newPowerLSComBox.SelectedIndex = If(levels = "", 0, 1)
-                                        power.newPowerLevelTextBox.Text = levels
-                                        power.bookTextBox.Text = "SR.2"
-                                        power.Ok1.PerformClick()
-                                    End Sub
-                         End Function
-            Using answers As New DialogAnswers(custom("Test Once", ""), custom("Test Levels", "2"), DialogAnswers.Press(DialogResult.OK), Number(4))
+            Using answers As New DialogAnswers(CustomPower("Test Once", "", "SR.2"), CustomPower("Test Levels", "2", "SR.2"), DialogAnswers.Press(DialogResult.OK), Number(4))
                 form.addPower.PerformClick()
                 form.addPower.PerformClick()
                 Pick(form.powersDataGrid, 0)
@@ -527,11 +495,10 @@ Public Class MagicTests
 
     <Fact>
     Public Sub GeasBuysTheNextPowerForLess()
-        Dim form = Open("adept")
+        Dim form = Open("Physical Adept")
         Try
             form.goodKarma.Value = 50
             form.willNat.Value = 2
-            form.showgeasastuff()
             Using answers As New DialogAnswers(Sub(f)
                                                    DirectCast(f, Jackpoint.geasa).TextBox1.Text = "Needs a fetish"
                                                    DirectCast(f, Jackpoint.geasa).OK.PerformClick()
@@ -553,7 +520,7 @@ Public Class MagicTests
 
     <Fact>
     Public Sub BindSpiritCostsForcePlusTwiceServices()
-        Dim form = Open("full")
+        Dim form = Open("Hermetic Mage")
         Try
             Using answers As New DialogAnswers(Spirit("Gust", 2, 1))
                 Commit(form.spiritsComBox, "Air Elemental")
@@ -571,7 +538,7 @@ Public Class MagicTests
 
     <Fact>
     Public Sub ReleaseSpiritRefundsItsCost()
-        Dim form = Open("full")
+        Dim form = Open("Hermetic Mage")
         Try
             Using answers As New DialogAnswers(Spirit("Gust", 2, 1))
                 Commit(form.spiritsComBox, "Air Elemental")
@@ -587,7 +554,7 @@ Public Class MagicTests
 
     <Fact>
     Public Sub ChangeSpiritForceChargesTheDifference()
-        Dim form = Open("full")
+        Dim form = Open("Hermetic Mage")
         Try
             Using answers As New DialogAnswers(Spirit("Gust", 2, 1), Number(4), Sub(f) f.DialogResult = DialogResult.Cancel, Number(7), DialogAnswers.Press(DialogResult.OK))
                 Commit(form.spiritsComBox, "Air Elemental")
@@ -610,7 +577,7 @@ Public Class MagicTests
 
     <Fact>
     Public Sub GeasaAreLimitedByWillpower()
-        Dim form = Open("full")
+        Dim form = Open("Hermetic Mage")
         Try
             form.goodKarma.Value = 50
             form.willNat.Value = 1
@@ -632,7 +599,7 @@ Public Class MagicTests
 
     <Fact>
     Public Sub RemoveGeas()
-        Dim form = Open("full")
+        Dim form = Open("Hermetic Mage")
         Try
             form.goodKarma.Value = 50
             form.willNat.Value = 3
@@ -652,7 +619,7 @@ Public Class MagicTests
 
     <Fact>
     Public Sub InitiateChargesSpellPointsAndLearnsMetamagic()
-        Dim form = Open("full")
+        Dim form = Open("Hermetic Mage")
         Try
             form.spellPoints.Text = "20"
             Using answers As New DialogAnswers(Sub(f)
