@@ -895,6 +895,7 @@ Partial Class characterUpdater
         Me.InitNat.Size = New System.Drawing.Size(22, 20)
         Me.InitNat.TabIndex = 193
         Me.InitNat.TabStop = False
+        Me.InitNat.Text = "1"
         '
         'ReactNat
         '

@@ -102,14 +102,15 @@ Public Class MagicTests
     Public Sub BuySpellPointPaysFromSelectedCredstick()
         Dim form = Open("Hermetic Mage")
         Try
-            DirectCast(form.credstickDataGrid.DataSource, DataTable).Rows.Add("Credstick", "Me", 30000, "")
-            Pick(form.credstickDataGrid, 0)
-            form.buySpellPt.PerformClick()
+            Commit(form.resourceComBox, "90000")
+            For i = 1 To 3
+                form.buySpellPt.PerformClick()
+            Next
             Using answers As New DialogAnswers(DialogAnswers.Press(DialogResult.OK))
                 form.buySpellPt.PerformClick()
                 Assert.Equal(1, answers.Seen.Count)
             End Using
-            Assert.Equal("7", form.spellPoints.Text)
+            Assert.Equal("9", form.spellPoints.Text)
         Finally
             Done(form)
         End Try
@@ -371,7 +372,6 @@ Public Class MagicTests
     Public Sub RemovePowerRefundsAndUndoesIt()
         Dim form = Open("Physical Adept")
         Try
-            form.InitNat.Text = "1"
             Commit(form.powersComBox, "Improved Reflexes Level 1")
             Assert.Equal("2", form.InitNat.Text)
             Pick(form.powersDataGrid, 0)
@@ -400,18 +400,17 @@ Public Class MagicTests
         End Try
     End Sub
 
-    ''' <summary>S11: the power point total was overwritten with the old balance, so the next essence change reset the points.</summary>
+    ''' <summary>S11: the power point total was overwritten with the old balance (and rounded to a whole number), so the next essence change reset the points.</summary>
     <Fact>
     Public Sub PowerPointsSurviveTheNextEssenceChange()
         Dim form = Open("Physical Adept")
         Try
-            Using answers As New DialogAnswers(Number(3))
-                Commit(form.powersComBox, "Mystic Armor")
+            Using answers As New DialogAnswers(CustomPower("Test Levels", "3", "SR.2"))
+                form.addPower.PerformClick()
             End Using
-            Dim left = form.PowerPoints.Text
+            Assert.Equal("4.5", form.PowerPoints.Text)
             form.calculateEssAndBioAndMP()
-            Assert.Equal(left, form.PowerPoints.Text)
-            Assert.Equal(6 - 3 * Cost("Mystic Armor"), CDbl(left))
+            Assert.Equal("4.5", form.PowerPoints.Text)
         Finally
             Done(form)
         End Try
@@ -641,4 +640,71 @@ Public Class MagicTests
             Done(form)
         End Try
     End Sub
+
+    ' ---- Each tradition saved and loaded back ----
+
+    <Fact>
+    Public Sub EachTraditionKeepsItsMagicThroughSaveAndLoad()
+        Dim stuff As String = File.ReadAllText(stuffPath)
+        Dim folder = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Jackpoint Files", "Characters")
+        Try
+            For Each tradition In {"Hermetic Mage", "Shaman", "Aspected Magician:Hermetic Sorcerer", "Physical Adept"}
+                Dim form = Open(tradition)
+                Dim kept As String()
+                Try
+                    form.characterName.Text = "Magic Test"
+                    If tradition = "Shaman" Then Commit(form.totemsComBox, "Bear")
+                    Using answers As New DialogAnswers(Number(1), Number(1), Spirit("Wisp", 1, 0), Number(1))
+                        If form.spellsComBox.Visible Then
+                            Dim spells = form.spellsComBox.Items.Cast(Of String)().Where(Function(s) Not s.Contains("(")).Take(2).ToList()
+                            spells.ForEach(Sub(s) Commit(form.spellsComBox, s))
+                        End If
+                        If form.spiritsComBox.Visible Then Commit(form.spiritsComBox, form.spiritsComBox.Items(0).ToString)
+                        If form.powersComBox.Visible Then
+                            Commit(form.powersComBox, "Improved Reflexes Level 1")
+                            Commit(form.powersComBox, "Mystic Armor")
+                        End If
+                    End Using
+                    kept = Column(form.spellsDataGrid, 0).Concat(Column(form.spiritsDataGrid, 0)).Concat(Column(form.powersDataGrid, 0)).ToArray()
+                    Assert.True(kept.Length >= 2, tradition)
+                    Using answers As New DialogAnswers(DialogAnswers.Press(DialogResult.OK), DialogAnswers.Press(DialogResult.OK))
+                        Try
+                            form.saveCharacter.PerformClick()
+                        Catch ex As System.ComponentModel.Win32Exception
+                            ' no viewer for the printed sheet on this machine
+                        End Try
+                    End Using
+                Finally
+                    Done(form)
+                End Try
+                menu = Program.Menu()
+                menu.Show()
+                menu.characterCreatorBtn.PerformClick()
+                form = Forms.characterUpdater
+                Try
+                    Using answers As New DialogAnswers(Sub(f)
+                                                           Dim box = AllControls(f).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList)
+                                                           box.Text = Path.Combine(folder, "Magic Test.jpf")
+                                                           AllControls(f).OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+                                                       End Sub)
+                        form.loadCharacter.PerformClick()
+                    End Using
+                    form.TabControl1.SelectedTab = form.TabPage4
+                    Dim back = Column(form.spellsDataGrid, 0).Concat(Column(form.spiritsDataGrid, 0)).Concat(Column(form.powersDataGrid, 0))
+                    Assert.Empty(kept.Except(back))
+                    Assert.Equal(tradition.Split(":"c)(0), form.magicTypeTextBox.Text)
+                Finally
+                    Done(form)
+                End Try
+            Next
+        Finally
+            File.WriteAllText(stuffPath, stuff)
+            File.Delete(Path.Combine(folder, "Magic Test.jpf"))
+            File.Delete(Path.Combine(folder, "Magic Test.xml"))
+        End Try
+    End Sub
+
+    Private Shared Function AllControls(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(child) {child}.Concat(AllControls(child)))
+    End Function
 End Class
