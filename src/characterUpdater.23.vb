@@ -587,7 +587,7 @@ Partial Public Class characterUpdater
                 End If
                 If stopHere = False Then
                     calculateEssAndBioAndMP()
-                    If stopHere = True Then
+                    If stopHere = False Then
                         sensSystem = True
                     End If
                 End If
