@@ -120,6 +120,7 @@ Partial Class characterUpdater
         Me.adeptMagic.Size = New System.Drawing.Size(22, 20)
         Me.adeptMagic.TabIndex = 294
         Me.adeptMagic.TabStop = False
+        Me.adeptMagic.Text = "0"
         '
         'Label110
         '
@@ -336,7 +337,7 @@ Partial Class characterUpdater
         '
         'lSkillPts
         '
-        Me.lSkillPts.Location = New System.Drawing.Point(389, 225)
+        Me.lSkillPts.Location = New System.Drawing.Point(400, 225)
         Me.lSkillPts.Margin = New System.Windows.Forms.Padding(3, 0, 3, 1)
         Me.lSkillPts.Name = "lSkillPts"
         Me.lSkillPts.ReadOnly = True
@@ -347,7 +348,7 @@ Partial Class characterUpdater
         '
         'kSkillPts
         '
-        Me.kSkillPts.Location = New System.Drawing.Point(389, 198)
+        Me.kSkillPts.Location = New System.Drawing.Point(400, 198)
         Me.kSkillPts.Margin = New System.Windows.Forms.Padding(3, 1, 3, 1)
         Me.kSkillPts.Name = "kSkillPts"
         Me.kSkillPts.ReadOnly = True
@@ -625,7 +626,7 @@ Partial Class characterUpdater
         '
         Me.animalLabel1.AutoSize = True
         Me.animalLabel1.BackColor = System.Drawing.Color.Transparent
-        Me.animalLabel1.Location = New System.Drawing.Point(209, 76)
+        Me.animalLabel1.Location = New System.Drawing.Point(209, 72)
         Me.animalLabel1.Margin = New System.Windows.Forms.Padding(3, 2, 3, 3)
         Me.animalLabel1.Name = "animalLabel1"
         Me.animalLabel1.Size = New System.Drawing.Size(85, 13)
@@ -863,6 +864,7 @@ Partial Class characterUpdater
         Me.essence.Size = New System.Drawing.Size(41, 20)
         Me.essence.TabIndex = 196
         Me.essence.TabStop = False
+        Me.essence.Text = "6"
         '
         'InitAug
         '
@@ -893,6 +895,7 @@ Partial Class characterUpdater
         Me.InitNat.Size = New System.Drawing.Size(22, 20)
         Me.InitNat.TabIndex = 193
         Me.InitNat.TabStop = False
+        Me.InitNat.Text = "1"
         '
         'ReactNat
         '
