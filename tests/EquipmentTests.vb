@@ -9,41 +9,21 @@ Public Class EquipmentTests
     Private ReadOnly form As Jackpoint.characterUpdater
 
     Public Sub New()
-        ' A fresh start: the form loads the cyberweapon list only while the menu has never opened it.
+        ' A fresh start from the main menu: a new, non-magical character with 100 karma and Body 4.
         Forms.characterUpdater = Nothing
         Forms.menuOne = Nothing
         menu = Program.Menu()
         menu.Show()
         form = Forms.characterUpdater
         form.Show()
-        ' What the race handler gives a human.
-        form.essence.Text = "6"
-        form.calculateEssAndBioAndMP()
+        form.goodKarma.Value = 100
+        Pick(form.magicComBox, "Non-Magical")
         form.bodyNat.Value = 4
-        For Each page In {1, 5, 6, 7}
-            form.TabControl1.SelectedIndex = page
-        Next
-        For Each grid In {form.credstickDataGrid, form.WeaponsDataGrid, form.gearDataGrid, form.cyberDataGrid, form.cyberdeckDataGrid, form.vehiclesDataGrid}
-            ShowRowsAsOnWindows(grid)
-        Next
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         form.Close()
         menu.Close()
-    End Sub
-
-    ''' <summary>
-    ''' Mono's DataGridView moves its current cell into the blank new row when its list's position goes from -1 to 0,
-    ''' and so adds a pending row to the list before the first real row is shown (Windows does not). Without that
-    ''' reaction the grid lists its table's rows as on Windows.
-    ''' </summary>
-    Private Shared Sub ShowRowsAsOnWindows(ByVal grid As DataGridView)
-        Dim handler = GetType(DataGridView).GetMethod("OnListPositionChanged", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        If handler Is Nothing Then Return
-        Dim created As IntPtr = grid.Handle
-        Dim list = DirectCast(grid.BindingContext(grid.DataSource, grid.DataMember), CurrencyManager)
-        RemoveHandler list.PositionChanged, DirectCast([Delegate].CreateDelegate(GetType(EventHandler), grid, handler), EventHandler)
     End Sub
 
     ''' <summary>Picks an item from a drop-down as a user does, which commits the choice.</summary>
@@ -52,10 +32,9 @@ Public Class EquipmentTests
         GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
     End Sub
 
-    ''' <summary>Gives the character a stick with money on it and selects it to pay, as the resources handler does.</summary>
-    Private Sub GiveStick(ByVal funds As Integer)
-        DirectCast(form.credstickDataGrid.DataSource, DataTable).Rows.Add("Credstick", "Personal", funds, "")
-        SelectRow(form.credstickDataGrid, form.credstickDataGrid.Rows.Count - 2)
+    ''' <summary>Takes the amount of resources: it goes onto the "Resources" stick, which is selected to pay.</summary>
+    Private Sub Money(ByVal amount As Integer)
+        Pick(form.resourceComBox, CStr(amount))
     End Sub
 
     Private Function Funds(ByVal row As Integer) As Integer
@@ -118,13 +97,14 @@ Public Class EquipmentTests
         End Using
     End Sub
 
-    ''' <summary>Selects one row as a user's click does.</summary>
-    Private Shared Sub SelectRow(ByVal grid As DataGridView, ByVal row As Integer)
+    ''' <summary>Opens the grid's tab and selects one row, as a user's click does.</summary>
+    Private Sub SelectRow(ByVal grid As DataGridView, ByVal row As Integer)
+        form.TabControl1.SelectedTab = DirectCast(grid.Parent, TabPage)
         grid.ClearSelection()
         grid.Rows(row).Selected = True
     End Sub
 
-    Private Shared Sub SelectRow(ByVal grid As DataGridView, ByVal name As String)
+    Private Sub SelectRow(ByVal grid As DataGridView, ByVal name As String)
         SelectRow(grid, Array.IndexOf(Names(grid), name))
     End Sub
 
@@ -147,52 +127,52 @@ Public Class EquipmentTests
 
     <Fact>
     Public Sub BuyWeaponsPaysFromSelectedStick()
-        GiveStick(10000)
+        Money(20000)
         Pick(form.personalWComBox, "Combat Knife")
         Pick(form.pistolWComBox, "Light Pistol")
         Assert.Equal({"Combat Knife", "Light Pistol"}, Names(form.WeaponsDataGrid))
-        Assert.Equal(10000 - 40 - 350, Funds(0))
+        Assert.Equal(20000 - 40 - 350, Funds(0))
     End Sub
 
     <Fact>
     Public Sub AccessoryGoesUnderSelectedWeaponAndOnlyAccessoriesAreShaded()
-        GiveStick(10000)
+        Money(20000)
         Pick(form.MGWComBox, "Light Machine Gun")
         Pick(form.pistolWComBox, "Light Pistol")
         SelectRow(form.WeaponsDataGrid, "Light Machine Gun")
         Pick(form.WAComBox, "Laser Sight")
         Assert.Equal({"Light Machine Gun", "Laser Sight", "Light Pistol"}, Names(form.WeaponsDataGrid))
         Assert.Equal({"Laser Sight"}, Shaded(form.WeaponsDataGrid))
-        Assert.Equal(10000 - 2500 - 350 - 200, Funds(0))
+        Assert.Equal(20000 - 2500 - 350 - 200, Funds(0))
     End Sub
 
     <Fact>
     Public Sub AccessoryWithNoWeaponSelectedCostsNothing()
-        GiveStick(10000)
+        Money(20000)
         form.WeaponsDataGrid.ClearSelection()
         Using answers As New DialogAnswers()
             Pick(form.WAComBox, "Laser Sight")
             Assert.Equal(1, answers.Seen.Count)
         End Using
         Assert.Empty(Names(form.WeaponsDataGrid))
-        Assert.Equal(10000, Funds(0))
+        Assert.Equal(20000, Funds(0))
     End Sub
 
     <Fact>
     Public Sub RemoveWeaponRefundsIt()
-        GiveStick(10000)
+        Money(20000)
         Pick(form.personalWComBox, "Combat Knife")
         Pick(form.pistolWComBox, "Light Pistol")
         SelectRow(form.WeaponsDataGrid, "Light Pistol")
         Press(5, form.removeWeapon)
         Assert.Equal({"Combat Knife"}, Names(form.WeaponsDataGrid))
-        Assert.Equal(10000 - 40, Funds(0))
+        Assert.Equal(20000 - 40, Funds(0))
     End Sub
 
     ''' <summary>Also the Street Index switch: the custom weapon's index 1.5 applies only while it is on.</summary>
     <Fact>
     Public Sub CustomWeaponIsListedAndBoughtAtItsStreetIndex()
-        GiveStick(10000)
+        Money(20000)
         Using New DialogAnswers(Sub(f)
                                     Dim w = DirectCast(f, Jackpoint.newWeapon)
                                     w.newWeaponName.Text = "Shock Baton"
@@ -206,12 +186,12 @@ Public Class EquipmentTests
         form.SICheckBox.Checked = False
         Pick(form.personalWComBox, "Shock Baton")
         Assert.Equal({"Shock Baton", "Shock Baton"}, Names(form.WeaponsDataGrid))
-        Assert.Equal(10000 - 600 - 400, Funds(0))
+        Assert.Equal(20000 - 600 - 400, Funds(0))
     End Sub
 
     <Fact>
     Public Sub AvailabilitySwitchLetsRareItemsThrough()
-        GiveStick(100000)
+        Money(200000)
         Using answers As New DialogAnswers()
             Pick(form.CLWComBox, "Missile Launcher")
             Assert.Equal(1, answers.Seen.Count)
@@ -219,26 +199,26 @@ Public Class EquipmentTests
         form.availCheckBox.Checked = False
         Pick(form.CLWComBox, "Missile Launcher")
         Assert.Equal({"Missile Launcher"}, Names(form.WeaponsDataGrid))
-        Assert.Equal(100000 - 8000, Funds(0))
+        Assert.Equal(200000 - 8000, Funds(0))
     End Sub
 
     ' ---------------------------------------------------------------- Gear
 
     <Fact>
     Public Sub BuyGearWithRatingPaysForRating()
-        GiveStick(10000)
+        Money(20000)
         Pick(form.armorComBox, "Lined Coat")
         Using New DialogAnswers(Rating(3))
             Pick(form.survivalToolsComBox, "Medkit")
         End Using
         Assert.Equal({"Lined Coat", "Medkit"}, Names(form.gearDataGrid))
         Assert.Equal("3", Cell(form.gearDataGrid, "Medkit", 2))
-        Assert.Equal(10000 - 700 - 300, Funds(0))
+        Assert.Equal(20000 - 700 - 300, Funds(0))
     End Sub
 
     <Fact>
     Public Sub RemoveGearRefundsIt()
-        GiveStick(10000)
+        Money(20000)
         Pick(form.armorComBox, "Lined Coat")
         Using New DialogAnswers(Rating(3))
             Pick(form.survivalToolsComBox, "Medkit")
@@ -246,12 +226,12 @@ Public Class EquipmentTests
         SelectRow(form.gearDataGrid, "Medkit")
         Press(6, form.removeGear)
         Assert.Equal({"Lined Coat"}, Names(form.gearDataGrid))
-        Assert.Equal(10000 - 700, Funds(0))
+        Assert.Equal(20000 - 700, Funds(0))
     End Sub
 
     <Fact>
     Public Sub JukeboxPortsComeFromNumberOfPorts()
-        GiveStick(10000)
+        Money(20000)
         Using New DialogAnswers(Sub(f)
                                     DirectCast(f, Jackpoint.amounts).maxTotal.Value = 4
                                     DirectCast(f, Jackpoint.amounts).maxRating.Value = 100
@@ -260,12 +240,12 @@ Public Class EquipmentTests
             Pick(form.riggingComBox, "Skillsoft Jukebox")
         End Using
         Assert.Equal({"4", "Number of Ports: 4"}, {Cell(form.gearDataGrid, "Skillsoft Jukebox", 2), Cell(form.gearDataGrid, "Skillsoft Jukebox", 7)})
-        Assert.Equal(10000 - 320, Funds(0))
+        Assert.Equal(20000 - 320, Funds(0))
     End Sub
 
     <Fact>
     Public Sub WeaponFocusListsMeleeWeaponsAndGoesWithItsGear()
-        GiveStick(1000000)
+        Money(1000000)
         Dim offered As String() = Nothing
         Using New DialogAnswers(Rating(2), Sub(f)
                                                offered = DirectCast(f, Jackpoint.multiForm).weaponsForFocus.Items.Cast(Of String)().ToArray()
@@ -285,7 +265,7 @@ Public Class EquipmentTests
 
     <Fact>
     Public Sub CustomGearIsListedAndBought()
-        GiveStick(10000)
+        Money(20000)
         Using New DialogAnswers(Sub(f)
                                     Dim g = DirectCast(f, Jackpoint.newEquipment)
                                     g.newGearName.Text = "Rope Ladder"
@@ -297,47 +277,50 @@ Public Class EquipmentTests
         End Using
         Assert.Contains("Rope Ladder", form.miscGearComBox.Items.Cast(Of String)())
         Assert.Equal({"Rope Ladder"}, Names(form.gearDataGrid))
-        Assert.Equal(10000 - 250, Funds(0))
+        Assert.Equal(20000 - 250, Funds(0))
     End Sub
 
     ' ---------------------------------------------------------------- Credsticks
 
     <Fact>
     Public Sub CredstickIsLoadedFromThePayingStick()
-        GiveStick(10000)
+        Money(20000)
         Using New DialogAnswers(Amount(3000))
             Pick(form.miscGearComBox, "Credstick, Silver")
         End Using
-        Assert.Equal({"Credstick", "Credstick, Silver"}, Names(form.credstickDataGrid))
-        Assert.Equal({7000, 3000}, {Funds(0), Funds(1)})
+        Assert.Equal({"Resources", "Credstick, Silver"}, Names(form.credstickDataGrid))
+        Assert.Equal({17000, 3000}, {Funds(0), Funds(1)})
         Assert.Empty(Names(form.gearDataGrid))
     End Sub
 
     <Fact>
     Public Sub ForgedCredstickCarriesTheTypedNameAndCostsItsPriceToo()
-        GiveStick(10000)
+        Money(20000)
         Using New DialogAnswers(Amount(500, "Jane Doe"))
             Pick(form.miscGearComBox, "Credstick, Forgery Rating 1")
         End Using
         Assert.Equal("Jane Doe", form.credstickDataGrid.Rows(1).Cells(1).Value)
-        Assert.Equal({10000 - 500 - 1000, 500}, {Funds(0), Funds(1)})
+        Assert.Equal({20000 - 500 - 1000, 500}, {Funds(0), Funds(1)})
     End Sub
 
     <Fact>
     Public Sub SelectedStickPaysAndKeepsWhatWasSpent()
-        GiveStick(5000)
-        GiveStick(8000)
+        Money(20000)
+        Using New DialogAnswers(Amount(5000))
+            Pick(form.miscGearComBox, "Credstick")
+        End Using
+        SelectRow(form.credstickDataGrid, 1)
         Pick(form.personalWComBox, "Combat Knife")
         SelectRow(form.credstickDataGrid, 0)
         Pick(form.personalWComBox, "Combat Knife")
         SelectRow(form.credstickDataGrid, 1)
         Pick(form.personalWComBox, "Combat Knife")
-        Assert.Equal({4960, 7920}, {Funds(0), Funds(1)})
+        Assert.Equal({14960, 4920}, {Funds(0), Funds(1)})
     End Sub
 
     <Fact>
     Public Sub RemoveCredstickTakesOnlyThatStickAndRefundsTheNextOne()
-        GiveStick(10000)
+        Money(20000)
         Using New DialogAnswers(Amount(2000))
             Pick(form.miscGearComBox, "Credstick")
         End Using
@@ -347,35 +330,40 @@ Public Class EquipmentTests
         End Using
         SelectRow(form.credstickDataGrid, 1)
         Press(1, form.removeCredstick)
-        Assert.Equal({"Credstick", "Credstick, Forgery Rating 1"}, Names(form.credstickDataGrid))
-        Assert.Equal({10000 - 2000 - 1000 - 1000, 1000 + 2000}, {Funds(0), Funds(1)})
+        Assert.Equal({"Resources", "Credstick, Forgery Rating 1"}, Names(form.credstickDataGrid))
+        Assert.Equal({20000 - 2000 - 1000 - 1000, 1000 + 2000}, {Funds(0), Funds(1)})
         SelectRow(form.credstickDataGrid, 1)
         Press(1, form.removeCredstick)
-        Assert.Equal({"Credstick"}, Names(form.credstickDataGrid))
-        Assert.Equal(10000, Funds(0))
+        Assert.Equal({"Resources"}, Names(form.credstickDataGrid))
+        Assert.Equal(20000, Funds(0))
+        ' The resources stick is not one that was bought: it stays, and still pays.
+        Press(1, form.removeCredstick)
+        Pick(form.personalWComBox, "Combat Knife")
+        Assert.Equal({"Resources"}, Names(form.credstickDataGrid))
+        Assert.Equal(20000 - 40, Funds(0))
     End Sub
 
     <Fact>
     Public Sub ForgedStickRatedThirteenOrMoreCanBeRemoved()
-        GiveStick(100000)
+        Money(200000)
         form.availCheckBox.Checked = False
         Using New DialogAnswers(Rating(13), Amount(1000, "Jane Doe"))
             Pick(form.miscGearComBox, "Credstick, Forgery Rating 13+")
         End Using
         SelectRow(form.credstickDataGrid, 1)
         Press(1, form.removeCredstick)
-        Assert.Equal({"Credstick"}, Names(form.credstickDataGrid))
+        Assert.Equal({"Resources"}, Names(form.credstickDataGrid))
     End Sub
 
     ' ---------------------------------------------------------------- Cyberware, bioware, nanoware
 
     <Fact>
     Public Sub CyberwareChargesGradePriceEssenceAndRaisesAttributes()
-        GiveStick(100000)
+        Money(200000)
         BuyWare("Wired Reflexes, Level 1", Grade("Alphaware"), Install("It's on its Own"))
         BuyWare("Bone Lacing, Plastic", Grade("Standard"), Install("It's on its Own"))
         Assert.Equal({"Wired Reflexes, Level 1", "Bone Lacing, Plastic"}, Names(form.cyberDataGrid))
-        Assert.Equal(100000 - 20000 - 10000, Funds(0))
+        Assert.Equal(200000 - 20000 - 10000, Funds(0))
         Assert.Equal(6 - 0.24 - 0.3, CDbl(form.essence.Text), 6)
         Assert.Equal({Reaction() + 2, form.bodyNat.Value + 1}, {CInt(form.ReactAug.Text), CInt(form.BodAug.Text)})
         Assert.Equal({"Bone Lacing Armor"}, Names(form.gearDataGrid))
@@ -384,54 +372,54 @@ Public Class EquipmentTests
 
     <Fact>
     Public Sub BiowareChargesGradePriceAndBioIndex()
-        GiveStick(100000)
+        Money(200000)
         BuyWare("Muscle Augmentation, Level 1", Grade("Basic as Cultured"))
-        Assert.Equal(100000 - 40000, Funds(0))
+        Assert.Equal(200000 - 40000, Funds(0))
         Assert.Equal(0.15, CDbl(form.bioIndex.Text), 6)
         Assert.Equal(form.strNat.Value + 1, CInt(form.StrAug.Text))
     End Sub
 
     <Fact>
     Public Sub RemoveWareRefundsWhatWasPaidAtItsGradeAndRating()
-        GiveStick(100000)
+        Money(200000)
         BuyWare("Wired Reflexes, Level 1", Grade("Alphaware"), Install("It's on its Own"))
         BuyWare("Tracheal Filter", Rating(2), Grade("Default"))
-        Assert.Equal(100000 - 20000 - 2000, Funds(0))
+        Assert.Equal(200000 - 20000 - 2000, Funds(0))
         Assert.Equal(0.4, CDbl(form.bioIndex.Text), 6)
         For Each ware In {"Wired Reflexes, Level 1", "Tracheal Filter"}
             SelectRow(form.cyberDataGrid, ware)
             Press(6, form.removeCyberware)
         Next
         Assert.Empty(Names(form.cyberDataGrid))
-        Assert.Equal(100000, Funds(0))
+        Assert.Equal(200000, Funds(0))
         Assert.Equal({6.0, 0.0}, {CDbl(form.essence.Text), Math.Round(CDbl(form.bioIndex.Text), 6)})
     End Sub
 
     <Fact>
     Public Sub TrachealFilterAboveHalfNaturalBodyIsRefused()
-        GiveStick(100000)
+        Money(200000)
         Using answers As New DialogAnswers(Rating(3))
             Pick(form.CyberComBox, "Tracheal Filter")
             Assert.Equal(2, answers.Seen.Count)
         End Using
         Assert.Empty(Names(form.cyberDataGrid))
-        Assert.Equal(100000, Funds(0))
+        Assert.Equal(200000, Funds(0))
     End Sub
 
     <Fact>
     Public Sub ChemicalGlandIsChargedWithItsChemical()
-        GiveStick(100000)
+        Money(200000)
         BuyWare("Chemical Gland", Grade("Default"), Choose("Acid, 1 Dose"))
         Assert.Equal({"Chemical Gland - Acid, 1 Dose"}, Names(form.cyberDataGrid))
-        Assert.Equal(100000 - 10000 - 100 * 20, Funds(0))
+        Assert.Equal(200000 - 10000 - 100 * 20, Funds(0))
         SelectRow(form.cyberDataGrid, 0)
         Press(6, form.removeCyberware)
-        Assert.Equal(100000, Funds(0))
+        Assert.Equal(200000, Funds(0))
     End Sub
 
     <Fact>
     Public Sub WareInstalledInAnEyeUsesItsAllowanceAndLeavesItFree()
-        GiveStick(100000)
+        Money(200000)
         BuyWare("Eye, Cyber Replacement - Left", Grade("Standard"), Install("It's on its Own"))
         BuyWare("Eye Dart", Grade("Standard"), Install("Eye, Cyber Replacement - Left"))
         Assert.Equal({"Eye, Cyber Replacement - Left", "Eye Dart"}, Names(form.cyberDataGrid))
@@ -445,7 +433,7 @@ Public Class EquipmentTests
 
     <Fact>
     Public Sub EyeDartCountsAsAnEyeModification()
-        GiveStick(100000)
+        Money(200000)
         BuyWare("Eye Dart", Grade("Standard"), Install("It's on its Own"))
         Using answers As New DialogAnswers()
             Pick(form.CyberComBox, "Cat's Eyes")
@@ -463,7 +451,7 @@ Public Class EquipmentTests
 
     <Fact>
     Public Sub WareWithNoEcuFigureGoesIntoARightSyntheticHand()
-        GiveStick(100000)
+        Money(200000)
         BuyWare("Hand, Cyber-Synthetic, Right", Grade("Standard"), Install("It's on its Own"))
         BuyWare("Cyber Taser", Grade("Standard"), Install("Hand, Cyber-Synthetic, Right"), Sub(f)
                                                                                                    DirectCast(f, Jackpoint.ecuEssence).newCyberECU.Text = "3"
@@ -478,19 +466,19 @@ Public Class EquipmentTests
 
     <Fact>
     Public Sub CyberdeckImplantBringsItsDeckAndTakesItAway()
-        GiveStick(100000)
+        Money(200000)
         BuyWare("Allegiance Sigma", Grade("Standard"), Install("It's on its Own"))
         Assert.Equal({"Allegiance Sigma (Cyber)"}, Names(form.cyberdeckDataGrid))
-        Assert.Equal(100000 - 90000, Funds(0))
+        Assert.Equal(200000 - 90000, Funds(0))
         SelectRow(form.cyberDataGrid, 0)
         Press(6, form.removeCyberware)
         Assert.Empty(Names(form.cyberdeckDataGrid))
-        Assert.Equal(100000, Funds(0))
+        Assert.Equal(200000, Funds(0))
     End Sub
 
     <Fact>
     Public Sub RemovedAugmentationsNoLongerBlockOrCount()
-        GiveStick(1000000)
+        Money(1000000)
         For Each ware In {"Muscle Augmentation, Level 1", "Enhanced Articulation"}
             BuyWare(ware, Grade("Default"))
             SelectRow(form.cyberDataGrid, ware)
@@ -508,7 +496,7 @@ Public Class EquipmentTests
 
     <Fact>
     Public Sub CustomWareIsListedAndBoughtAndItsRatingMeetsAvailability()
-        GiveStick(100000)
+        Money(200000)
         Using New DialogAnswers(Sub(f)
                                     Dim w = DirectCast(f, Jackpoint.newWare)
                                     w.newCyberName.Text = "Rigger Decryption Module"
@@ -522,7 +510,7 @@ Public Class EquipmentTests
         End Using
         Assert.Contains("Rigger Decryption Module", form.CyberComBox.Items.Cast(Of String)())
         Assert.Equal({"Rigger Decryption Module"}, Names(form.cyberDataGrid))
-        Assert.Equal(100000 - 500 * 6, Funds(0))
+        Assert.Equal(200000 - 500 * 6, Funds(0))
         Using answers As New DialogAnswers(Rating(7))
             Pick(form.CyberComBox, "Rigger Decryption Module")
             Assert.Equal(2, answers.Seen.Count)
@@ -534,7 +522,7 @@ Public Class EquipmentTests
 
     <Fact>
     Public Sub BuyDecksAndRemoveOne()
-        GiveStick(200000)
+        Money(200000)
         Pick(form.deckingComBox, "Allegiance Sigma")
         Pick(form.deckingComBox, "Sony CTY-360-D")
         Assert.Equal({"Allegiance Sigma", "Sony CTY-360-D"}, Names(form.cyberdeckDataGrid))
@@ -546,7 +534,7 @@ Public Class EquipmentTests
 
     <Fact>
     Public Sub CustomDeckIsListedAndBought()
-        GiveStick(200000)
+        Money(200000)
         Using New DialogAnswers(Sub(f)
                                     Dim d = DirectCast(f, Jackpoint.newDeck)
                                     d.newDeckName.Text = "Homebrew Deck"
@@ -565,19 +553,19 @@ Public Class EquipmentTests
 
     <Fact>
     Public Sub BuyVehiclesAndRemoveOne()
-        GiveStick(100000)
+        Money(200000)
         Pick(form.carsComBox, "Compact Sedan")
         Pick(form.dronesComBox, "Quadrotor Drone")
         Assert.Equal({"Compact Sedan", "Quadrotor Drone"}, Names(form.vehiclesDataGrid))
         SelectRow(form.vehiclesDataGrid, "Compact Sedan")
         Press(7, form.removeVehicle)
         Assert.Equal({"Quadrotor Drone"}, Names(form.vehiclesDataGrid))
-        Assert.Equal(100000 - 5000, Funds(0))
+        Assert.Equal(200000 - 5000, Funds(0))
     End Sub
 
     <Fact>
     Public Sub CustomVehicleIsListedAndBought()
-        GiveStick(100000)
+        Money(200000)
         Using New DialogAnswers(Sub(f)
                                     Dim v = DirectCast(f, Jackpoint.newVehicle)
                                     v.newVehicleName.Text = "Scrap Buggy"
@@ -593,6 +581,6 @@ Public Class EquipmentTests
         End Using
         Assert.Contains("Scrap Buggy", form.carsComBox.Items.Cast(Of String)())
         Assert.Equal({"Scrap Buggy"}, Names(form.vehiclesDataGrid))
-        Assert.Equal(100000 - 8000, Funds(0))
+        Assert.Equal(200000 - 8000, Funds(0))
     End Sub
 End Class
