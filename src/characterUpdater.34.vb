@@ -180,7 +180,8 @@ Partial Public Class characterUpdater
                 ' The stick that will be selected after the removal pays and takes the refund;
                 ' with no other stick the refund is all the money left. (Only bought sticks,
                 ' whose names start "Credstick", are removed below.)
-                If selectedStick < credstickDataGrid.Rows.Count - 2 Then
+                If Not credstickDataGrid.Rows(selectedStick).Cells(0).Value Like "Credstick*" Then
+                ElseIf selectedStick < credstickDataGrid.Rows.Count - 2 Then
                     credstickDataGrid.Rows(selectedStick + 1).Selected = True
                 ElseIf selectedStick > 0 Then
                     credstickDataGrid.Rows(selectedStick - 1).Selected = True

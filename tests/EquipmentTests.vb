@@ -337,8 +337,10 @@ Public Class EquipmentTests
         Assert.Equal({"Resources"}, Names(form.credstickDataGrid))
         Assert.Equal(20000, Funds(0))
         ' The resources stick is not one that was bought: it stays, and still pays.
-        Press(1, form.removeCredstick)
-        Pick(form.personalWComBox, "Combat Knife")
+        Using New DialogAnswers()
+            Press(1, form.removeCredstick)
+            Pick(form.personalWComBox, "Combat Knife")
+        End Using
         Assert.Equal({"Resources"}, Names(form.credstickDataGrid))
         Assert.Equal(20000 - 40, Funds(0))
     End Sub
