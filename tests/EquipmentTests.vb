@@ -264,6 +264,27 @@ Public Class EquipmentTests
     End Sub
 
     <Fact>
+    Public Sub SkillsoftBringsItsSkillAndTakesItAway()
+        Money(20000)
+        Dim skill As String = Nothing
+        Using New DialogAnswers(Rating(2), Sub(f)
+                                               Dim picker = DirectCast(f, Jackpoint.pickASkill)
+                                               skill = picker.EFSkillComBox.SelectedItem
+                                               picker.OK.PerformClick()
+                                           End Sub)
+            Pick(form.riggingComBox, "Knowsoft")
+        End Using
+        Assert.Equal(skill, Cell(form.gearDataGrid, "Knowsoft", 7))
+        Dim row = DirectCast(form.skillsDataGrid.DataSource, DataTable).Rows(0)
+        Assert.Equal({skill, "Knowsoft", "2", ""}, {row(0), row(1), row(2), row(4)})
+        Assert.Equal(20000 - 2 * 3000, Funds(0))
+        SelectRow(form.gearDataGrid, "Knowsoft")
+        Press(6, form.removeGear)
+        Assert.Empty(DirectCast(form.skillsDataGrid.DataSource, DataTable).Rows)
+        Assert.Equal(20000, Funds(0))
+    End Sub
+
+    <Fact>
     Public Sub CustomGearIsListedAndBought()
         Money(20000)
         Using New DialogAnswers(Sub(f)
