@@ -49,10 +49,6 @@ Public Class EquipmentTests
         Return grid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) r.DefaultCellStyle.BackColor = Drawing.Color.LightGray).Select(Function(r) CStr(r.Cells(0).Value)).ToArray()
     End Function
 
-    Private Shared Function Catalogue(ByVal table As DataTable, ByVal name As String, ByVal column As Integer) As Double
-        Return CDbl(table.Select("name = '" & name.Replace("'", "''") & "'")(0)(column))
-    End Function
-
     Private Shared Function Amount(ByVal funds As Integer, Optional ByVal owner As String = "") As Action(Of Form)
         Return Sub(f)
                    Dim box = DirectCast(f, Jackpoint.credstickAmount)
