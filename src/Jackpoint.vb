@@ -236,7 +236,7 @@ Partial Public Class gmConsole
 End Class
 
 ''' <summary>
-''' Compares two ListView items by the text of one column, column 0 by default.
+''' Compares two ListView items by the number in one column, column 0 by default.
 ''' </summary>
 Friend Class ListViewItemComparer
     Implements System.Collections.IComparer
@@ -251,14 +251,14 @@ Friend Class ListViewItemComparer
     End Sub
 
     ''' <summary>
-    ''' The parameters are taken in reverse order, so the result is String.Compare(second, first).
-    ''' That sorts items in descending order of the column text.
+    ''' The parameters are taken in reverse order, so the result compares second with first.
+    ''' That sorts items in descending order of the column's number, so 10 comes before 9.
     ''' </summary>
     Public Function Compare(ByVal y As Object, ByVal x As Object) As Integer _
        Implements System.Collections.IComparer.Compare
         ' Every item must have a subitem at index col, or the subitem lookup throws.
-        Return String.Compare(CType(x, ListViewItem).SubItems(col).Text, _
-           CType(y, ListViewItem).SubItems(col).Text)
+        Return Val(CType(x, ListViewItem).SubItems(col).Text).CompareTo( _
+           Val(CType(y, ListViewItem).SubItems(col).Text))
     End Function
 
 End Class

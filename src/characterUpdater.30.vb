@@ -644,7 +644,7 @@ Partial Public Class characterUpdater
                     End If
                 End If
                 ' These spirits use the Earth Elemental formulas.
-                If spiritsDR("type") = "Desert Spirit" Or spiritsDR("type") = "Mountain Spirit" Or spiritsDR("type") = "Prairie Spirit" Then
+                If spiritsDR("type") = "Desert Spirit" Or spiritsDR("type") = "Forest Spirit" Or spiritsDR("type") = "Mountain Spirit" Or spiritsDR("type") = "Prairie Spirit" Then
                     body = spiritsDR("Force") + 4
                     quick = (spiritsDR("Force") - 2) * 2
                     str = spiritsDR("Force") + 4

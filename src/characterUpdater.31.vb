@@ -752,7 +752,7 @@ Partial Public Class characterUpdater
                 End If
 
             End If
-            If spiritsDR("type") = "Desert Spirit" Or spiritsDR("type") = "Mountain Spirit" Or spiritsDR("type") = "Prairie Spirit" Then ' the desert, mountain, pariarie spiriit stat layout
+            If spiritsDR("type") = "Desert Spirit" Or spiritsDR("type") = "Forest Spirit" Or spiritsDR("type") = "Mountain Spirit" Or spiritsDR("type") = "Prairie Spirit" Then ' the desert, forest, mountain, pariarie spiriit stat layout
                 body = spiritsDR("Force") + 4
                 quick = (spiritsDR("Force") - 2) * 2
                 str = spiritsDR("Force") + 4

@@ -398,9 +398,10 @@ Partial Public Class gmConsole
     End Sub
 
     Private Sub rollSkill_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rollSkill.Click
-        ' Comparing Count with Nothing compares it with 0, so any selected cell passes. The row
-        ' read below is the one held in skillNum.
+        ' Comparing Count with Nothing compares it with 0, so any selected cell passes. Its row
+        ' on the shown sheet is the skill rolled.
         If skillsDataGrid.SelectedCells.Count <> Nothing Then
+            skillNum = skillsDataGrid.SelectedCells(0).RowIndex
             'automatic modifiers to difficulty number
             Dim difficultyNum, diceNum As Integer
             ' Base target number before wound and pain modifiers.

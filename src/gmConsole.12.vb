@@ -44,6 +44,8 @@ Partial Public Class gmConsole
                 If stophere = False Then
                     writeACharacter(characterDR, characterWriter, characterDS)
                 End If
+                ' A file already in play blocks only itself; the next picked file is checked afresh.
+                stophere = False
             Next
             characterWriter.WriteEndElement()
             characterWriter.Flush()

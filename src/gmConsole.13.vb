@@ -70,7 +70,7 @@ Partial Public Class gmConsole
                         aCharacterWriter.WriteElementString("age", spiritsDR("age"))
                         aCharacterWriter.WriteElementString("magicType", spiritsDR("magicType"))
                         aCharacterWriter.WriteElementString("descrip", spiritsDR("descrip"))
-                        aCharacterWriter.WriteElementString("descripLength", spiritsDR("descripLength"))
+                        aCharacterWriter.WriteElementString("descripLength", spiritsDR("descrip").Length)
                         aCharacterWriter.WriteElementString("notes", spiritsDR("notes"))
                         aCharacterWriter.WriteElementString("currentInit", spiritsDR("currentInit"))
                         aCharacterWriter.WriteElementString("body", spiritsDR("body"))
@@ -391,7 +391,7 @@ Partial Public Class gmConsole
     ''' Unlike the other toggles, this one stores its flag without touching the attribute
     ''' checkboxes.
     ''' </summary>
-    Private Sub idiot_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub idiot_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles idiot.CheckedChanged
         If Not PCNPCListView.SelectedItems.Count.Equals(0) Then
             If idiot.CheckState = CheckState.Checked Then
                 If Not characterChangedAuto Then

@@ -63,11 +63,11 @@ Partial Public Class gmConsole
             ' Sub-item 4 holds the row index into the "character" table. The copied row is never
             ' added to charactersDT.
             charactersDR2.ItemArray = charactersDS.Tables("character").Rows(PCNPCListView.Items(c).SubItems(4).Text).ItemArray
-            ' Column 3 gives the character's own file name. That file's first character row wins
+            ' The name gives the character's own file name. That file's first character row wins
             ' over the list row.
-            If System.IO.File.Exists((AppDomain.CurrentDomain.BaseDirectory & "Jackpoint Files\Characters\" + charactersDR2.Item(3) + ".jpf")) Then
+            If System.IO.File.Exists((AppDomain.CurrentDomain.BaseDirectory & "Jackpoint Files\Characters\" + charactersDR2.Item("name") + ".jpf")) Then
                 Dim charactersDS2 As DataSet = New DataSet
-                charactersDS2.ReadXml(AppDomain.CurrentDomain.BaseDirectory & "Jackpoint Files\Characters\" + charactersDR2.Item(3) + ".jpf")
+                charactersDS2.ReadXml(AppDomain.CurrentDomain.BaseDirectory & "Jackpoint Files\Characters\" + charactersDR2.Item("name") + ".jpf")
                 Dim charactersDR3 As DataRow = charactersDS2.Tables("character").Rows(0)
                 writeACharacter(charactersDR3, charactersXW, charactersDS2)
             Else

@@ -7,6 +7,7 @@ Partial Public Class gmConsole
         ' XmlWriter.Create truncates the shared characters file as soon as this line runs, before
         ' any dialog is shown. From here on the file holds only what this method writes back.
         Dim writer As XmlWriter = XmlWriter.Create(System.AppDomain.CurrentDomain.BaseDirectory & "Jackpoint Files\Characters\Characters.jpf")
+        Try
 
         writer.WriteStartDocument()
         writer.WriteStartElement("characters")
@@ -187,8 +188,8 @@ Partial Public Class gmConsole
                             End If
                         End If
 
-                        ' These three types use the same formulas as Earth Elemental.
-                        If newSpiritDR.Item("type") = "Desert Spirit" Or newSpiritDR.Item("type") = "Mountain Spirit" Or newSpiritDR.Item("type") = "Prairie Spirit" Then
+                        ' These four types use the same formulas as Earth Elemental.
+                        If newSpiritDR.Item("type") = "Desert Spirit" Or newSpiritDR.Item("type") = "Forest Spirit" Or newSpiritDR.Item("type") = "Mountain Spirit" Or newSpiritDR.Item("type") = "Prairie Spirit" Then
                             bodyLevel = getSpiritStats.forceOfSpirit.Value + 4
                             quickLevel = ((getSpiritStats.forceOfSpirit.Value - 2) * 2)
                             strLevel = getSpiritStats.forceOfSpirit.Value + 4
@@ -517,10 +518,9 @@ Partial Public Class gmConsole
                 ' such file exists, the character is reported as a spirit or a clone.
                 If System.IO.File.Exists(System.AppDomain.CurrentDomain.BaseDirectory & "Jackpoint Files\Characters\" & PCNPCListView.SelectedItems(0).SubItems(2).Text & ".jpf") = True Then
                     spiritCharactersDS.ReadXml(System.AppDomain.CurrentDomain.BaseDirectory & "Jackpoint Files\Characters\" & PCNPCListView.SelectedItems(0).SubItems(2).Text & ".jpf")
-                    ' A character file whose DataSet holds 11 or fewer tables is treated as owning
-                    ' no spirits. stophere then skips everything below, including closing the
-                    ' writer.
-                    If spiritCharactersDS.Tables.Count <= 11 Then
+                    ' A character file whose DataSet holds 13 or fewer tables (no spirit table) owns
+                    ' no spirits. stophere then skips everything below.
+                    If spiritCharactersDS.Tables.Count <= 13 Then
                         MsgBox("The currently selected character has no spirits to put into play.", MsgBoxStyle.Exclamation, "Warning")
                         stophere = True
                     End If
@@ -549,7 +549,6 @@ Partial Public Class gmConsole
                                 End If
                                 spiritDRPosition = spiritDRPosition + 1
                             Next
-                        End If
 
                         ' The filters set above have already chosen the spell, power and weapon
                         ' rows. This row has to be the same position, so both steps depend on
@@ -579,7 +578,7 @@ Partial Public Class gmConsole
                             writer.WriteElementString("age", spiritsDR2.Item("age"))
                             writer.WriteElementString("magicType", spiritsDR2.Item("magicType"))
                             writer.WriteElementString("descrip", spiritsDR2.Item("descrip"))
-                            writer.WriteElementString("descripLength", spiritsDR2.Item("descripLength"))
+                            writer.WriteElementString("descripLength", spiritsDR2.Item("descrip").Length)
                             writer.WriteElementString("notes", spiritsDR2.Item("notes"))
                             writer.WriteElementString("currentInit", spiritsDR2.Item("currentInit"))
 
@@ -645,8 +644,8 @@ Partial Public Class gmConsole
                             writer.WriteElementString("rigging", spiritsDR2.Item("rigging"))
                             writer.WriteElementString("decking", spiritsDR2.Item("decking"))
                             writer.WriteElementString("idiot", spiritsDR2.Item("idiot"))
-                            writer.WriteElementString("editingPain", charactersDR.Item("editingPain"))
-                            writer.WriteElementString("adrenalinPump", charactersDR.Item("adrenalinPump"))
+                            writer.WriteElementString("editingPain", spiritsDR2.Item("editingPain"))
+                            writer.WriteElementString("adrenalinPump", spiritsDR2.Item("adrenalinPump"))
                             writer.WriteElementString("inAnimalForm", spiritsDR2.Item("inAnimalForm"))
                             writer.WriteElementString("nuyen", spiritsDR2.Item("nuyen"))
 
@@ -807,6 +806,7 @@ Partial Public Class gmConsole
                             writer.WriteEndElement()
                             writer.Flush()
                         End If
+                        End If 'pickASpirit
 
                         ' This closes the characters root whether or not the spirit was written.
                         writer.WriteEndElement()
@@ -823,6 +823,11 @@ Partial Public Class gmConsole
                 MsgBox("There is no character currently selected.", MsgBoxStyle.Exclamation, "Warning")
             End If
         End If
+        Finally
+            ' Closing ends the characters root too, so a cancel or refusal above leaves every row
+            ' already written back.
+            writer.Close()
+        End Try
 
         'reset the charactersDS so that it will not have additions from adding a character to the game that aren't there.
         createCharactersDS()

@@ -3,7 +3,7 @@ Partial Public Class gmConsole
 
     Private Sub gmConsole_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         campaignNotesTextBox.Visible = False
-        TN.Text = 4
+        TN.Value = 4
         ' Every roll option starts checked.
         openTestRoll.CheckState = CheckState.Checked
         bRollAug.CheckState = CheckState.Checked
@@ -42,7 +42,7 @@ Partial Public Class gmConsole
         charactersDS = charactersDS1.Copy
         charactersDT = charactersDS.Tables("character")
         charIdCount = 0  ' the counter for the id column.
-        ' The display number starts at 1 and the id at 0; the third row shows 3 and stores id 2.
+        ' The display number counts down to 1 from the top, the id up from 0; of three rows the third shows 1 and stores id 2.
         PCcount = 1
         If charactersDS.Tables.Count <> Nothing Then
             For Each charactersDR In charactersDT.Rows
@@ -51,7 +51,7 @@ Partial Public Class gmConsole
                 PCListViewItem = New ListViewItem
                 PCListViewItem.Checked = True
                 ' Item text is subitem 0, so these land at 1 to 4: number, name, initiative, id.
-                PCListViewItem.SubItems.Add(CStr(PCcount))
+                PCListViewItem.SubItems.Add(CStr(charactersDT.Rows.Count + 1 - PCcount))
                 PCListViewItem.SubItems.Add(charactersDR.Item("name"))
                 PCListViewItem.SubItems.Add(charactersDR.Item("currentInit"))
                 PCListViewItem.SubItems.Add(CStr(charIdCount))

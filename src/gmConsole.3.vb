@@ -167,6 +167,8 @@ Partial Public Class gmConsole
             ' These checkboxes are set while characterChangedAuto is True. The attribute block
             ' below reads the stored row values, not these checkboxes.
             editingPainCheckBox.Checked = charactersDT.Rows(PCNPCnum).Item("editingPain")
+            ' The pain editor in use is the shown character's, for Roll Skill and the damage boxes.
+            painEditor = editingPainCheckBox.Checked
             adrenalinCheckBox.Checked = charactersDT.Rows(PCNPCnum).Item("adrenalinPump")
 
             'All of these are mappings, for when the character goes into an in-vehicle (or in-animal) land battle:

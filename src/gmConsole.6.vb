@@ -27,15 +27,15 @@ Partial Public Class gmConsole
 					' Column 4 holds the character's row index in charactersDT. Every lookup below
 					' depends on it.
 					Dim tempnum As Integer = CInt(PCNPCListView.Items(g).SubItems(4).Text)
-					' The checkbox handlers store these flags as the strings "true" and "false",
-					' so they are compared as text.
-					If charactersDT.Rows(tempnum)("initChecked") = "true"
+					' The checkbox handlers store these flags as "true"/"false" and the character
+					' form as "True"/"False", so they are read as Booleans.
+					If CBool(charactersDT.Rows(tempnum)("initChecked"))
 						initcheck = charactersDT.Rows(tempnum)("augInitDice")
 					Else
 						initcheck = charactersDT.Rows(tempnum)("initDice")
 					End If
                     If charactersDT.Rows(tempnum)("inAnimalForm") = False
-                    	Dim isAugmented As Boolean = CBool(charactersDT.Rows(tempnum)("reactChecked") = "true")
+                    	Dim isAugmented As Boolean = CBool(charactersDT.Rows(tempnum)("reactChecked"))
 						If isaugmented = True Then
 							reactmod = charactersDT.Rows(tempnum)("augReact")
 						Else
@@ -51,9 +51,12 @@ Partial Public Class gmConsole
 					For initcheck = initcheck - 1 To 0 Step -1
 					    reactmod = reactmod + sRoll(initcheck)
 					Next
-					' When painEditor is set, no damage penalty applies. Otherwise stun and
-					' physical each cost 1, 2 or 3 points, for at most -6 in total.
-					If Not painEditor Then
+					' When the row's own pain editor is on, no damage penalty applies. Otherwise stun
+					' and physical each cost 1, 2 or 3 points, for at most -6 in total. damageComp is
+					' the row's own; the reselect at the end scans the shown character again.
+					PCNPCnum = tempnum
+					checkCyberware()
+					If Not CBool(charactersDT.Rows(tempnum)("editingPain")) Then
 						If charactersDT.Rows(tempnum)("stun") > 0 Then
 							' Damage is reduced by damageComp before the thresholds are checked,
 							' e.g. stun 7 with damageComp 2 is 5, which costs 2. Any nonzero
@@ -144,10 +147,10 @@ Partial Public Class gmConsole
 							If chooser = 1 Then
 								swapDown(PCNPCListView.CheckedItems(firstcontrol), PCNPCListView.CheckedItems(secondcontrol))
 							End if	
-						ElseIf charactersDT.Rows(firstcontrolnum)("react") < charactersDT.Rows(secondcontrolnum)("react") Then
+						ElseIf CInt(charactersDT.Rows(firstcontrolnum)("react")) < CInt(charactersDT.Rows(secondcontrolnum)("react")) Then
 							swapDown(PCNPCListView.CheckedItems(firstcontrol), PCNPCListView.CheckedItems(secondcontrol))
 						End if	
-					ElseIf charactersDT.Rows(firstcontrolnum)("augReact") < charactersDT.Rows(secondcontrolnum)("augReact") Then
+					ElseIf CInt(charactersDT.Rows(firstcontrolnum)("augReact")) < CInt(charactersDT.Rows(secondcontrolnum)("augReact")) Then
 						swapDown(PCNPCListView.CheckedItems(firstcontrol), PCNPCListView.CheckedItems(secondcontrol))
 					End If
 				End if	

@@ -43,10 +43,10 @@ Partial Public Class gmConsole
                             If chooseSlower = 1 Then
                                 swapUp(PCNPCListView.SelectedItems(0), PCNPCListView.Items(swapIndex))
                             End If
-                        ElseIf charactersDT.Rows(selected).Item("react") > charactersDT.Rows(swap).Item("react") Then
+                        ElseIf CInt(charactersDT.Rows(selected).Item("react")) > CInt(charactersDT.Rows(swap).Item("react")) Then
                             swapUp(PCNPCListView.SelectedItems(0), PCNPCListView.Items(swapIndex))
                         End If
-                    ElseIf charactersDT.Rows(selected).Item("augReact") > charactersDT.Rows(swap).Item("augReact") Then
+                    ElseIf CInt(charactersDT.Rows(selected).Item("augReact")) > CInt(charactersDT.Rows(swap).Item("augReact")) Then
                         swapUp(PCNPCListView.SelectedItems(0), PCNPCListView.Items(swapIndex))
                     End If
 
@@ -93,10 +93,10 @@ Partial Public Class gmConsole
                             If chooseSlower = 1 Then
                                 swapDown(PCNPCListView.SelectedItems(0), PCNPCListView.Items(swapIndex))
                             End If
-                        ElseIf charactersDT.Rows(selected).Item("react") < charactersDT.Rows(swap).Item("react") Then
+                        ElseIf CInt(charactersDT.Rows(selected).Item("react")) < CInt(charactersDT.Rows(swap).Item("react")) Then
                             swapDown(PCNPCListView.SelectedItems(0), PCNPCListView.Items(swapIndex))
                         End If
-                    ElseIf charactersDT.Rows(selected).Item("augReact") < charactersDT.Rows(swap).Item("augReact") Then
+                    ElseIf CInt(charactersDT.Rows(selected).Item("augReact")) < CInt(charactersDT.Rows(swap).Item("augReact")) Then
                         swapDown(PCNPCListView.SelectedItems(0), PCNPCListView.Items(swapIndex))
                     End If
 
@@ -240,8 +240,8 @@ Partial Public Class gmConsole
 
             'Move the PC/NPC to the position in the listview
             If PCNPCListView.SelectedItems(0).SubItems(1).Text > 1 Then
-                Dim itemIndex As Integer = PCNPCListView.SelectedItems(0).Index - 1
-                ' After damage, a character whose initiative fell below the one above moves down
+                Dim itemIndex As Integer = PCNPCListView.SelectedItems(0).Index + 1
+                ' After damage, a character whose initiative fell below the one behind moves down
                 ' one slot per click. A larger drop needs further clicks.
                 If PCNPCListView.SelectedItems(0).SubItems(3).Text < PCNPCListView.Items(itemIndex).SubItems(3).Text Then
                     swapDown(PCNPCListView.SelectedItems(0), PCNPCListView.Items(itemIndex))
@@ -293,7 +293,7 @@ Partial Public Class gmConsole
 
             'Move the PC/NPC to the position in the listview
             If PCNPCListView.SelectedItems(0).SubItems(1).Text > 1 Then
-                Dim itemIndex As Integer = PCNPCListView.SelectedItems(0).Index - 1
+                Dim itemIndex As Integer = PCNPCListView.SelectedItems(0).Index + 1
                 If PCNPCListView.SelectedItems(0).SubItems(3).Text < PCNPCListView.Items(itemIndex).SubItems(3).Text Then
                     swapDown(PCNPCListView.SelectedItems(0), PCNPCListView.Items(itemIndex))
                     PCNPCListView.ListViewItemSorter = New ListViewItemComparer(1)
@@ -344,7 +344,7 @@ Partial Public Class gmConsole
 
             'Move the PC/NPC to the position in the listview
             If PCNPCListView.SelectedItems(0).SubItems(1).Text > 1 Then
-                Dim itemIndex As Integer = PCNPCListView.SelectedItems(0).Index - 1
+                Dim itemIndex As Integer = PCNPCListView.SelectedItems(0).Index + 1
                 If PCNPCListView.SelectedItems(0).SubItems(3).Text < PCNPCListView.Items(itemIndex).SubItems(3).Text Then
                     swapDown(PCNPCListView.SelectedItems(0), PCNPCListView.Items(itemIndex))
                     PCNPCListView.ListViewItemSorter = New ListViewItemComparer(1)
@@ -392,7 +392,7 @@ Partial Public Class gmConsole
 
             'Move the PC/NPC to the position in the listview
             If PCNPCListView.SelectedItems(0).SubItems(1).Text > 1 Then
-                Dim itemIndex As Integer = PCNPCListView.SelectedItems(0).Index - 1
+                Dim itemIndex As Integer = PCNPCListView.SelectedItems(0).Index + 1
                 If PCNPCListView.SelectedItems(0).SubItems(3).Text < PCNPCListView.Items(itemIndex).SubItems(3).Text Then
                     swapDown(PCNPCListView.SelectedItems(0), PCNPCListView.Items(itemIndex))
                     PCNPCListView.ListViewItemSorter = New ListViewItemComparer(1)
@@ -441,7 +441,7 @@ Partial Public Class gmConsole
 
             'Move the PC/NPC to the position in the listview
             If PCNPCListView.SelectedItems(0).SubItems(1).Text > 1 Then
-                Dim itemIndex As Integer = PCNPCListView.SelectedItems(0).Index - 1
+                Dim itemIndex As Integer = PCNPCListView.SelectedItems(0).Index + 1
                 If PCNPCListView.SelectedItems(0).SubItems(3).Text < PCNPCListView.Items(itemIndex).SubItems(3).Text Then
                     swapDown(PCNPCListView.SelectedItems(0), PCNPCListView.Items(itemIndex))
                     PCNPCListView.ListViewItemSorter = New ListViewItemComparer(1)

@@ -55,16 +55,15 @@ Partial Public Class gmConsole
             checkDamageBoxes(charactersDT.Rows(PCNPCnum).Item("physical"), charactersDT.Rows(PCNPCnum).Item("stun"))
 
             ' Pin sorting only runs when column 1 of the selected item is above 1. Only the item
-            ' directly ahead is compared, so one click moves the item past at most that neighbour
+            ' directly behind is compared, so one click moves the item past at most that neighbour
             ' before the full sort.
             If CDbl(PCNPCListView.SelectedItems.Item(0).SubItems(1).Text) > 1 Then
                 'Pin sorting, check if the index item ahead of the selected item (is below) if so then re sort
-                Dim index As Integer = PCNPCListView.SelectedItems.Item(0).Index() - 1
+                Dim index As Integer = PCNPCListView.SelectedItems.Item(0).Index() + 1
                 ' The test compares the column 3 text as strings, not numbers, so it only orders
                 ' like numbers while every pain has the same width. The zero prefix keeps values
                 ' under 10 at two characters, and a bare "0" still sorts before every two-digit
-                ' value. AndAlso skips the item lookup when the selected item is already first in
-                ' the list.
+                ' value.
                 If index >= 0 AndAlso PCNPCListView.SelectedItems.Item(0).SubItems(3).Text < PCNPCListView.Items.Item(index).SubItems(3).Text Then
                     swapDown(PCNPCListView.SelectedItems.Item(0), PCNPCListView.Items.Item(index))
                     ' Assigning a comparer to ListViewItemSorter sorts the whole list at once by
@@ -113,7 +112,7 @@ Partial Public Class gmConsole
             checkDamageBoxes(charactersDT.Rows(PCNPCnum).Item("physical"), charactersDT.Rows(PCNPCnum).Item("stun"))
             If CDbl(PCNPCListView.SelectedItems.Item(0).SubItems(1).Text) > 1 Then
                 'Pin sorting, check if the index item ahead of the selected item (is below) if so then re sort
-                Dim index As Integer = PCNPCListView.SelectedItems.Item(0).Index() - 1
+                Dim index As Integer = PCNPCListView.SelectedItems.Item(0).Index() + 1
                 If index >= 0 AndAlso PCNPCListView.SelectedItems.Item(0).SubItems(3).Text < PCNPCListView.Items.Item(index).SubItems(3).Text Then
                     swapDown(PCNPCListView.SelectedItems.Item(0), PCNPCListView.Items.Item(index))
                     PCNPCListView.ListViewItemSorter = New ListViewItemComparer(1)
@@ -159,7 +158,7 @@ Partial Public Class gmConsole
             checkDamageBoxes(charactersDT.Rows(PCNPCnum).Item("physical"), charactersDT.Rows(PCNPCnum).Item("stun"))
             If CDbl(PCNPCListView.SelectedItems.Item(0).SubItems(1).Text) > 1 Then
                 'Pin sorting, check if the index item ahead of the selected item (is below) if so then re sort
-                Dim index As Integer = PCNPCListView.SelectedItems.Item(0).Index() - 1
+                Dim index As Integer = PCNPCListView.SelectedItems.Item(0).Index() + 1
                 If index >= 0 AndAlso PCNPCListView.SelectedItems.Item(0).SubItems(3).Text < PCNPCListView.Items.Item(index).SubItems(3).Text Then
                     swapDown(PCNPCListView.SelectedItems.Item(0), PCNPCListView.Items.Item(index))
                     PCNPCListView.ListViewItemSorter = New ListViewItemComparer(1)
@@ -205,7 +204,7 @@ Partial Public Class gmConsole
             checkDamageBoxes(charactersDT.Rows(PCNPCnum).Item("physical"), charactersDT.Rows(PCNPCnum).Item("stun"))
             If CDbl(PCNPCListView.SelectedItems.Item(0).SubItems(1).Text) > 1 Then
                 'Pin sorting, check if the index item ahead of the selected item (is below) if so then re sort
-                Dim index As Integer = PCNPCListView.SelectedItems.Item(0).Index() - 1
+                Dim index As Integer = PCNPCListView.SelectedItems.Item(0).Index() + 1
                 If index >= 0 AndAlso PCNPCListView.SelectedItems.Item(0).SubItems(3).Text < PCNPCListView.Items.Item(index).SubItems(3).Text Then
                     swapDown(PCNPCListView.SelectedItems.Item(0), PCNPCListView.Items.Item(index))
                     PCNPCListView.ListViewItemSorter = New ListViewItemComparer(1)
@@ -291,7 +290,7 @@ Partial Public Class gmConsole
             checkDamageBoxes(charactersDT.Rows(PCNPCnum).Item("physical"), charactersDT.Rows(PCNPCnum).Item("stun"))
             If CDbl(PCNPCListView.SelectedItems.Item(0).SubItems(1).Text) > 1 Then
                 'Pin sorting, check if the index item ahead of the selected item (is below) if so then re sort
-                Dim index As Integer = PCNPCListView.SelectedItems.Item(0).Index() - 1
+                Dim index As Integer = PCNPCListView.SelectedItems.Item(0).Index() + 1
                 If index >= 0 AndAlso PCNPCListView.SelectedItems.Item(0).SubItems(3).Text < PCNPCListView.Items.Item(index).SubItems(3).Text Then
                     swapDown(PCNPCListView.SelectedItems.Item(0), PCNPCListView.Items.Item(index))
                     PCNPCListView.ListViewItemSorter = New ListViewItemComparer(1)
@@ -338,7 +337,7 @@ Partial Public Class gmConsole
             checkDamageBoxes(charactersDT.Rows(PCNPCnum).Item("physical"), charactersDT.Rows(PCNPCnum).Item("stun"))
             If CDbl(PCNPCListView.SelectedItems.Item(0).SubItems(1).Text) > 1 Then
                 'Pin sorting, check if the index item ahead of the selected item (is below) if so then re sort
-                Dim index As Integer = PCNPCListView.SelectedItems.Item(0).Index() - 1
+                Dim index As Integer = PCNPCListView.SelectedItems.Item(0).Index() + 1
                 If index >= 0 AndAlso PCNPCListView.SelectedItems.Item(0).SubItems(3).Text < PCNPCListView.Items.Item(index).SubItems(3).Text Then
                     swapDown(PCNPCListView.SelectedItems.Item(0), PCNPCListView.Items.Item(index))
                     PCNPCListView.ListViewItemSorter = New ListViewItemComparer(1)
@@ -387,7 +386,7 @@ Partial Public Class gmConsole
             checkDamageBoxes(charactersDT.Rows(PCNPCnum).Item("physical"), charactersDT.Rows(PCNPCnum).Item("stun"))
             If CDbl(PCNPCListView.SelectedItems.Item(0).SubItems(1).Text) > 1 Then
                 'Pin sorting, check if the index item ahead of the selected item (is below) if so then re sort
-                Dim index As Integer = PCNPCListView.SelectedItems.Item(0).Index() - 1
+                Dim index As Integer = PCNPCListView.SelectedItems.Item(0).Index() + 1
                 If index >= 0 AndAlso PCNPCListView.SelectedItems.Item(0).SubItems(3).Text < PCNPCListView.Items.Item(index).SubItems(3).Text Then
                     swapDown(PCNPCListView.SelectedItems.Item(0), PCNPCListView.Items.Item(index))
                     PCNPCListView.ListViewItemSorter = New ListViewItemComparer(1)
@@ -434,7 +433,7 @@ Partial Public Class gmConsole
             checkDamageBoxes(charactersDT.Rows(PCNPCnum).Item("physical"), charactersDT.Rows(PCNPCnum).Item("stun"))
             If CDbl(PCNPCListView.SelectedItems.Item(0).SubItems(1).Text) > 1 Then
                 'Pin sorting, check if the index item ahead of the selected item (is below) if so then re sort
-                Dim index As Integer = PCNPCListView.SelectedItems.Item(0).Index() - 1
+                Dim index As Integer = PCNPCListView.SelectedItems.Item(0).Index() + 1
                 If index >= 0 AndAlso PCNPCListView.SelectedItems.Item(0).SubItems(3).Text < PCNPCListView.Items.Item(index).SubItems(3).Text Then
                     swapDown(PCNPCListView.SelectedItems.Item(0), PCNPCListView.Items.Item(index))
                     PCNPCListView.ListViewItemSorter = New ListViewItemComparer(1)
@@ -481,7 +480,7 @@ Partial Public Class gmConsole
             checkDamageBoxes(charactersDT.Rows(PCNPCnum).Item("physical"), charactersDT.Rows(PCNPCnum).Item("stun"))
             If CDbl(PCNPCListView.SelectedItems.Item(0).SubItems(1).Text) > 1 Then
                 'Pin sorting, check if the index item ahead of the selected item (is below) if so then re sort
-                Dim index As Integer = PCNPCListView.SelectedItems.Item(0).Index() - 1
+                Dim index As Integer = PCNPCListView.SelectedItems.Item(0).Index() + 1
                 If index >= 0 AndAlso PCNPCListView.SelectedItems.Item(0).SubItems(3).Text < PCNPCListView.Items.Item(index).SubItems(3).Text Then
                     swapDown(PCNPCListView.SelectedItems.Item(0), PCNPCListView.Items.Item(index))
                     PCNPCListView.ListViewItemSorter = New ListViewItemComparer(1)
@@ -531,7 +530,7 @@ Partial Public Class gmConsole
             checkDamageBoxes(charactersDT.Rows(PCNPCnum).Item("physical"), charactersDT.Rows(PCNPCnum).Item("stun"))
             If CDbl(PCNPCListView.SelectedItems.Item(0).SubItems(1).Text) > 1 Then
                 'Pin sorting, check if the index item ahead of the selected item (is below) if so then re sort
-                Dim index As Integer = PCNPCListView.SelectedItems.Item(0).Index() - 1
+                Dim index As Integer = PCNPCListView.SelectedItems.Item(0).Index() + 1
                 If index >= 0 AndAlso PCNPCListView.SelectedItems.Item(0).SubItems(3).Text < PCNPCListView.Items.Item(index).SubItems(3).Text Then
                     swapDown(PCNPCListView.SelectedItems.Item(0), PCNPCListView.Items.Item(index))
                     PCNPCListView.ListViewItemSorter = New ListViewItemComparer(1)

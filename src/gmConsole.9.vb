@@ -43,9 +43,9 @@ Partial Public Class gmConsole
                 End If
             End If
             checkDamageBoxes(CInt(charactersDT.Rows(PCNPCnum)("physical")), CInt(charactersDT.Rows(PCNPCnum)("stun")))
-            ' Only rows whose column 1 value is above 1 are compared with the row directly above.
+            ' Only rows whose column 1 value is above 1 are compared with the row directly below.
             If CDbl(PCNPCListView.SelectedItems(0).SubItems(1).Text) > 1 Then
-                Dim currentIndex As Integer = PCNPCListView.SelectedItems(0).Index - 1
+                Dim currentIndex As Integer = PCNPCListView.SelectedItems(0).Index + 1
                 If PCNPCListView.SelectedItems(0).SubItems(3).Text < PCNPCListView.Items(currentIndex).SubItems(3).Text Then
                     swapDown(PCNPCListView.SelectedItems(0), PCNPCListView.Items(currentIndex))
                     ' Assigning a comparer makes the ListView sort once by column 1. Clearing it
@@ -95,7 +95,7 @@ Partial Public Class gmConsole
             End If
             checkDamageBoxes(CInt(charactersDT.Rows(PCNPCnum)("physical")), CInt(charactersDT.Rows(PCNPCnum)("stun")))
             If CDbl(PCNPCListView.SelectedItems(0).SubItems(1).Text) > 1 Then
-                Dim currentIndex As Integer = PCNPCListView.SelectedItems(0).Index - 1
+                Dim currentIndex As Integer = PCNPCListView.SelectedItems(0).Index + 1
                 If PCNPCListView.SelectedItems(0).SubItems(3).Text < PCNPCListView.Items(currentIndex).SubItems(3).Text Then
                     swapDown(PCNPCListView.SelectedItems(0), PCNPCListView.Items(currentIndex))
                     PCNPCListView.ListViewItemSorter = New ListViewItemComparer(1)
@@ -143,7 +143,7 @@ Partial Public Class gmConsole
             End If
             checkDamageBoxes(CInt(charactersDT.Rows(PCNPCnum)("physical")), CInt(charactersDT.Rows(PCNPCnum)("stun")))
             If CDbl(PCNPCListView.SelectedItems(0).SubItems(1).Text) > 1 Then
-                Dim currentIndex As Integer = PCNPCListView.SelectedItems(0).Index - 1
+                Dim currentIndex As Integer = PCNPCListView.SelectedItems(0).Index + 1
                 If PCNPCListView.SelectedItems(0).SubItems(3).Text < PCNPCListView.Items(currentIndex).SubItems(3).Text Then
                     swapDown(PCNPCListView.SelectedItems(0), PCNPCListView.Items(currentIndex))
                     PCNPCListView.ListViewItemSorter = New ListViewItemComparer(1)
@@ -330,15 +330,15 @@ Partial Public Class gmConsole
             Array.Sort(diceArray)
             Array.Sort(diceArray2)
 
-            ' The arrays are sorted ascending, so failed dice sit at the lowest indexes.
-            ' Overwriting the first failedTotal slots replaces exactly the failures and keeps the
-            ' successes.
-            For failedSoFar = 0 To failedTotal - 1
+            ' The arrays are sorted ascending, so failed dice sit at the lowest indexes, just after
+            ' rollD6's empty slot 0. Overwriting the failedTotal slots from 1 replaces exactly the
+            ' failures and keeps the successes.
+            For failedSoFar = 1 To failedTotal
                 GlobalDice2(failedSoFar) = diceArray(failedSoFar)
             Next
-            ' Rerolled pool dice are put back only when the combat pool field is above 0.
-            If CDbl(numOfCPool.Text) > 0 Then
-                For failedSoFar = 0 To poolFailedTotal - 1
+            ' Rerolled pool dice are put back whenever the roll used pool dice, of any pool.
+            If numOfPooldice > 0 Then
+                For failedSoFar = 1 To poolFailedTotal
                     GlobalDice3(failedSoFar) = diceArray2(failedSoFar)
                 Next
                 Array.Sort(GlobalDice3)
@@ -413,9 +413,9 @@ Partial Public Class gmConsole
         Dim successTotal As Integer = 0
         failedTotal = 0
         poolFailedTotal = 0
-        For successFrom = 0 To incomingEnd
+        For successFrom = 1 To incomingEnd
             ' A die meeting or beating TN is a success. Base and pool failures are counted
-            ' separately so each group can be rerolled.
+            ' separately so each group can be rerolled. Slot 0 is rollD6's empty slot, not a die.
             If incomingArray(successFrom) >= TN.Value Then
                 successTotal = successTotal + 1
             Else
@@ -424,7 +424,7 @@ Partial Public Class gmConsole
         Next
         If numOfPooldice > 0 Then
             Dim poolEnd As Integer = GlobalDice3.Length - 1
-            For successFrom = 0 To poolEnd
+            For successFrom = 1 To poolEnd
                 If GlobalDice3(successFrom) >= TN.Value Then
                     successTotal = successTotal + 1
                 Else
@@ -432,15 +432,6 @@ Partial Public Class gmConsole
                 End If
             Next
         End If
-        ' A lone failure in either group is reset to 0, so it is never offered for reroll. Two or
-        ' more failures stay as counted.
-        If failedTotal = 1 Then
-            failedTotal = 0
-        End If
-        If poolFailedTotal = 1 Then
-            poolFailedTotal = 0
-        End If
-
         successes.Text = CStr(successTotal)
     End Sub
 
