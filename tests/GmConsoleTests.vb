@@ -530,6 +530,36 @@ Public Class GmConsoleTests
     End Sub
 
     <Fact>
+    Public Sub CharacterFormSavesAndPrintsAForestSpiritWithTheLandSpiritStats()
+        Dim stuffPath As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Jackpoint Files", "DBs", "Stuff.jpf")
+        Dim stuff As String = File.ReadAllText(stuffPath)
+        made.AddRange({Path.Combine(folder, "Druid.jpf"), Path.Combine(folder, "Druid.xml")})
+        Try
+            menu.characterCreatorBtn.PerformClick()
+            Dim form As Jackpoint.characterUpdater = Forms.characterUpdater
+            form.characterName.Text = "Druid"
+            form.spendingCheckBox.Checked = False
+            form.spiritsComBox.SelectedItem = "Forest Spirit"
+            Answer(Sub() GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.spiritsComBox, {EventArgs.Empty}),
+                   SpiritStats("Oak", 4, 1))
+            Answer(Sub()
+                       Try
+                           form.saveCharacter.PerformClick()
+                       Catch unshown As ComponentModel.Win32Exception
+                           ' Under Mono no program is there to show the printed sheet; both files are written by then.
+                       End Try
+                   End Sub)
+            For Each printed In made.Skip(made.Count - 2)
+                Dim sheet As New DataSet
+                sheet.ReadXml(printed)
+                Assert.Equal({"8", "8", "4"}, {"body", "str", "intel"}.Select(Function(f) sheet.Tables("spirit").Rows(0)(f)))
+            Next
+        Finally
+            File.WriteAllText(stuffPath, stuff)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub RollSkillRollsTheSkillChosenOnTheShownSheet()
         Sheet("Alpha", "skill=Pistols|Combat|5|Quick|-", "skill=Rifles|Combat|4|Quick|-", "skill=Stealth|Active|3|Quick|-", "skill=Etiquette|Social|6|Charisma|-")
         Sheet("Bravo", "skill=Biotech|Knowledge|2|Intelligence|-")
