@@ -546,7 +546,7 @@ Public Class GmConsoleTests
                        Try
                            form.saveCharacter.PerformClick()
                        Catch unshown As ComponentModel.Win32Exception
-                           ' Under Mono no program is there to show the printed sheet; both files are written by then.
+                           ' Without an xdg-open the printed sheet cannot be shown; both files are written by then.
                        End Try
                    End Sub)
             For Each printed In made.Skip(made.Count - 2)
