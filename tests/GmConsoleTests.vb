@@ -436,6 +436,12 @@ Public Class GmConsoleTests
         Answer(AddressOf con.addSpiritToPlay.PerformClick, DialogAnswers.Press(DialogResult.No), PickSpirit("Woody"))
         Assert.Equal({"Alpha", "Bravo", "Charlie", "Gust", "Woody"}, Names())
         Assert.Equal("Forest Spirit", Saved("Woody", "type"))
+        SelectRow("Woody")
+        Assert.Equal({"Woody", "4"}, {con.characterName.Text, con.BodNat.Text})
+        Dice(1, 1)
+        Init()
+        Assert.Equal({"Gust", "Woody", "Bravo", "Charlie", "Alpha"}, Names())
+        Assert.Equal({"27", "25", "09", "08", "04"}, Column(3))
     End Sub
 
     <Fact>
