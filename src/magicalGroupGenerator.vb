@@ -115,7 +115,7 @@ Public Class magicalGroupGenerator
             saveFile.Write(TextBox1.Text)
             saveFile.Close()
         End If
-        MsgBox("Your magical group has been successfully saved.", MsgBoxStyle.Information, "Woo-Hoo!")
+        If mgPath <> "" Then MsgBox("Your magical group has been successfully saved.", MsgBoxStyle.Information, "Woo-Hoo!")
     End Sub
 
     Private Sub generate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles generate.Click

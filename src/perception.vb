@@ -10,8 +10,8 @@ Public Class perception
     ''' </summary>
     Dim changedAutomatically As Boolean = False
     ''' <summary>
-    ''' Row position in perceptionDT of the selected character, taken from the hidden id in
-    ''' SubItems(4).
+    ''' Row position in perceptionDT of the selected character, which is its position in the
+    ''' list.
     ''' </summary>
     Dim PCNPCnum As Integer = 0
     ''' <summary>
@@ -159,9 +159,9 @@ Public Class perception
 
     Private Sub charactersListView_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles charactersListView.SelectedIndexChanged
         If charactersListView.SelectedItems.Count > 0 Then
-            ' The id text is used directly as a row index, so ids must equal the row positions 0,
-            ' 1, 2 in perceptionDT.
-            PCNPCnum = charactersListView.SelectedItems.Item(0).SubItems(4).Text
+            ' The list holds the rows of perceptionDT in the same order, so the item's position is
+            ' the row index.
+            PCNPCnum = charactersListView.SelectedItems.Item(0).Index
             ' Setting Checked below fires each control's CheckedChanged; the flag stops those
             ' handlers from writing to the row being read.
             changedAutomatically = True
@@ -269,7 +269,7 @@ Public Class perception
         changedAutomatically = True
 
         Dim i As Integer = 0
-        ' For each list row, j counts the non-matching rows before the one whose id matches. If no
+        ' For each list row, cDT becomes the id of the perceptionDT row whose id matches. If no
         ' row matches, cDT stays 0.
         For i = 0 To charactersListView.Items.Count - 1
             Dim j As Integer = 0
@@ -277,7 +277,7 @@ Public Class perception
 
             For Each perceptionDR In perceptionDT.Rows
                 If perceptionDR.Item(0) = charactersListView.Items(i).SubItems(4).Text Then
-                    cDT = j
+                    cDT = perceptionDR.Item(0)
                 Else : j += 1
                 End If
             Next
@@ -285,8 +285,8 @@ Public Class perception
             updateTargetNumber(i)
 
             ' The dice count is the character's augIntel or intel value from the file, picked by
-            ' the setting in menuOne. cDT indexes charactersDT2 too, so both tables must list
-            ' characters in the same order.
+            ' the setting in menuOne. The id is the character's row in charactersDT2, which is in
+            ' file order.
             If menuOne.natOrAugIntel = "Augmented" Then
                 rollEm(charactersDT2.Rows(cDT).Item("augIntel"))
             Else
@@ -320,12 +320,12 @@ Public Class perception
     End Sub
     ''' <summary>
     ''' Recalculates every row. Column 11 is overwritten each time from the editingPain value in the
-    ''' character file, matched by position i, so that value is what the touch modifier uses.
+    ''' character file, matched by the row's id, so that value is what the touch modifier uses.
     ''' </summary>
     Public Sub easyUpdateTargetNumber()
         Dim i As Integer = 0
         For i = 0 To charactersListView.Items.Count - 1
-            If charactersDT2.Rows(i).Item("editingPain") = True Then
+            If charactersDT2.Rows(perceptionDT.Rows(i).Item(0)).Item("editingPain") = True Then
                 perceptionDT.Rows(i).Item(11) = True
             Else : perceptionDT.Rows(i).Item(11) = False
             End If
@@ -355,11 +355,10 @@ Public Class perception
 
         charactersListView.Items(count).SubItems(2).Text = 4
 
-        ' The filter matches character_id against cDT, the row position, so edgeFlaw rows must
-        ' carry the index of their character row. This sets RowFilter on the table's shared
-        ' DefaultView.
+        ' The filter matches character_id against the row's id, the character's position in the
+        ' file. This sets RowFilter on the table's shared DefaultView.
         Dim ILS As DataView = charactersDS2.Tables("edgeFlaw").DefaultView
-        ILS.RowFilter = "character_id = " & cDT.ToString
+        ILS.RowFilter = "character_id = " & perceptionDT.Rows(cDT).Item(0)
 
         For Each charactersDR2 In ILS.ToTable.Rows
             ' Column 0 holds the edge or flaw name. Perceptive lowers the TN by 1 and Oblivious

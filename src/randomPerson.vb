@@ -247,8 +247,8 @@ Public Class randomPerson
         ' Ticks is a Long, so it is reduced modulo Integer.MaxValue first. That keeps the seed
         ' within 0 to Integer.MaxValue - 1, so CInt cannot overflow.
         Dim randGen As New Random(CInt(Date.Now.Ticks Mod Integer.MaxValue))
-        ' The upper bound of Next is exclusive. For 50 rows this yields an index from 1 to 49.
-        Dim randBreak As Integer = randGen.Next(1, peopleDT.Rows.Count)
+        ' The upper bound of Next is exclusive. For 50 rows this yields an index from 0 to 49.
+        Dim randBreak As Integer = randGen.Next(0, peopleDT.Rows.Count)
         Dim randCounter As Integer = 0
         If RadioButton1.Checked = True Then
             Dim found As Boolean = False
@@ -259,7 +259,7 @@ Public Class randomPerson
                     found = True
                 End If
                 If found = False Then
-                    randBreak = randGen.Next(1, peopleDT.Rows.Count)
+                    randBreak = randGen.Next(0, peopleDT.Rows.Count)
                     randCounter += 1
                 End If
             End While
@@ -273,11 +273,12 @@ Public Class randomPerson
                     found = True
                 End If
                 If found = False Then
-                    randBreak = randGen.Next(1, peopleDT.Rows.Count)
+                    randBreak = randGen.Next(0, peopleDT.Rows.Count)
                     randCounter += 1
                 End If
             End While
         End If
+        autoGenerate = True
         ' randCounter only reaches the limit when a filter loop ran out of tries without a match.
         If randCounter < (peopleDT.Rows.Count * 6) Then
             nameTextBox.Text = peopleDT.Rows(randBreak).Item(0)
@@ -302,6 +303,7 @@ Public Class randomPerson
             TextBox1.Text = "A suitable match could not be found."
             CheckBox1.Checked = False
         End If
+        autoGenerate = False
     End Sub
 
     ''' <summary>
@@ -365,6 +367,7 @@ Public Class randomPerson
             If peopleDR(0) = nameTextBox.Text Then
                 autoGenerate = True
                 CheckBox1.Checked = False
+                autoGenerate = False
             End If
             ' Set before the attributes are written, so every person goes to the file as "False".
             peopleDR(11) = "False"
@@ -400,8 +403,7 @@ Public Class randomPerson
         If matchNameTextBox.Text <> vbNullString Then
             Dim matchFound As Boolean = False
             ' The loop does not stop at the first match. If several rows share the name, each one
-            ' overwrites the menuOne fields and calls Show again, so the last match's values
-            ' remain.
+            ' overwrites the menuOne fields and reopens the window, so the last match is shown.
             For Each peopleDR In peopleDT.Rows
                 If peopleDR(0) = matchNameTextBox.Text Then
                     ' These fields are filled before secondRandomPerson.Show() is called.
@@ -417,6 +419,7 @@ Public Class randomPerson
                         menuOne.crossPersonUsed = False
                     End If
                     matchFound = True
+                    secondRandomPerson.Close()
                     secondRandomPerson.Show()
                 End If
             Next
