@@ -374,4 +374,90 @@ Public Class ToolsTests
                            Next
                        End Sub)
     End Sub
+
+    <Fact>
+    Public Sub SecurityGenerateWritesEverySectionWithinTheRatingsBounds()
+        Dim window As Jackpoint.securitySystem = Forms.securitySystem
+        Try
+            window.Show()
+            Dim ratings = {window.RadioButton1, window.RadioButton2, window.RadioButton3, window.RadioButton4, window.RadioButton5, window.RadioButton6, window.RadioButton7, window.RadioButton8, window.RadioButton9, window.RadioButton10}
+            Dim settings = {window.RadioButtonHome, window.RadioButtonUrbanCorp, window.RadioButtonIndustrialCorp, window.RadioButtonRemoteCorp}
+            Dim headers = {"Home or Apartment", "Corporation Located in an Urban Area", "Corporation Located in an Industrial Area", "Corporation Located in a Remote Area"}
+            For s = 0 To 3
+                settings(s).PerformClick()
+                Dim home As Boolean = s = 0
+                For r = 1 To 10
+                    ratings(r - 1).PerformClick()
+                    window.generate.PerformClick()
+                    Dim text As String = window.TextBox2.Text
+                    Dim figure = Function(label As String) CInt(System.Text.RegularExpressions.Regex.Match(text, label & "(\d+)").Groups(1).Value)
+                    Assert.Matches("^" & headers(s) & "\r\n\r\nPhysical Security\r\n(.*\r\n)+\r\nMagical Security\r\n(.*\r\n)+\r\nMatrix Security\r\n(.*\r\n)+\r\nMiscellaneous\r\n", text)
+                    Dim barrier As String = System.Text.RegularExpressions.Regex.Match(text, "\tPerimeter Barrier:  (.*)\.  Full").Groups(1).Value
+                    If r >= 8 Then Assert.NotEqual("None", barrier)
+                    Assert.NotEqual("", barrier)
+                    If r = 10 And Not home Then Assert.Contains("wall", barrier)
+                    If home And r < 8 Then Assert.Contains(barrier, {"None", "Chain-link fence", "Brick wall"})
+                    Assert.InRange(figure("\tLocks \(Type/Rating\):  [^/]*/"), If(r > 8, 8, If(r > 4, 6, 2)), If(r > 8, 10, If(r > 4, 8, If(r > 2, 5, 4))))
+                    If r >= 8 Then Assert.InRange(figure("Door and Window Alarms:  Rating "), 6, 10) : Assert.InRange(figure("Camera System \(Type/Rating\):  [^/]*/"), 6, 10)
+                    If r <= 2 Then Assert.Contains(vbTab & "Door and Window Alarms:  None", text)
+                    If home And r <= 2 Then Assert.Contains(vbTab & vbTab & "Camera System:  None", text)
+                    Assert.InRange(figure("Watchers \(Amount/Force\):  "), 1, If(r > 7, 6, If(r > 4, 4, 2)))
+                    Assert.Matches("Security Code/Value:  " & If(r < 4, "(Blue|Green)-[4-6]", If(r < 7, "(Green|Orange)-[7-9]", If(r = 10, "Red", "(Red|Orange)") & "-([89]|1[0-2])")) & "\r\n", text)
+                    Assert.InRange(figure("\t\tSlave:  "), If(r < 4, 8, If(r < 7, 11, 13)), If(r < 4, 10, If(r < 7, 15, 18)))
+                    Assert.Single(System.Text.RegularExpressions.Regex.Matches(text, "Biotechnological:  "))
+                    Assert.Equal(home, text.Contains("Host Topology:  Open."))
+                    Assert.Equal(Not home, text.Contains("System Uses Distributed Databases:  "))
+                    Assert.Matches("\tSocial Engineering TN:  \d+\r\n", text)
+                Next
+            Next
+        Finally
+            window.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SecuritySaveWritesTheNamedFileAfterAskingToOverwrite()
+        Dim saved As String = Path.Combine(gmFolder, "Test security.gmf")
+        File.WriteAllText(saved, "old")
+        Dim window As Jackpoint.securitySystem = Forms.securitySystem
+        Try
+            window.Show()
+            window.generate.PerformClick()
+            Using answers As New DialogAnswers(NameAs("Test security"), DialogAnswers.Press(DialogResult.Yes))
+                window.saveCurrent.PerformClick()
+                Assert.Contains("security system", answers.Seen(0))
+                Assert.Equal(2, answers.Seen.Count)
+            End Using
+            Assert.Equal(window.TextBox2.Text, File.ReadAllText(saved))
+            Assert.Equal("Test security.gmf:", window.ssNameLabel.Text)
+            window.generate.PerformClick()
+            Using answers As New DialogAnswers(DialogAnswers.Press(DialogResult.OK))
+                window.saveCurrent.PerformClick()
+                Assert.StartsWith("Woo-Hoo!", answers.Seen.Single())
+            End Using
+            Assert.Equal(window.TextBox2.Text, File.ReadAllText(saved))
+        Finally
+            window.Close()
+            File.Delete(saved)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SecurityOpenShowsTheChosenFile()
+        Dim saved As String = Path.Combine(gmFolder, "Test security.gmf")
+        File.WriteAllText(saved, "Home or Apartment" & vbCrLf & "text")
+        Dim window As Jackpoint.securitySystem = Forms.securitySystem
+        Try
+            window.Show()
+            window.OpenFileDialog1.FileName = saved
+            Using answers As New DialogAnswers(AddressOf PressOpen)
+                window.openExisting.PerformClick()
+            End Using
+            Assert.Equal("Home or Apartment" & vbCrLf & "text", window.TextBox2.Text)
+            Assert.EndsWith("Test security.gmf:", window.ssNameLabel.Text)
+        Finally
+            window.Close()
+            File.Delete(saved)
+        End Try
+    End Sub
 End Class
