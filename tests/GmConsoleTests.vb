@@ -560,6 +560,9 @@ Public Class GmConsoleTests
                 sheet.ReadXml(printed)
                 Assert.Equal({"8", "8", "4"}, {"body", "str", "intel"}.Select(Function(f) sheet.Tables("spirit").Rows(0)(f)))
             Next
+            ' The console's Add PC/NPC takes the file the form saved.
+            Import("Druid")
+            Assert.Equal({"Druid"}, Names())
         Finally
             File.WriteAllText(stuffPath, stuff)
         End Try
