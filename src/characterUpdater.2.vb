@@ -9,8 +9,9 @@ Partial Public Class characterUpdater
     ''' </summary>
     Dim numOfPtResets As Integer = 0
     ''' <summary>
-    ''' Running totals are Integer. With the default overflow checking, a sum past 2,147,483,647
-    ''' raises an OverflowException instead of wrapping.
+    ''' The nuyen and magic point totals are Integer; power points come in quarters, so theirs is a
+    ''' Double. With the default overflow checking, an Integer sum past 2,147,483,647 raises an
+    ''' OverflowException instead of wrapping.
     ''' </summary>
     Private totalNuyenSpent As Integer = 0
     Private totalMagicPointsSpent As Integer = 0

@@ -126,8 +126,8 @@ Partial Public Class characterUpdater
         powersDataGrid.DataSource = powersDT2
         'spirits
         Dim tempDS As DataSet = New DataSet
-        ' The file is read a second time into a new DataSet. This way the table count below
-        ' reflects only this file, not tables left in characterDS from earlier reads.
+        ' The file is read a second time into a new DataSet, and the table count below is taken
+        ' from that copy.
         tempDS.ReadXml(OpenFileDialog1.FileName, XmlReadMode.InferSchema)
         spiritsDT2.Clear()
         ' The "spirit" table is read only when the file yields more than 13 tables. If the count

@@ -42,7 +42,8 @@ Partial Public Class gmConsole
         charactersDS = charactersDS1.Copy
         charactersDT = charactersDS.Tables("character")
         charIdCount = 0  ' the counter for the id column.
-        ' The display number counts down to 1 from the top, the id up from 0; of three rows the third shows 1 and stores id 2.
+        ' The display number counts down to 1 from the top, the id up from 0; of three rows the
+        ' third shows 1 and stores id 2.
         PCcount = 1
         If charactersDS.Tables.Count <> Nothing Then
             For Each charactersDR In charactersDT.Rows
