@@ -55,8 +55,7 @@ Partial Public Class characterUpdater
             xWrite.WriteAttributeString("level", powersDR(1))
             xWrite.WriteAttributeString("cost", powersDR(2))
             xWrite.WriteAttributeString("specialCost", powersDR(3))
-            ' An unset book (DBNull) is written empty instead of stopping the save halfway.
-            xWrite.WriteAttributeString("book", powersDR(4).ToString)
+            xWrite.WriteAttributeString("book", powersDR(4))
             xWrite.WriteEndElement()
             xWrite.Flush()
         Next

@@ -371,9 +371,19 @@ Public Class EdgesTests
         Dim form = OpenForm()
         Try
             form.characterName.Text = "Edges Test"
-            ' As New Power leaves a power with levels: no book.
-            Dim powers = DirectCast(GetType(Jackpoint.characterUpdater).GetField("powersDT", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(form), DataTable)
-            powers.Rows.Add("Custom Power", "", "1", "Yes")
+            Pick(form.magicComBox, "Physical Adept")
+            OnTab(form.addPower)
+            ' New Power, bought in levels, with its book left empty.
+            Using answers As New DialogAnswers(Sub(f)
+                                                   Dim power = DirectCast(f, Jackpoint.newPower)
+                                                   power.newPowerNameTextBox.Text = "Custom Power"
+                                                   power.newPowerCost.Text = "1"
+                                                   power.newPowerLSComBox.SelectedIndex = 1
+                                                   power.newPowerLevelTextBox.Text = "2"
+                                                   power.Ok1.PerformClick()
+                                               End Sub)
+                form.addPower.PerformClick()
+            End Using
             SaveAndPrint(form)
             Dim saved As New DataSet
             saved.ReadXml(stuffPath, XmlReadMode.InferSchema)
