@@ -197,6 +197,8 @@ Partial Public Class characterUpdater
     Private albinismOn As Boolean = False
     Private ghoulOn As Boolean = False
     Private skipGhoul As Boolean = False
+    ' True from the ghoul's essence charge until a failed purchase gives it back.
+    Private ghoulEssencePaid As Boolean = False
     Private kskillptsbought As Integer = 0
     Private bonusAttPtRaisedAttAboveLimit As Boolean = False
     Private whichBonusAttPt As String = ""

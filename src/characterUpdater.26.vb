@@ -1,7 +1,5 @@
 Partial Public Class characterUpdater
     Inherits System.Windows.Forms.Form
-    ' True from the ghoul's essence charge until a failed purchase gives it back.
-    Private ghoulEssencePaid As Boolean = False
 
     ''' <summary>
     ''' Handles both checking and unchecking the box. Setting GhoulCheckBox.Checked inside this
