@@ -5,24 +5,28 @@ Public Class contacts
     ''' instance, so the last name is cleared and the prompt follows tempTypeHolder.
     ''' </summary>
     Private Sub contacts_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
-        If Not Me.Visible Then Exit Sub
-        SStypeName.Text = ""
-        Select Case menuOne.tempTypeHolder
-            Case "journal"
+        If Me.Visible = True Then
+            SStypeName.Text = ""
+            Label1.Text = "Enter a name:"
+            If menuOne.tempTypeHolder = "journal" Then
                 Label1.Text = "Name of the new journal:"
-            Case "mageGroup"
+            End If
+            If menuOne.tempTypeHolder = "mageGroup" Then
                 Label1.Text = "Name of this magical group:"
-            Case "security"
+            End If
+            If menuOne.tempTypeHolder = "security" Then
                 Label1.Text = "Name of this security system:"
-            Case "skill"
+            End If
+            If menuOne.tempTypeHolder = "skill" Then
                 Label1.Text = "Which city or country does this skill cover?"
-            Case "spell"
+            End If
+            If menuOne.tempTypeHolder = "spell" Then
                 Label1.Text = "Enter the spell's target (life form, object, race, sense, skill or element):"
-            Case "contact"
+            End If
+            If menuOne.tempTypeHolder = "contact" Then
                 Label1.Text = "Name of your contact/enemy:"
-            Case Else
-                Label1.Text = "Enter a name:"
-        End Select
+            End If
+        End If
     End Sub
 
     Private Sub OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK.Click

@@ -6,13 +6,14 @@ Public Class credstickAmount
     ''' stick's cap, so the box is not capped here.
     ''' </summary>
     Private Sub credstickAmount_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
-        If Not Me.Visible Then Exit Sub
-        NumericUpDown1.Value = 0
-        TextBox1.Text = ""
-        Label2.Visible = menuOne.falseIDOrNot
-        TextBox1.Visible = menuOne.falseIDOrNot
-        ' Selecting the text lets typed digits replace the starting value.
-        NumericUpDown1.Select(0, 5)
+        If Me.Visible = True Then
+            NumericUpDown1.Value = 0
+            TextBox1.Text = ""
+            Label2.Visible = menuOne.falseIDOrNot
+            TextBox1.Visible = menuOne.falseIDOrNot
+            ' Selecting the text lets typed digits replace the starting value.
+            NumericUpDown1.Select(0, 5)
+        End If
     End Sub
 
     Private Sub OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK.Click

@@ -8,13 +8,14 @@ Public Class settingsWindow
     ''' Column 0 only names the setting; column 1 holds the value menuOne_Load reads by position.
     ''' </summary>
     Private Sub settingsWindow_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
-        If Not Me.Visible Then Exit Sub
-        settingsDS = New DataSet
-        settingsDS.ReadXml(System.AppDomain.CurrentDomain.BaseDirectory() & "Jackpoint Files\DBs\" & "Settings.jpf", XmlReadMode.InferSchema)
-        settingsDS.Tables.Item("book").Columns.Item(0).ReadOnly = True
-        settingsDS.Tables.Item("componentCost").Columns.Item(0).ReadOnly = True
-        bookGrid.DataSource = settingsDS.Tables.Item("book")
-        costGrid.DataSource = settingsDS.Tables.Item("componentCost")
+        If Me.Visible = True Then
+            settingsDS = New DataSet
+            settingsDS.ReadXml(System.AppDomain.CurrentDomain.BaseDirectory() & "Jackpoint Files\DBs\" & "Settings.jpf", XmlReadMode.InferSchema)
+            settingsDS.Tables.Item("book").Columns.Item(0).ReadOnly = True
+            settingsDS.Tables.Item("componentCost").Columns.Item(0).ReadOnly = True
+            bookGrid.DataSource = settingsDS.Tables.Item("book")
+            costGrid.DataSource = settingsDS.Tables.Item("componentCost")
+        End If
     End Sub
 
     Private Sub OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK.Click

@@ -5,8 +5,9 @@ Public Class wildOrUrbanTotem
     ''' "Wilderness"; anything else counts as urban.
     ''' </summary>
     Private Sub wildOrUrbanTotem_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
-        If Not Me.Visible Then Exit Sub
-        wildOrUrbanComBox.SelectedIndex = 0
+        If Me.Visible = True Then
+            wildOrUrbanComBox.SelectedIndex = 0
+        End If
     End Sub
 
     Private Sub OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK.Click
