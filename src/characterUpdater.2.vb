@@ -9,8 +9,9 @@ Partial Public Class characterUpdater
     ''' </summary>
     Dim numOfPtResets As Integer = 0
     ''' <summary>
-    ''' Running totals are Integer. With the default overflow checking, a sum past 2,147,483,647
-    ''' raises an OverflowException instead of wrapping.
+    ''' The nuyen and magic point totals are Integer; power points come in quarters, so theirs is a
+    ''' Double. With the default overflow checking, an Integer sum past 2,147,483,647 raises an
+    ''' OverflowException instead of wrapping.
     ''' </summary>
     Private totalNuyenSpent As Integer = 0
     Private totalMagicPointsSpent As Integer = 0
@@ -196,6 +197,8 @@ Partial Public Class characterUpdater
     Private albinismOn As Boolean = False
     Private ghoulOn As Boolean = False
     Private skipGhoul As Boolean = False
+    ' True from the ghoul's essence charge until a failed purchase gives it back.
+    Private ghoulEssencePaid As Boolean = False
     Private kskillptsbought As Integer = 0
     Private bonusAttPtRaisedAttAboveLimit As Boolean = False
     Private whichBonusAttPt As String = ""
