@@ -48,6 +48,13 @@ Public Class MagicTests
                End Sub
     End Function
 
+    Private Shared Function Geas(ByVal text As String) As Action(Of Form)
+        Return Sub(f)
+                   DirectCast(f, Jackpoint.geasa).TextBox1.Text = text
+                   DirectCast(f, Jackpoint.geasa).OK.PerformClick()
+               End Sub
+    End Function
+
     Private Shared Sub Pick(ByVal grid As DataGridView, ByVal row As Integer)
         grid.ClearSelection()
         grid.Rows(row).Selected = True
@@ -149,13 +156,20 @@ Public Class MagicTests
         End Try
     End Sub
 
+    ''' <summary>Also S10: Cancel on Change Force applied the change.</summary>
     <Fact>
-    Public Sub ChangeSpellForceChargesTheDifference()
+    Public Sub ChangeSpellForceChargesTheDifferenceAndCancelKeepsIt()
         Dim form = Open("Hermetic Mage")
         Try
-            Using answers As New DialogAnswers(Number(2), Number(5))
+            Using answers As New DialogAnswers(Number(2), Sub(f)
+                                                              DirectCast(f, Jackpoint.changeANumber).howManyPoints.Value = 5
+                                                              f.DialogResult = DialogResult.Cancel
+                                                          End Sub, Number(5))
                 Commit(form.spellsComBox, Plain(form))
                 Pick(form.spellsDataGrid, 0)
+                form.changeSpellForce.PerformClick()
+                Assert.Equal({"2"}, Column(form.spellsDataGrid, 1))
+                Assert.Equal("4", form.spellPoints.Text)
                 form.changeSpellForce.PerformClick()
             End Using
             Assert.Equal({"5"}, Column(form.spellsDataGrid, 1))
@@ -165,45 +179,9 @@ Public Class MagicTests
         End Try
     End Sub
 
-    ''' <summary>S10: Cancel on Change Force applied the change.</summary>
+    ''' <summary>Also removing a spell, and S9: the custom spell was stored without its force, so removing it threw.</summary>
     <Fact>
-    Public Sub CancelOnChangeForceKeepsTheForce()
-        Dim form = Open("Hermetic Mage")
-        Try
-            Using answers As New DialogAnswers(Number(2), Sub(f)
-                                                              DirectCast(f, Jackpoint.changeANumber).howManyPoints.Value = 5
-                                                              f.DialogResult = DialogResult.Cancel
-                                                          End Sub)
-                Commit(form.spellsComBox, Plain(form))
-                Pick(form.spellsDataGrid, 0)
-                form.changeSpellForce.PerformClick()
-            End Using
-            Assert.Equal({"2"}, Column(form.spellsDataGrid, 1))
-            Assert.Equal("4", form.spellPoints.Text)
-        Finally
-            Done(form)
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub RemoveSpellRefundsItsForce()
-        Dim form = Open("Hermetic Mage")
-        Try
-            Using answers As New DialogAnswers(Number(3))
-                Commit(form.spellsComBox, Plain(form))
-            End Using
-            Pick(form.spellsDataGrid, 0)
-            form.removeSpell.PerformClick()
-            Assert.Empty(Column(form.spellsDataGrid, 0))
-            Assert.Equal("6", form.spellPoints.Text)
-        Finally
-            Done(form)
-        End Try
-    End Sub
-
-    ''' <summary>Also S9: the custom spell was stored without its force, so removing it threw.</summary>
-    <Fact>
-    Public Sub CustomSpellIsLearnedAtItsForce()
+    Public Sub CustomSpellIsLearnedAtItsForceAndRemovalRefundsIt()
         Dim form = Open("Hermetic Mage")
         Try
             Using answers As New DialogAnswers(Sub(f)
@@ -226,6 +204,7 @@ Public Class MagicTests
             Assert.Equal("3", form.spellPoints.Text)
             Pick(form.spellsDataGrid, 0)
             form.removeSpell.PerformClick()
+            Assert.Empty(Column(form.spellsDataGrid, 0))
             Assert.Equal("6", form.spellPoints.Text)
         Finally
             Done(form)
@@ -384,22 +363,6 @@ Public Class MagicTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub ChangePowerLevelChargesTheDifference()
-        Dim form = Open("Physical Adept")
-        Try
-            Using answers As New DialogAnswers(Number(1), Number(3))
-                Commit(form.powersComBox, "Mystic Armor")
-                Pick(form.powersDataGrid, 0)
-                form.changePowerLevel.PerformClick()
-            End Using
-            Assert.Equal({"3"}, Column(form.powersDataGrid, 1))
-            Assert.Equal(6 - 3 * Cost("Mystic Armor"), CDbl(form.PowerPoints.Text))
-        Finally
-            Done(form)
-        End Try
-    End Sub
-
     ''' <summary>S11: the power point total was overwritten with the old balance (and rounded to a whole number), so the next essence change reset the points.</summary>
     <Fact>
     Public Sub PowerPointsSurviveTheNextEssenceChange()
@@ -498,10 +461,7 @@ Public Class MagicTests
         Try
             form.goodKarma.Value = 50
             form.willNat.Value = 2
-            Using answers As New DialogAnswers(Sub(f)
-                                                   DirectCast(f, Jackpoint.geasa).TextBox1.Text = "Needs a fetish"
-                                                   DirectCast(f, Jackpoint.geasa).OK.PerformClick()
-                                               End Sub, Number(2))
+            Using answers As New DialogAnswers(Geas("Needs a fetish"), Number(2))
                 form.buyGeasaBtn.PerformClick()
                 Pick(form.geasaDataGrid, 0)
                 form.buyGeasPowerCheckBox.Checked = True
@@ -580,11 +540,7 @@ Public Class MagicTests
         Try
             form.goodKarma.Value = 50
             form.willNat.Value = 1
-            Dim geas = Sub(f As Form)
-                           DirectCast(f, Jackpoint.geasa).TextBox1.Text = "Only at night"
-                           DirectCast(f, Jackpoint.geasa).OK.PerformClick()
-                       End Sub
-            Using answers As New DialogAnswers(geas, DialogAnswers.Press(DialogResult.OK))
+            Using answers As New DialogAnswers(Geas("Only at night"), DialogAnswers.Press(DialogResult.OK))
                 form.buyGeasaBtn.PerformClick()
                 form.buyGeasaBtn.PerformClick()
                 Assert.StartsWith("Warning", answers.Seen(1))
@@ -602,10 +558,7 @@ Public Class MagicTests
         Try
             form.goodKarma.Value = 50
             form.willNat.Value = 3
-            Using answers As New DialogAnswers(Sub(f)
-                                                   DirectCast(f, Jackpoint.geasa).TextBox1.Text = "Only at night"
-                                                   DirectCast(f, Jackpoint.geasa).OK.PerformClick()
-                                               End Sub)
+            Using answers As New DialogAnswers(Geas("Only at night"))
                 form.buyGeasaBtn.PerformClick()
             End Using
             Pick(form.geasaDataGrid, 0)
