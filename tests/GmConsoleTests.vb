@@ -305,15 +305,16 @@ Public Class GmConsoleTests
         Assert.Equal({0D, 1D}, {con.CombatPUsed.Value, con.KarmaPUsed.Value})
     End Sub
 
+    ''' <summary>Also M3: the ticks the character form writes ("True") chose the natural values (a row not shown keeps them).</summary>
     <Fact>
     Public Sub InitiativeRollsSortsAndNumbersTheTickedRows()
-        Sheet("Alpha", "augInitDice=1") : Sheet("Bravo", "react=9", "augReact=9") : Sheet("Charlie", "react=8", "augReact=8")
+        Sheet("Alpha", "augInitDice=1") : Sheet("Bravo", "react=9", "augReact=9") : Sheet("Charlie", "react=1", "augReact=8", "augInitDice=1")
         Import("Alpha", "Bravo", "Charlie")
         con.PCNPCListView.Items(1).Checked = False
-        Dice(6)
+        Dice(6, 1)
         Init()
         Assert.Equal({"Alpha", "Charlie", "Bravo"}, Names())
-        Assert.Equal({"10", "08", "0"}, Column(3))
+        Assert.Equal({"10", "09", "0"}, Column(3))
         Assert.Equal({"2", "1", "0"}, Column(1))
         Assert.Equal("Alpha", con.characterName.Text)
     End Sub
@@ -377,13 +378,14 @@ Public Class GmConsoleTests
         Assert.Equal({4D, 5D, 6D}, {con.TN.Value, con.numOfDice.Value, CDec(con.TabControl1.SelectedIndex)})
     End Sub
 
+    ''' <summary>Also S15: a file already in play blocked the files picked after it.</summary>
     <Fact>
-    Public Sub ImportAddsThePickedFilesAndRefusesOneInPlay()
-        Sheet("Alpha") : Sheet("Bravo")
+    Public Sub ImportAddsThePickedFilesAndSkipsOnlyTheOneInPlay()
+        Sheet("Alpha") : Sheet("Bravo") : Sheet("Charlie")
         Import("Alpha", "Bravo")
         Assert.Equal({"Alpha", "Bravo"}, Names())
-        Dim again = Import("Bravo")
-        Assert.Equal({"Alpha", "Bravo"}, Names())
+        Dim again = Import("Bravo", "Charlie")
+        Assert.Equal({"Alpha", "Bravo", "Charlie"}, Names())
         Assert.StartsWith("Warning", again.Seen.Last())
     End Sub
 
@@ -666,22 +668,5 @@ Public Class GmConsoleTests
         Import(eleven)
         Init()
         Assert.Equal(Enumerable.Range(1, 11).Reverse().Select(Function(i) CStr(i)), Column(1))
-    End Sub
-
-    <Fact>
-    Public Sub ImportSkipsOnlyTheFileAlreadyInPlay()
-        Sheet("Alpha") : Sheet("Bravo")
-        Import("Alpha")
-        Import("Alpha", "Bravo")
-        Assert.Equal({"Alpha", "Bravo"}, Names())
-    End Sub
-
-    <Fact>
-    Public Sub InitiativeUsesTheAugmentedValuesTheCharacterFormTicks()
-        Sheet("Alpha") : Sheet("Bravo", "react=3", "augReact=7", "augInitDice=1")
-        Import("Alpha", "Bravo")
-        Dice(5)
-        Init()
-        Assert.Equal({"Bravo", "12"}, {Names()(0), Column(3)(0)})
     End Sub
 End Class
