@@ -82,11 +82,16 @@ Public Class EdgesTests
                End Sub
     End Function
 
-    ''' <summary>Sets Intelligence, Charisma and Willpower; with Willpower 0 the ghoul's roll counts no dice, so no sixes.</summary>
-    Private Shared Sub SetAttributes(ByVal form As Jackpoint.characterUpdater, ByVal intel As Integer, ByVal charisma As Integer, ByVal will As Integer)
+    ''' <summary>
+    ''' Sets Intelligence and Charisma, and Willpower 0 so that the ghoul's roll counts no dice (no sixes), gives back
+    ''' the 30 karma and ticks the ghoul box, pressing OK in the window it opens.
+    ''' </summary>
+    Private Shared Sub BecomeGhoul(ByVal form As Jackpoint.characterUpdater, ByVal intel As Integer, ByVal charisma As Integer)
         form.intelNat.Value = intel
         form.charNat.Value = charisma
-        form.willNat.Value = will
+        form.willNat.Value = 0
+        form.goodKarma.Value = 30
+        Ghoul(form, True, DialogAnswers.Press(DialogResult.OK))
     End Sub
 
     ''' <summary>
@@ -163,10 +168,11 @@ Public Class EdgesTests
     End Sub
 
     <Fact>
-    Public Sub NewEdgeFlawIsListedUnderItsTypeAndTaken()
+    Public Sub NewEdgeFlawIsListedUnderItsTypeTakenAndReadAtNextOpening()
         Dim stuff As String = File.ReadAllText(stuffPath)
         Dim form = OpenForm()
         Try
+            form.characterName.Text = "Edges Test"
             OnTab(form.addEdgeFlaw)
             Using answers As New DialogAnswers(Sub(f)
                                                    Dim edge = DirectCast(f, Jackpoint.newEdgeFlaw)
@@ -181,6 +187,10 @@ Public Class EdgesTests
             Assert.Contains("Lucky Streak", form.EFSocialComBox.Items.Cast(Of String)().ToArray())
             Assert.Equal({"Lucky Streak"}, Names(form.edgesFlawsDataGrid))
             Assert.Equal(28, form.goodKarma.Value)
+            SaveAndPrint(form)
+            form.Close()
+            form = OpenForm()
+            Assert.Contains("Lucky Streak", form.EFSocialComBox.Items.Cast(Of String)().ToArray())
         Finally
             CloseAndRestore(form, stuff)
         End Try
@@ -253,9 +263,7 @@ Public Class EdgesTests
     Public Sub BecomingAGhoulAddsItsFlawsTraitsAndCost()
         Dim form = OpenForm()
         Try
-            SetAttributes(form, 5, 5, 0)
-            form.goodKarma.Value = 30
-            Ghoul(form, True, DialogAnswers.Press(DialogResult.OK))
+            BecomeGhoul(form, 5, 5)
             Assert.Equal({"Sensitive System Non-Magical - Ghoul", "Mild Allergy to Sunlight - Ghoul", "Blind - Ghoul", "Enhanced Hearing and Smell - Ghoul"}, Names(form.edgesFlawsDataGrid))
             Assert.Equal(30 - Program.Menu().raceCostGhoul, form.goodKarma.Value)
             Assert.Equal(5.0, CDbl(form.essence.Text))
@@ -286,10 +294,8 @@ Public Class EdgesTests
     Public Sub GhoulRefusedForEssenceGivesBackKarmaAndItsFlawOnly()
         Dim form = OpenForm()
         Try
-            SetAttributes(form, 5, 5, 0)
-            form.goodKarma.Value = 30
             form.essence.Text = "0.8"
-            Ghoul(form, True, DialogAnswers.Press(DialogResult.OK))
+            BecomeGhoul(form, 5, 5)
             Assert.False(form.GhoulCheckBox.Checked)
             Assert.Equal(30, form.goodKarma.Value)
             Assert.Equal(0.8, CDbl(form.essence.Text))
@@ -305,9 +311,7 @@ Public Class EdgesTests
     Public Sub GhoulRefusedAtCharismaPutsIntelligenceBack()
         Dim form = OpenForm()
         Try
-            SetAttributes(form, 3, 1, 0)
-            form.goodKarma.Value = 30
-            Ghoul(form, True, DialogAnswers.Press(DialogResult.OK))
+            BecomeGhoul(form, 3, 1)
             Assert.False(form.GhoulCheckBox.Checked)
             Assert.Equal(3, form.intelNat.Value)
             Assert.Equal(30, form.goodKarma.Value)
@@ -336,30 +340,6 @@ Public Class EdgesTests
             For Each shown In {"Edges Test", "Ork", "Hermetic Mage", "Exceptional Body"}
                 Assert.Contains("<td>" & shown & "</td>", page.ToString().Replace("<h1>", "<td>").Replace("</h1>", "</td>"))
             Next
-        Finally
-            CloseAndRestore(form, stuff)
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub CustomStockItemsAreSavedAndReadAtNextOpening()
-        Dim stuff As String = File.ReadAllText(stuffPath)
-        Dim form = OpenForm()
-        Try
-            form.characterName.Text = "Edges Test"
-            OnTab(form.addEdgeFlaw)
-            Using answers As New DialogAnswers(Sub(f)
-                                                   Dim edge = DirectCast(f, Jackpoint.newEdgeFlaw)
-                                                   edge.newEFName.Text = "Night Owl"
-                                                   edge.newEFTypeComBox.SelectedItem = "Mental"
-                                                   edge.OK.PerformClick()
-                                               End Sub)
-                form.addEdgeFlaw.PerformClick()
-            End Using
-            SaveAndPrint(form)
-            form.Close()
-            form = OpenForm()
-            Assert.Contains("Night Owl", form.EFMentalComBox.Items.Cast(Of String)().ToArray())
         Finally
             CloseAndRestore(form, stuff)
         End Try
