@@ -108,17 +108,6 @@ Public Class ToolsTests
     End Sub
 
     <Fact>
-    Public Sub RandomPersonMarkAllUnusedClearsEveryFlagInTheFile()
-        WithPeople(people, Sub(window)
-                               Using answers As New DialogAnswers(DialogAnswers.Press(DialogResult.OK))
-                                   window.markAllUnused.PerformClick()
-                                   Assert.StartsWith("Woo-Hoo!", answers.Seen.Single())
-                               End Using
-                               Assert.All(UsedInFile().Values, Sub(flag) Assert.Equal("False", flag))
-                           End Sub)
-    End Sub
-
-    <Fact>
     Public Sub RandomPersonMatchNameOpensCrossReferenceWhoseTickRewritesTheFile()
         WithPeople(people, Sub(window)
                                window.matchNameTextBox.Text = "Bob"
@@ -148,16 +137,18 @@ Public Class ToolsTests
                                                    End Sub)
     End Sub
 
-    ''' <summary>S3a: after Mark All as Unused with an unticked person shown, the next tick of Used was not saved.</summary>
+    ''' <summary>Also S3a: after Mark All as Unused with an unticked person shown, the next tick of Used was not saved.</summary>
     <Fact>
-    Public Sub RandomPersonTickAfterMarkAllUnusedIsSaved()
+    Public Sub RandomPersonMarkAllUnusedClearsEveryFlagAndTheNextTickIsSaved()
         WithPeople(people, Sub(window)
                                window.RadioButton1.PerformClick()
                                window.ComboBox1.SelectedItem = "Wage Worker"
                                window.generate.PerformClick()
                                Using answers As New DialogAnswers(DialogAnswers.Press(DialogResult.OK))
                                    window.markAllUnused.PerformClick()
+                                   Assert.StartsWith("Woo-Hoo!", answers.Seen.Single())
                                End Using
+                               Assert.All(UsedInFile().Values, Sub(flag) Assert.Equal("False", flag))
                                window.CheckBox1.Checked = True
                                Assert.Equal("True", UsedInFile()(window.nameTextBox.Text))
                            End Sub)
@@ -226,30 +217,9 @@ Public Class ToolsTests
         End Try
     End Sub
 
+    ''' <summary>Also S4: "successfully saved" showed also when the name was cancelled or the overwrite declined.</summary>
     <Fact>
-    Public Sub MagicalGroupSaveWritesTheNamedFileAfterAskingToOverwrite()
-        Dim saved As String = Path.Combine(gmFolder, "Test group.gmf")
-        File.WriteAllText(saved, "old")
-        Dim window As Jackpoint.magicalGroupGenerator = Forms.magicalGroupGenerator
-        Try
-            window.Show()
-            window.generate.PerformClick()
-            Using answers As New DialogAnswers(NameAs("Test group"), DialogAnswers.Press(DialogResult.Yes), DialogAnswers.Press(DialogResult.OK))
-                window.saveCurrent.PerformClick()
-                Assert.Contains("magical group", answers.Seen(0))
-                Assert.StartsWith("Woo-Hoo!", answers.Seen(2))
-            End Using
-            Assert.Equal(window.TextBox1.Text, File.ReadAllText(saved))
-            Assert.Equal("Test group.gmf:", window.ssNameLabel.Text)
-        Finally
-            window.Close()
-            File.Delete(saved)
-        End Try
-    End Sub
-
-    ''' <summary>S4: "successfully saved" showed also when the name was cancelled or the overwrite declined.</summary>
-    <Fact>
-    Public Sub MagicalGroupSaveReportsSuccessOnlyWhenItSaved()
+    Public Sub MagicalGroupSaveWritesTheNamedFileOnlyWhenTheOverwriteIsAccepted()
         Dim saved As String = Path.Combine(gmFolder, "Test group.gmf")
         File.WriteAllText(saved, "old")
         Dim window As Jackpoint.magicalGroupGenerator = Forms.magicalGroupGenerator
@@ -265,6 +235,31 @@ Public Class ToolsTests
                 Assert.Equal(2, answers.Seen.Count)
             End Using
             Assert.Equal("old", File.ReadAllText(saved))
+            Using answers As New DialogAnswers(NameAs("Test group"), DialogAnswers.Press(DialogResult.Yes), DialogAnswers.Press(DialogResult.OK))
+                window.saveCurrent.PerformClick()
+                Assert.Contains("magical group", answers.Seen(0))
+                Assert.StartsWith("Woo-Hoo!", answers.Seen(2))
+            End Using
+            Assert.Equal(window.TextBox1.Text, File.ReadAllText(saved))
+            Assert.Equal("Test group.gmf:", window.ssNameLabel.Text)
+        Finally
+            window.Close()
+            File.Delete(saved)
+        End Try
+    End Sub
+
+    ''' <summary>Writes Game Master Files\Test open.gmf, opens it with the window's Open button and checks what the window shows.</summary>
+    Private Shared Sub OpenShowsTheFile(ByVal window As Form, ByVal dialog As OpenFileDialog, ByVal open As Button, ByVal shown As TextBox, ByVal label As Label, ByVal text As String)
+        Dim saved As String = Path.Combine(gmFolder, "Test open.gmf")
+        File.WriteAllText(saved, text)
+        Try
+            window.Show()
+            dialog.FileName = saved
+            Using answers As New DialogAnswers(AddressOf PressOpen)
+                open.PerformClick()
+            End Using
+            Assert.Equal(text, shown.Text)
+            Assert.EndsWith("Test open.gmf:", label.Text)
         Finally
             window.Close()
             File.Delete(saved)
@@ -273,21 +268,8 @@ Public Class ToolsTests
 
     <Fact>
     Public Sub MagicalGroupOpenShowsTheChosenFile()
-        Dim saved As String = Path.Combine(gmFolder, "Test group.gmf")
-        File.WriteAllText(saved, "Magical Group" & vbCrLf & "text")
         Dim window As Jackpoint.magicalGroupGenerator = Forms.magicalGroupGenerator
-        Try
-            window.Show()
-            window.OpenFileDialog1.FileName = saved
-            Using answers As New DialogAnswers(AddressOf PressOpen)
-                window.openExisting.PerformClick()
-            End Using
-            Assert.Equal("Magical Group" & vbCrLf & "text", window.TextBox1.Text)
-            Assert.EndsWith("Test group.gmf:", window.ssNameLabel.Text)
-        Finally
-            window.Close()
-            File.Delete(saved)
-        End Try
+        OpenShowsTheFile(window, window.OpenFileDialog1, window.openExisting, window.TextBox1, window.ssNameLabel, "Magical Group" & vbCrLf & "text")
     End Sub
 
     Private Shared ReadOnly rosterPath As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Jackpoint Files", "Characters", "Characters.jpf")
@@ -444,20 +426,7 @@ Public Class ToolsTests
 
     <Fact>
     Public Sub SecurityOpenShowsTheChosenFile()
-        Dim saved As String = Path.Combine(gmFolder, "Test security.gmf")
-        File.WriteAllText(saved, "Home or Apartment" & vbCrLf & "text")
         Dim window As Jackpoint.securitySystem = Forms.securitySystem
-        Try
-            window.Show()
-            window.OpenFileDialog1.FileName = saved
-            Using answers As New DialogAnswers(AddressOf PressOpen)
-                window.openExisting.PerformClick()
-            End Using
-            Assert.Equal("Home or Apartment" & vbCrLf & "text", window.TextBox2.Text)
-            Assert.EndsWith("Test security.gmf:", window.ssNameLabel.Text)
-        Finally
-            window.Close()
-            File.Delete(saved)
-        End Try
+        OpenShowsTheFile(window, window.OpenFileDialog1, window.openExisting, window.TextBox2, window.ssNameLabel, "Home or Apartment" & vbCrLf & "text")
     End Sub
 End Class
