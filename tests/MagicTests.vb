@@ -363,22 +363,6 @@ Public Class MagicTests
         End Try
     End Sub
 
-    ''' <summary>S11: the power point total was overwritten with the old balance (and rounded to a whole number), so the next essence change reset the points.</summary>
-    <Fact>
-    Public Sub PowerPointsSurviveTheNextEssenceChange()
-        Dim form = Open("Physical Adept")
-        Try
-            Using answers As New DialogAnswers(CustomPower("Test Levels", "3", "SR.2"))
-                form.addPower.PerformClick()
-            End Using
-            Assert.Equal("4.5", form.PowerPoints.Text)
-            form.calculateEssAndBioAndMP()
-            Assert.Equal("4.5", form.PowerPoints.Text)
-        Finally
-            Done(form)
-        End Try
-    End Sub
-
     ''' <summary>S18: Mystic Armor's gear row had no avail and no book, which broke the gear tooltips.</summary>
     <Fact>
     Public Sub MysticArmorGearRowHasAvailAndBook()
@@ -430,7 +414,10 @@ Public Class MagicTests
         End Try
     End Sub
 
-    ''' <summary>Also A21: a custom power was stored with no level, its levels flag inverted and no book in one branch.</summary>
+    ''' <summary>
+    ''' Also A21: a custom power was stored with no level, its levels flag inverted and no book in one branch; and S11: the
+    ''' power point total was overwritten with the old balance (and rounded to a whole number), so the next essence change reset the points.
+    ''' </summary>
     <Fact>
     Public Sub CustomPowersAreBoughtOnceOrInLevels()
         Dim form = Open("Physical Adept")
@@ -446,6 +433,8 @@ Public Class MagicTests
             Assert.Equal({"1", "4"}, Column(form.powersDataGrid, 1))
             Assert.Equal({"No", "Yes"}, Column(form.powersDataGrid, 3))
             Assert.Equal({"SR.2", "SR.2"}, Column(form.powersDataGrid, 4))
+            Assert.Equal("3.5", form.PowerPoints.Text)
+            form.calculateEssAndBioAndMP()
             Assert.Equal("3.5", form.PowerPoints.Text)
             Pick(form.powersDataGrid, 1)
             form.removePower.PerformClick()
