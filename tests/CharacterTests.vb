@@ -3,21 +3,30 @@
 ''' attributes and skills, the switches, and saving and loading a character.
 ''' </summary>
 Public Class CharacterTests
+    Implements IDisposable
 
     Private Shared ReadOnly charactersPath As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Jackpoint Files", "Characters")
     Private Shared ReadOnly stuffPath As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Jackpoint Files", "DBs", "Stuff.jpf")
     Private Shared ReadOnly unwritten As String() = {"Body Language", "Lip Reading", "Semaphore (Flag Signaling)", "Sign Language", "Smoke Signals", "Hieroglyphics", "Egyptian Spoken Arabic"}
 
+    Private opened As Jackpoint.characterUpdater
+
     ' ---------------------------------------------------------------- helpers
 
-    Private Shared Function Open(Optional ByVal karma As Integer = 100) As Jackpoint.characterUpdater
+    Private Function Open(Optional ByVal karma As Integer = 100) As Jackpoint.characterUpdater
         Program.Menu()
         Dim form As New Jackpoint.characterUpdater
+        opened = form
         form.Show()
         form.TabControl1.SelectedIndex = 3
         form.goodKarma.Value = karma
         Return form
     End Function
+
+    ''' <summary>Closes the form that the test opened last, unless the test closed it.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If opened IsNot Nothing AndAlso Not opened.IsDisposed Then opened.Close()
+    End Sub
 
     Private Shared Function Field(ByVal form As Jackpoint.characterUpdater, ByVal name As String) As Object
         Return GetType(Jackpoint.characterUpdater).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(form)
@@ -92,44 +101,36 @@ Public Class CharacterTests
     <Fact>
     Public Sub StatsTabHoldsTheNamedControlsAndNothingOverlaps()
         Dim form = Open()
-        Try
-            For Each c As Control In {form.raceComBox, form.SSTypeComBox, form.magicComBox, form.aspectedComBox, form.resourceComBox, form.otakuCheckBox,
-                                      form.bodyNat, form.willNat, form.BodAug, form.willLimit, form.ReactNat, form.InitAug, form.magic, form.adeptMagic, form.essence,
-                                      form.essIndex, form.bioIndex, form.CombatP, form.TaskP, form.animalStrNat, form.animalCombatP, form.skillsDataGrid,
-                                      form.aSkillsComBox, form.kSkillsComBox, form.lSkillscomBox, form.addNewSkillBtn, form.changeLevel, form.removeSkill, form.kSkillPts, form.lSkillPts}
-                Assert.Same(form.TabPage3, c.Parent)
+        For Each c As Control In {form.raceComBox, form.SSTypeComBox, form.magicComBox, form.aspectedComBox, form.resourceComBox, form.otakuCheckBox,
+                                  form.bodyNat, form.willNat, form.BodAug, form.willLimit, form.ReactNat, form.InitAug, form.magic, form.adeptMagic, form.essence,
+                                  form.essIndex, form.bioIndex, form.CombatP, form.TaskP, form.animalStrNat, form.animalCombatP, form.skillsDataGrid,
+                                  form.aSkillsComBox, form.kSkillsComBox, form.lSkillscomBox, form.addNewSkillBtn, form.changeLevel, form.removeSkill, form.kSkillPts, form.lSkillPts}
+            Assert.Same(form.TabPage3, c.Parent)
+        Next
+        Assert.Null(form.bodyNat2.Parent)
+        Assert.Null(form.DataGridView1.Parent)
+        ' Only the custom race's name and the shapeshifter's type share a place; never shown together.
+        Dim placed = form.TabPage3.Controls.Cast(Of Control)().Where(Function(c) c IsNot form.raceOtherNameText).ToList()
+        For i = 0 To placed.Count - 1
+            For j = i + 1 To placed.Count - 1
+                Assert.False(placed(i).Bounds.IntersectsWith(placed(j).Bounds), placed(i).Name & " overlaps " & placed(j).Name)
             Next
-            Assert.Null(form.bodyNat2.Parent)
-            Assert.Null(form.DataGridView1.Parent)
-            ' Only the custom race's name and the shapeshifter's type share a place; never shown together.
-            Dim placed = form.TabPage3.Controls.Cast(Of Control)().Where(Function(c) c IsNot form.raceOtherNameText).ToList()
-            For i = 0 To placed.Count - 1
-                For j = i + 1 To placed.Count - 1
-                    Assert.False(placed(i).Bounds.IntersectsWith(placed(j).Bounds), placed(i).Name & " overlaps " & placed(j).Name)
-                Next
-            Next
-        Finally
-            form.Close()
-        End Try
+        Next
     End Sub
 
     <Fact>
     Public Sub TabLayoutsLandOnTheirOwnTabs()
         Dim form = Open()
-        Try
-            form.TabControl1.SelectedIndex = 1
-            Assert.False(form.contactsDataGrid.Columns(2).Visible)
-            form.TabControl1.SelectedIndex = 2
-            Assert.False(form.edgesFlawsDataGrid.Columns(2).Visible)
-            form.TabControl1.SelectedIndex = 3
-            Assert.False(form.skillsDataGrid.Columns(3).Visible)
-            form.TabControl1.SelectedIndex = 4
-            Assert.False(form.powersDataGrid.Columns(2).Visible)
-            form.TabControl1.SelectedIndex = 7
-            Assert.False(form.cyberdeckDataGrid.Columns(7).Visible)
-        Finally
-            form.Close()
-        End Try
+        form.TabControl1.SelectedIndex = 1
+        Assert.False(form.contactsDataGrid.Columns(2).Visible)
+        form.TabControl1.SelectedIndex = 2
+        Assert.False(form.edgesFlawsDataGrid.Columns(2).Visible)
+        form.TabControl1.SelectedIndex = 3
+        Assert.False(form.skillsDataGrid.Columns(3).Visible)
+        form.TabControl1.SelectedIndex = 4
+        Assert.False(form.powersDataGrid.Columns(2).Visible)
+        form.TabControl1.SelectedIndex = 7
+        Assert.False(form.cyberdeckDataGrid.Columns(7).Visible)
     End Sub
 
     ' ---------------------------------------------------------------- race, magic, resources, Otaku
@@ -138,157 +139,133 @@ Public Class CharacterTests
     Public Sub RaceChargesItsCostAndShapeshifterShowsAnimalAttributes()
         Dim menu = Program.Menu()
         Dim form = Open()
-        Try
-            form.TabControl1.SelectedIndex = 3
-            form.raceComBox.SelectedItem = "Elf"
-            Assert.Equal(100 - menu.raceCostElfTroll, form.goodKarma.Value)
-            Assert.Equal("Elf", form.raceTextBox.Text)
-            Assert.False(form.animalBodyNat.Visible)
-            form.raceComBox.SelectedItem = "Shapeshifter"
-            Assert.Equal(100 - menu.raceCostShapeshifter, form.goodKarma.Value)
-            Assert.True(form.SSTypeComBox.Visible And form.animalBodyNat.Visible)
-            form.animalBodyNat.UpButton()
-            form.animalBodyNat.UpButton()
-            Assert.Equal(2D, form.animalBodyNat.Value)
-            Assert.Equal(100 - menu.raceCostShapeshifter - 2 * menu.attributeCost, form.goodKarma.Value)
-            ' Leaving the race takes the animal attributes down again and refunds them.
-            form.raceComBox.SelectedItem = "Human"
-            Assert.Equal(100 - menu.raceCostHuman, form.goodKarma.Value)
-            Assert.False(form.animalBodyNat.Visible Or form.SSTypeComBox.Visible)
-        Finally
-            form.Close()
-        End Try
+        form.TabControl1.SelectedIndex = 3
+        form.raceComBox.SelectedItem = "Elf"
+        Assert.Equal(100 - menu.raceCostElfTroll, form.goodKarma.Value)
+        Assert.Equal("Elf", form.raceTextBox.Text)
+        Assert.False(form.animalBodyNat.Visible)
+        form.raceComBox.SelectedItem = "Shapeshifter"
+        Assert.Equal(100 - menu.raceCostShapeshifter, form.goodKarma.Value)
+        Assert.True(form.SSTypeComBox.Visible And form.animalBodyNat.Visible)
+        form.animalBodyNat.UpButton()
+        form.animalBodyNat.UpButton()
+        Assert.Equal(2D, form.animalBodyNat.Value)
+        Assert.Equal(100 - menu.raceCostShapeshifter - 2 * menu.attributeCost, form.goodKarma.Value)
+        ' Leaving the race takes the animal attributes down again and refunds them.
+        form.raceComBox.SelectedItem = "Human"
+        Assert.Equal(100 - menu.raceCostHuman, form.goodKarma.Value)
+        Assert.False(form.animalBodyNat.Visible Or form.SSTypeComBox.Visible)
     End Sub
 
     <Fact>
     Public Sub OtherRaceTakesNameCostAndLimitsFromNewRace()
         Dim menu = Program.Menu()
         Dim form = Open()
-        Try
-            Using answers As New DialogAnswers()
-                form.raceComBox.SelectedItem = "Other"
-            End Using
-            Assert.Equal(0, form.raceComBox.SelectedIndex)
-            Assert.Equal(100D, form.goodKarma.Value)
-            Using answers As New DialogAnswers(Sub(f)
-                                                   Dim race = DirectCast(f, Jackpoint.newRace)
-                                                   race.raceName.Text = "Sasquatch"
-                                                   race.cost.Value = 7
-                                                   race.bodyLimit.Value = 8
-                                                   race.willLimit.Value = 4
-                                                   race.ok.PerformClick()
-                                               End Sub)
-                form.raceComBox.SelectedItem = "Other"
-            End Using
-            Assert.Equal(93D, form.goodKarma.Value)
-            Assert.Equal("Sasquatch", form.raceTextBox.Text)
-            Assert.Equal("Sasquatch", menu.raceNameOther)
-            Assert.Equal({"8", "6", "4"}, {form.bodLimit.Text, form.strLimit.Text, form.willLimit.Text})
-            Assert.Equal(8D, form.bodyNat.Maximum)
-            form.raceComBox.SelectedItem = "Dwarf"
-            Assert.Equal({"6", "6"}, {form.bodLimit.Text, form.willLimit.Text})
-            Assert.Equal(100 - menu.raceCostDwarfOrk, form.goodKarma.Value)
-        Finally
-            form.Close()
-        End Try
+        Using answers As New DialogAnswers()
+            form.raceComBox.SelectedItem = "Other"
+        End Using
+        Assert.Equal(0, form.raceComBox.SelectedIndex)
+        Assert.Equal(100D, form.goodKarma.Value)
+        Using answers As New DialogAnswers(Sub(f)
+                                               Dim race = DirectCast(f, Jackpoint.newRace)
+                                               race.raceName.Text = "Sasquatch"
+                                               race.cost.Value = 7
+                                               race.bodyLimit.Value = 8
+                                               race.willLimit.Value = 4
+                                               race.ok.PerformClick()
+                                           End Sub)
+            form.raceComBox.SelectedItem = "Other"
+        End Using
+        Assert.Equal(93D, form.goodKarma.Value)
+        Assert.Equal("Sasquatch", form.raceTextBox.Text)
+        Assert.Equal("Sasquatch", menu.raceNameOther)
+        Assert.Equal({"8", "6", "4"}, {form.bodLimit.Text, form.strLimit.Text, form.willLimit.Text})
+        Assert.Equal(8D, form.bodyNat.Maximum)
+        form.raceComBox.SelectedItem = "Dwarf"
+        Assert.Equal({"6", "6"}, {form.bodLimit.Text, form.willLimit.Text})
+        Assert.Equal(100 - menu.raceCostDwarfOrk, form.goodKarma.Value)
     End Sub
 
     <Fact>
     Public Sub UnaffordableRaceMagicAndResourcesAreRolledBack()
         Dim form = Open(5)
-        Try
-            Using answers As New DialogAnswers()
-                form.raceComBox.SelectedItem = "Troll"
-                Commit(form.magicComBox, "Hermetic Mage")
-                Commit(form.resourceComBox, "1000000")
-                Assert.Equal(3, answers.Seen.Count)
-            End Using
-            Assert.Equal({"Human", "Non-Magical", "5000"}, {form.raceComBox.SelectedItem, form.magicComBox.SelectedItem, form.resourceComBox.SelectedItem})
-            Assert.Equal(5D, form.goodKarma.Value)
-            Assert.Equal("", form.raceTextBox.Text)
-            Assert.Equal(0, Rows(form, "credstickDT2").Count)
-        Finally
-            form.Close()
-        End Try
+        Using answers As New DialogAnswers()
+            form.raceComBox.SelectedItem = "Troll"
+            Commit(form.magicComBox, "Hermetic Mage")
+            Commit(form.resourceComBox, "1000000")
+            Assert.Equal(3, answers.Seen.Count)
+        End Using
+        Assert.Equal({"Human", "Non-Magical", "5000"}, {form.raceComBox.SelectedItem, form.magicComBox.SelectedItem, form.resourceComBox.SelectedItem})
+        Assert.Equal(5D, form.goodKarma.Value)
+        Assert.Equal("", form.raceTextBox.Text)
+        Assert.Equal(0, Rows(form, "credstickDT2").Count)
     End Sub
 
     <Fact>
     Public Sub MagicTraditionSetsMagicTypeAndShowsItsControls()
         Dim menu = Program.Menu()
         Dim form = Open()
-        Try
-            form.TabControl1.SelectedIndex = 4
-            Commit(form.magicComBox, "Hermetic Mage")
-            Assert.Equal("full", Field(form, "magicType"))
-            Assert.Equal("Hermetic Mage", form.magicTypeTextBox.Text)
-            Assert.Equal(100 - menu.magicCostFull, form.goodKarma.Value)
-            Assert.True(form.spellsComBox.Visible And form.spiritsComBox.Visible)
-            Assert.NotEmpty(form.spellsComBox.Items)
-            Assert.False(form.powersComBox.Visible Or form.totemsComBox.Visible)
-            Commit(form.magicComBox, "Shaman")
-            Assert.Equal("full", Field(form, "magicType"))
-            Assert.True(form.totemsComBox.Visible)
-            Assert.False(form.spellsComBox.Visible)
-            Commit(form.magicComBox, "Physical Adept")
-            Assert.Equal("adept", Field(form, "magicType"))
-            Assert.Equal(100 - menu.magicCostAspected, form.goodKarma.Value)
-            Assert.True(form.powersComBox.Visible)
-            Assert.NotEmpty(form.powersComBox.Items)
-            Assert.False(form.totemsComBox.Visible Or form.spellsComBox.Visible)
-            Commit(form.magicComBox, "Aspected Magician")
-            Assert.Equal("none", Field(form, "magicType"))
-            Assert.False(form.powersComBox.Visible)
-            form.TabControl1.SelectedIndex = 3
-            Assert.True(form.aspectedComBox.Visible)
-            Commit(form.magicComBox, "Non-Magical")
-            Assert.False(form.aspectedComBox.Visible)
-            Assert.Equal(100D, form.goodKarma.Value)
-        Finally
-            form.Close()
-        End Try
+        form.TabControl1.SelectedIndex = 4
+        Commit(form.magicComBox, "Hermetic Mage")
+        Assert.Equal("full", Field(form, "magicType"))
+        Assert.Equal("Hermetic Mage", form.magicTypeTextBox.Text)
+        Assert.Equal(100 - menu.magicCostFull, form.goodKarma.Value)
+        Assert.True(form.spellsComBox.Visible And form.spiritsComBox.Visible)
+        Assert.NotEmpty(form.spellsComBox.Items)
+        Assert.False(form.powersComBox.Visible Or form.totemsComBox.Visible)
+        Commit(form.magicComBox, "Shaman")
+        Assert.Equal("full", Field(form, "magicType"))
+        Assert.True(form.totemsComBox.Visible)
+        Assert.False(form.spellsComBox.Visible)
+        Commit(form.magicComBox, "Physical Adept")
+        Assert.Equal("adept", Field(form, "magicType"))
+        Assert.Equal(100 - menu.magicCostAspected, form.goodKarma.Value)
+        Assert.True(form.powersComBox.Visible)
+        Assert.NotEmpty(form.powersComBox.Items)
+        Assert.False(form.totemsComBox.Visible Or form.spellsComBox.Visible)
+        Commit(form.magicComBox, "Aspected Magician")
+        Assert.Equal("none", Field(form, "magicType"))
+        Assert.False(form.powersComBox.Visible)
+        form.TabControl1.SelectedIndex = 3
+        Assert.True(form.aspectedComBox.Visible)
+        Commit(form.magicComBox, "Non-Magical")
+        Assert.False(form.aspectedComBox.Visible)
+        Assert.Equal(100D, form.goodKarma.Value)
     End Sub
 
     <Fact>
     Public Sub ResourcesGoOntoASelectedCredstickThatPaysForPurchases()
         Dim menu = Program.Menu()
         Dim form = Open()
-        Try
-            form.availCheckBox.Checked = False
-            Commit(form.resourceComBox, "20000")
-            Assert.Equal(100 - menu.resourceCost20000, form.goodKarma.Value)
-            Assert.Equal({"Resources", "20000"}, {form.credstickDataGrid.SelectedRows(0).Cells(0).Value, form.credstickDataGrid.SelectedRows(0).Cells(2).Value})
-            Assert.Equal(20000, Field(form, "selectedCredstickFunds"))
-            Commit(form.pistolWComBox, form.pistolWComBox.Items(0))
-            Assert.Equal(1, menu.weaponsDT2.Rows.Count)
-            Assert.True(Field(form, "totalNuyenSpent") > 0)
-            Assert.Equal(20000 - Field(form, "totalNuyenSpent"), Field(form, "selectedCredstickFunds"))
-            Dim funds As Integer = Rows(form, "credstickDT2")(0)(2)
-            Commit(form.resourceComBox, "5000")
-            Assert.Equal(funds - 15000, CInt(Rows(form, "credstickDT2")(0)(2)))
-            Assert.Equal(100 - menu.resourceCost5000, form.goodKarma.Value)
-        Finally
-            form.Close()
-        End Try
+        form.availCheckBox.Checked = False
+        Commit(form.resourceComBox, "20000")
+        Assert.Equal(100 - menu.resourceCost20000, form.goodKarma.Value)
+        Assert.Equal({"Resources", "20000"}, {form.credstickDataGrid.SelectedRows(0).Cells(0).Value, form.credstickDataGrid.SelectedRows(0).Cells(2).Value})
+        Assert.Equal(20000, Field(form, "selectedCredstickFunds"))
+        Commit(form.pistolWComBox, form.pistolWComBox.Items(0))
+        Assert.Equal(1, menu.weaponsDT2.Rows.Count)
+        Assert.True(Field(form, "totalNuyenSpent") > 0)
+        Assert.Equal(20000 - Field(form, "totalNuyenSpent"), Field(form, "selectedCredstickFunds"))
+        Dim funds As Integer = Rows(form, "credstickDT2")(0)(2)
+        Commit(form.resourceComBox, "5000")
+        Assert.Equal(funds - 15000, CInt(Rows(form, "credstickDT2")(0)(2)))
+        Assert.Equal(100 - menu.resourceCost5000, form.goodKarma.Value)
     End Sub
 
     <Fact>
     Public Sub OtakuChargesItsCostAndRefundsIt()
         Dim menu = Program.Menu()
         Dim form = Open()
-        Try
+        form.otakuCheckBox.Checked = True
+        Assert.Equal(100 - menu.raceCostOtaku, form.goodKarma.Value)
+        form.otakuCheckBox.Checked = False
+        Assert.Equal(100D, form.goodKarma.Value)
+        form.goodKarma.Value = 1
+        Using answers As New DialogAnswers()
             form.otakuCheckBox.Checked = True
-            Assert.Equal(100 - menu.raceCostOtaku, form.goodKarma.Value)
-            form.otakuCheckBox.Checked = False
-            Assert.Equal(100D, form.goodKarma.Value)
-            form.goodKarma.Value = 1
-            Using answers As New DialogAnswers()
-                form.otakuCheckBox.Checked = True
-            End Using
-            Assert.False(form.otakuCheckBox.Checked)
-            Assert.Equal(1D, form.goodKarma.Value)
-        Finally
-            form.Close()
-        End Try
+        End Using
+        Assert.False(form.otakuCheckBox.Checked)
+        Assert.Equal(1D, form.goodKarma.Value)
     End Sub
 
     ' ---------------------------------------------------------------- attributes
@@ -297,71 +274,55 @@ Public Class CharacterTests
     Public Sub AttributesRaiseAndLowerForKarma()
         Dim menu = Program.Menu()
         Dim form = Open()
-        Try
-            form.bodyNat.UpButton()
-            form.bodyNat.UpButton()
-            Assert.Equal(100 - 2 * menu.attributeCost, form.goodKarma.Value)
-            Assert.Equal("2", form.BodAug.Text)
-            form.bodyNat.DownButton()
-            Assert.Equal(100 - menu.attributeCost, form.goodKarma.Value)
-            Assert.Equal("1", form.BodAug.Text)
-            form.intelNat.UpButton()
-            form.quickNat.UpButton()
-            Assert.Equal({"5", "1", "1"}, {form.kSkillPts.Text, form.lSkillPts.Text, form.ReactNat.Text})
-            Assert.Equal(100 - 3 * menu.attributeCost, form.goodKarma.Value)
-        Finally
-            form.Close()
-        End Try
+        form.bodyNat.UpButton()
+        form.bodyNat.UpButton()
+        Assert.Equal(100 - 2 * menu.attributeCost, form.goodKarma.Value)
+        Assert.Equal("2", form.BodAug.Text)
+        form.bodyNat.DownButton()
+        Assert.Equal(100 - menu.attributeCost, form.goodKarma.Value)
+        Assert.Equal("1", form.BodAug.Text)
+        form.intelNat.UpButton()
+        form.quickNat.UpButton()
+        Assert.Equal({"5", "1", "1"}, {form.kSkillPts.Text, form.lSkillPts.Text, form.ReactNat.Text})
+        Assert.Equal(100 - 3 * menu.attributeCost, form.goodKarma.Value)
     End Sub
 
     <Fact>
     Public Sub RefusedAttributeRaiseGivesNoKarma()
         Dim form = Open(1)
-        Try
-            Using answers As New DialogAnswers()
-                form.quickNat.UpButton()
-            End Using
-            Assert.Equal(0D, form.quickNat.Value)
-            Assert.Equal(1D, form.goodKarma.Value)
-        Finally
-            form.Close()
-        End Try
+        Using answers As New DialogAnswers()
+            form.quickNat.UpButton()
+        End Using
+        Assert.Equal(0D, form.quickNat.Value)
+        Assert.Equal(1D, form.goodKarma.Value)
     End Sub
 
     <Fact>
     Public Sub RefusedAnimalRaiseDoesNotBlockTheNextChange()
         Dim form = Open()
-        Try
-            form.raceComBox.SelectedItem = "Shapeshifter"
-            form.goodKarma.Value = 1
-            Using answers As New DialogAnswers()
-                form.animalBodyNat.UpButton()
-            End Using
-            Assert.Equal(0D, form.animalBodyNat.Value)
-            Assert.Equal(1D, form.goodKarma.Value)
-            form.goodKarma.Value = 50
-            form.bodyNat.UpButton()
-            Assert.Equal("1", form.BodAug.Text)
-        Finally
-            form.Close()
-        End Try
+        form.raceComBox.SelectedItem = "Shapeshifter"
+        form.goodKarma.Value = 1
+        Using answers As New DialogAnswers()
+            form.animalBodyNat.UpButton()
+        End Using
+        Assert.Equal(0D, form.animalBodyNat.Value)
+        Assert.Equal(1D, form.goodKarma.Value)
+        form.goodKarma.Value = 50
+        form.bodyNat.UpButton()
+        Assert.Equal("1", form.BodAug.Text)
     End Sub
 
     <Fact>
     Public Sub IntelligenceChangesWithALanguageAmongTheSkills()
         Dim menu = Program.Menu()
         Dim form = Open()
-        Try
-            form.intelNat.UpButton()
-            form.intelNat.UpButton()
-            AddSkill(form.lSkillscomBox, Written(form), 1)
-            Assert.Equal(2, Rows(form, "skillsDT2").Count)
-            form.intelNat.UpButton()
-            Assert.Equal(3D, form.intelNat.Value)
-            Assert.Equal(100 - 3 * menu.attributeCost, form.goodKarma.Value)
-        Finally
-            form.Close()
-        End Try
+        form.intelNat.UpButton()
+        form.intelNat.UpButton()
+        AddSkill(form.lSkillscomBox, Written(form), 1)
+        Assert.Equal(2, Rows(form, "skillsDT2").Count)
+        form.intelNat.UpButton()
+        Assert.Equal(3D, form.intelNat.Value)
+        Assert.Equal(100 - 3 * menu.attributeCost, form.goodKarma.Value)
     End Sub
 
     ' ---------------------------------------------------------------- skills
@@ -370,160 +331,128 @@ Public Class CharacterTests
     Public Sub ActiveSkillAboveThreeGetsAManeuver()
         Dim menu = Program.Menu()
         Dim form = Open()
-        Try
-            Using answers As New DialogAnswers(Level(4), Sub(f)
-                                                             Dim pick = DirectCast(f, Jackpoint.pickAManeuver)
-                                                             pick.ComboBox1.SelectedIndex = 0
-                                                             pick.Button1.PerformClick()
-                                                         End Sub)
-                Commit(form.aSkillsComBox, "Karate")
-            End Using
-            Dim skills = Rows(form, "skillsDT2")
-            Assert.Equal({"Karate", "4"}, {skills(0)(0), skills(0)(2)})
-            Assert.Equal("Maneuver", skills(1)(1))
-            Assert.Equal(3, form.skillsDataGrid.Rows.Count)
-            Assert.Equal(100 - 4 * menu.skillCostAboveLA - 2, form.goodKarma.Value)
-        Finally
-            form.Close()
-        End Try
+        Using answers As New DialogAnswers(Level(4), Sub(f)
+                                                         Dim pick = DirectCast(f, Jackpoint.pickAManeuver)
+                                                         pick.ComboBox1.SelectedIndex = 0
+                                                         pick.Button1.PerformClick()
+                                                     End Sub)
+            Commit(form.aSkillsComBox, "Karate")
+        End Using
+        Dim skills = Rows(form, "skillsDT2")
+        Assert.Equal({"Karate", "4"}, {skills(0)(0), skills(0)(2)})
+        Assert.Equal("Maneuver", skills(1)(1))
+        Assert.Equal(3, form.skillsDataGrid.Rows.Count)
+        Assert.Equal(100 - 4 * menu.skillCostAboveLA - 2, form.goodKarma.Value)
     End Sub
 
     <Fact>
     Public Sub KnowledgeSkillTakesItsCountry()
         Dim form = Open()
-        Try
-            Using answers As New DialogAnswers(Sub(f)
-                                                   DirectCast(f, Jackpoint.contacts).SStypeName.Text = "UCAS"
-                                                   DirectCast(f, Jackpoint.contacts).OK.PerformClick()
-                                               End Sub, Level(3))
-                Commit(form.kSkillsComBox, "Law by Country")
-            End Using
-            Dim skills = Rows(form, "skillsDT2")
-            Assert.Equal({"Law by Country - UCAS", "Knowledge", "3"}, {skills(0)(0), skills(0)(1), skills(0)(2)})
-            Assert.Equal(100D, form.goodKarma.Value)
-        Finally
-            form.Close()
-        End Try
+        Using answers As New DialogAnswers(Sub(f)
+                                               DirectCast(f, Jackpoint.contacts).SStypeName.Text = "UCAS"
+                                               DirectCast(f, Jackpoint.contacts).OK.PerformClick()
+                                           End Sub, Level(3))
+            Commit(form.kSkillsComBox, "Law by Country")
+        End Using
+        Dim skills = Rows(form, "skillsDT2")
+        Assert.Equal({"Law by Country - UCAS", "Knowledge", "3"}, {skills(0)(0), skills(0)(1), skills(0)(2)})
+        Assert.Equal(100D, form.goodKarma.Value)
     End Sub
 
     <Fact>
     Public Sub LanguageComesWithItsReadWriteRow()
         Dim form = Open()
-        Try
-            Dim language = Written(form)
-            AddSkill(form.lSkillscomBox, language, 5)
-            AddSkill(form.lSkillscomBox, "Sign Language", 2)
-            Dim skills = Rows(form, "skillsDT2")
-            Assert.Equal(3, skills.Count)
-            Assert.Equal({language & " - R/W", "Read/Write", "2"}, {skills(1)(0), skills(1)(1), skills(1)(2)})
-            Assert.Equal("Sign Language", skills(2)(0))
-        Finally
-            form.Close()
-        End Try
+        Dim language = Written(form)
+        AddSkill(form.lSkillscomBox, language, 5)
+        AddSkill(form.lSkillscomBox, "Sign Language", 2)
+        Dim skills = Rows(form, "skillsDT2")
+        Assert.Equal(3, skills.Count)
+        Assert.Equal({language & " - R/W", "Read/Write", "2"}, {skills(1)(0), skills(1)(1), skills(1)(2)})
+        Assert.Equal("Sign Language", skills(2)(0))
     End Sub
 
     <Fact>
     Public Sub SkillLevelChangesAndRemovalRefunds()
         Dim menu = Program.Menu()
         Dim form = Open()
-        Try
-            AddSkill(form.aSkillsComBox, Active(form), 2)
-            Assert.Equal(100 - 2 * menu.skillCostAboveLA, form.goodKarma.Value)
-            form.skillsDataGrid.Rows(0).Selected = True
-            Using answers As New DialogAnswers(Level(3))
-                form.changeLevel.PerformClick()
-            End Using
-            Assert.Equal("3", Rows(form, "skillsDT2")(0)(2))
-            Assert.Equal(100 - 3 * menu.skillCostAboveLA, form.goodKarma.Value)
-            form.removeSkill.PerformClick()
-            Assert.Equal(0, Rows(form, "skillsDT2").Count)
-            Assert.Equal(100D, form.goodKarma.Value)
-        Finally
-            form.Close()
-        End Try
+        AddSkill(form.aSkillsComBox, Active(form), 2)
+        Assert.Equal(100 - 2 * menu.skillCostAboveLA, form.goodKarma.Value)
+        form.skillsDataGrid.Rows(0).Selected = True
+        Using answers As New DialogAnswers(Level(3))
+            form.changeLevel.PerformClick()
+        End Using
+        Assert.Equal("3", Rows(form, "skillsDT2")(0)(2))
+        Assert.Equal(100 - 3 * menu.skillCostAboveLA, form.goodKarma.Value)
+        form.removeSkill.PerformClick()
+        Assert.Equal(0, Rows(form, "skillsDT2").Count)
+        Assert.Equal(100D, form.goodKarma.Value)
     End Sub
 
     <Fact>
     Public Sub CustomSkillAndSpecializationComeFromNewSkill()
         Dim menu = Program.Menu()
         Dim form = Open()
-        Try
-            Using answers As New DialogAnswers(Sub(f)
-                                                   Dim skill = DirectCast(f, Jackpoint.newSkill)
-                                                   skill.newSkillTypeComBox.SelectedItem = "Active"
-                                                   skill.newSkillNameTextBox.Text = "Gliding"
-                                                   skill.newSkillLAComBox.SelectedItem = "Body"
-                                                   skill.newSkillLevel.Value = 3
-                                                   skill.bookTextBox.Text = "CC.1"
-                                                   skill.Ok1.PerformClick()
-                                               End Sub)
-                form.addNewSkillBtn.PerformClick()
-            End Using
-            Assert.Contains("Gliding", form.aSkillsComBox.Items.Cast(Of String)())
-            Assert.Equal(100 - 3 * menu.skillCostAboveLA, form.goodKarma.Value)
-            form.skillsDataGrid.Rows(0).Selected = True
-            Using answers As New DialogAnswers(Sub(f)
-                                                   Dim skill = DirectCast(f, Jackpoint.newSkill)
-                                                   skill.newSkillNameTextBox.Text = "Hang Gliding"
-                                                   skill.Ok1.PerformClick()
-                                               End Sub)
-                form.addNewSkillBtn.PerformClick()
-            End Using
-            Dim skills = Rows(form, "skillsDT2")
-            Assert.Equal({"Gliding", "2"}, {skills(0)(0), skills(0)(2)})
-            Assert.Equal({"Hang Gliding", "Specialization", "4"}, {skills(1)(0), skills(1)(1), skills(1)(2)})
-        Finally
-            form.Close()
-        End Try
+        Using answers As New DialogAnswers(Sub(f)
+                                               Dim skill = DirectCast(f, Jackpoint.newSkill)
+                                               skill.newSkillTypeComBox.SelectedItem = "Active"
+                                               skill.newSkillNameTextBox.Text = "Gliding"
+                                               skill.newSkillLAComBox.SelectedItem = "Body"
+                                               skill.newSkillLevel.Value = 3
+                                               skill.bookTextBox.Text = "CC.1"
+                                               skill.Ok1.PerformClick()
+                                           End Sub)
+            form.addNewSkillBtn.PerformClick()
+        End Using
+        Assert.Contains("Gliding", form.aSkillsComBox.Items.Cast(Of String)())
+        Assert.Equal(100 - 3 * menu.skillCostAboveLA, form.goodKarma.Value)
+        form.skillsDataGrid.Rows(0).Selected = True
+        Using answers As New DialogAnswers(Sub(f)
+                                               Dim skill = DirectCast(f, Jackpoint.newSkill)
+                                               skill.newSkillNameTextBox.Text = "Hang Gliding"
+                                               skill.Ok1.PerformClick()
+                                           End Sub)
+            form.addNewSkillBtn.PerformClick()
+        End Using
+        Dim skills = Rows(form, "skillsDT2")
+        Assert.Equal({"Gliding", "2"}, {skills(0)(0), skills(0)(2)})
+        Assert.Equal({"Hang Gliding", "Specialization", "4"}, {skills(1)(0), skills(1)(1), skills(1)(2)})
     End Sub
 
     <Fact>
     Public Sub UnaffordableSkillIsNotAdded()
         Dim form = Open(1)
-        Try
-            Using answers As New DialogAnswers(Level(3))
-                Commit(form.aSkillsComBox, Active(form))
-                Assert.Equal(1, answers.Seen.Where(Function(s) s.StartsWith("Warning")).Count())
-            End Using
-            Assert.Equal(0, Rows(form, "skillsDT2").Count)
-            Assert.Equal(1D, form.goodKarma.Value)
-        Finally
-            form.Close()
-        End Try
+        Using answers As New DialogAnswers(Level(3))
+            Commit(form.aSkillsComBox, Active(form))
+            Assert.Equal(1, answers.Seen.Where(Function(s) s.StartsWith("Warning")).Count())
+        End Using
+        Assert.Equal(0, Rows(form, "skillsDT2").Count)
+        Assert.Equal(1D, form.goodKarma.Value)
     End Sub
 
     <Fact>
     Public Sub LanguageRemovalTakesItsReadWriteRowWithSpendingOff()
         Dim form = Open()
-        Try
-            AddSkill(form.lSkillscomBox, Written(form), 4)
-            form.spendingCheckBox.Checked = False
-            form.skillsDataGrid.Rows(0).Selected = True
-            form.removeSkill.PerformClick()
-            Assert.Equal(0, Rows(form, "skillsDT2").Count)
-        Finally
-            form.Close()
-        End Try
+        AddSkill(form.lSkillscomBox, Written(form), 4)
+        form.spendingCheckBox.Checked = False
+        form.skillsDataGrid.Rows(0).Selected = True
+        form.removeSkill.PerformClick()
+        Assert.Equal(0, Rows(form, "skillsDT2").Count)
     End Sub
 
     <Fact>
     Public Sub SwitchesTurnOnAndOff()
         Dim form = Open()
-        Try
-            form.spendingCheckBox.Checked = False
-            form.limitsCheckBox.Checked = False
-            form.availCheckBox.Checked = False
-            form.SICheckBox.Checked = False
-            Assert.Equal({"Spending: OFF", "Limits: OFF", "Availability: OFF", "Street Index: OFF"}, {form.spendingCheckBox.Text, form.limitsCheckBox.Text, form.availCheckBox.Text, form.SICheckBox.Text})
-            ' Spending off makes changes free, limits off lets attributes pass the racial limit.
-            form.bodyNat.Value = 8
-            Assert.Equal(100D, form.goodKarma.Value)
-            form.limitsCheckBox.Checked = True
-            form.spendingCheckBox.Checked = True
-            Assert.Equal({"Spending: ON", "Limits: ON"}, {form.spendingCheckBox.Text, form.limitsCheckBox.Text})
-        Finally
-            form.Close()
-        End Try
+        form.spendingCheckBox.Checked = False
+        form.limitsCheckBox.Checked = False
+        form.availCheckBox.Checked = False
+        form.SICheckBox.Checked = False
+        Assert.Equal({"Spending: OFF", "Limits: OFF", "Availability: OFF", "Street Index: OFF"}, {form.spendingCheckBox.Text, form.limitsCheckBox.Text, form.availCheckBox.Text, form.SICheckBox.Text})
+        ' Spending off makes changes free, limits off lets attributes pass the racial limit.
+        form.bodyNat.Value = 8
+        Assert.Equal(100D, form.goodKarma.Value)
+        form.limitsCheckBox.Checked = True
+        form.spendingCheckBox.Checked = True
+        Assert.Equal({"Spending: ON", "Limits: ON"}, {form.spendingCheckBox.Text, form.limitsCheckBox.Text})
     End Sub
 
     ' ---------------------------------------------------------------- save and load

@@ -3,20 +3,28 @@
 ''' The lists are read from the tables behind the grids.
 ''' </summary>
 Public Class EdgesTests
+    Implements IDisposable
 
     Private Shared ReadOnly files As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Jackpoint Files")
     Private Shared ReadOnly stuffPath As String = Path.Combine(files, "DBs", "Stuff.jpf")
+    Private opened As Jackpoint.characterUpdater
 
     ''' <summary>
     ''' Opens the character form as the menu does, with 30 karma (raised on the Stats! tab).
     ''' </summary>
-    Private Shared Function OpenForm() As Jackpoint.characterUpdater
+    Private Function OpenForm() As Jackpoint.characterUpdater
         Program.Menu()
         Dim form As Jackpoint.characterUpdater = Forms.characterUpdater
+        opened = form
         form.Show()
         form.goodKarma.Value = 30
         Return form
     End Function
+
+    ''' <summary>Closes the form that the test opened last, unless the test closed it.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If opened IsNot Nothing AndAlso Not opened.IsDisposed Then opened.Close()
+    End Sub
 
     ''' <summary>
     ''' Chooses an item in a drop-down on its tab, which commits the choice as a user's click does, answering the
@@ -129,42 +137,34 @@ Public Class EdgesTests
     <Fact>
     Public Sub EdgesAndFlawsAreTakenFromTheirDropDownsAndRemoved()
         Dim form = OpenForm()
-        Try
-            PickEdge(form, "Exceptional Body")
-            PickEdge(form, "Infirm -1")
-            Assert.Equal({"Exceptional Body", "Infirm -1"}, Names(form.edgesFlawsDataGrid))
-            Assert.Equal(30 - Rows(form.edgesFlawsDataGrid).Sum(Function(r) CInt(r(1))), form.goodKarma.Value)
-            Assert.Equal(7, form.bodyNat.Maximum)
-            Remove(form.edgesFlawsDataGrid, 0, form.removeEdgeFlaw)
-            Assert.Equal({"Infirm -1"}, Names(form.edgesFlawsDataGrid))
-            Assert.Equal(30 - CInt(Rows(form.edgesFlawsDataGrid)(0)(1)), form.goodKarma.Value)
-            Assert.Equal(6, form.bodyNat.Maximum)
-        Finally
-            form.Close()
-        End Try
+        PickEdge(form, "Exceptional Body")
+        PickEdge(form, "Infirm -1")
+        Assert.Equal({"Exceptional Body", "Infirm -1"}, Names(form.edgesFlawsDataGrid))
+        Assert.Equal(30 - Rows(form.edgesFlawsDataGrid).Sum(Function(r) CInt(r(1))), form.goodKarma.Value)
+        Assert.Equal(7, form.bodyNat.Maximum)
+        Remove(form.edgesFlawsDataGrid, 0, form.removeEdgeFlaw)
+        Assert.Equal({"Infirm -1"}, Names(form.edgesFlawsDataGrid))
+        Assert.Equal(30 - CInt(Rows(form.edgesFlawsDataGrid)(0)(1)), form.goodKarma.Value)
+        Assert.Equal(6, form.bodyNat.Maximum)
     End Sub
 
     <Fact>
     Public Sub AptitudeAndAllergyAskForWhatTheyAreFor()
         Dim form = OpenForm()
         Dim skill As String = Nothing
-        Try
-            PickEdge(form, "Aptitude", Sub(f)
-                                           Dim picker = DirectCast(f, Jackpoint.pickASkill)
-                                           picker.EFSkillComBox.SelectedIndex = picker.EFSkillComBox.Items.Count - 1
-                                           skill = picker.EFSkillComBox.SelectedItem
-                                           picker.OK.PerformClick()
-                                       End Sub)
-            PickEdge(form, "Allergy", Sub(f)
-                                          Dim allergy = DirectCast(f, Jackpoint.allergyPhobia)
-                                          allergy.allergyPhobName.Text = "Pollen"
-                                          allergy.severeComBox.SelectedItem = "Moderate"
-                                          allergy.OK.PerformClick()
-                                      End Sub)
-            Assert.Equal({"Aptitude - " & skill, "Moderate Allergy to Pollen"}, Names(form.edgesFlawsDataGrid))
-        Finally
-            form.Close()
-        End Try
+        PickEdge(form, "Aptitude", Sub(f)
+                                       Dim picker = DirectCast(f, Jackpoint.pickASkill)
+                                       picker.EFSkillComBox.SelectedIndex = picker.EFSkillComBox.Items.Count - 1
+                                       skill = picker.EFSkillComBox.SelectedItem
+                                       picker.OK.PerformClick()
+                                   End Sub)
+        PickEdge(form, "Allergy", Sub(f)
+                                      Dim allergy = DirectCast(f, Jackpoint.allergyPhobia)
+                                      allergy.allergyPhobName.Text = "Pollen"
+                                      allergy.severeComBox.SelectedItem = "Moderate"
+                                      allergy.OK.PerformClick()
+                                  End Sub)
+        Assert.Equal({"Aptitude - " & skill, "Moderate Allergy to Pollen"}, Names(form.edgesFlawsDataGrid))
     End Sub
 
     <Fact>
@@ -199,125 +199,93 @@ Public Class EdgesTests
     <Fact>
     Public Sub SensitiveSystemBarsBioRejection()
         Dim form = OpenForm()
-        Try
-            PickEdge(form, "Sensitive System Non-Magical")
-            Assert.Single(PickEdge(form, "Bio-Rejection Non-Magical"))
-            Assert.Equal({"Sensitive System Non-Magical"}, Names(form.edgesFlawsDataGrid))
-        Finally
-            form.Close()
-        End Try
+        PickEdge(form, "Sensitive System Non-Magical")
+        Assert.Single(PickEdge(form, "Bio-Rejection Non-Magical"))
+        Assert.Equal({"Sensitive System Non-Magical"}, Names(form.edgesFlawsDataGrid))
     End Sub
 
     <Fact>
     Public Sub RemovingAnotherEdgeKeepsInfirmLimit()
         Dim form = OpenForm()
-        Try
-            form.limitsCheckBox.Checked = False
-            PickEdge(form, "Exceptional Body")
-            PickEdge(form, "Infirm -1")
-            Assert.Equal(8, form.bodyNat.Maximum)
-            Remove(form.edgesFlawsDataGrid, 0, form.removeEdgeFlaw)
-            Assert.Equal({"Infirm -1"}, Names(form.edgesFlawsDataGrid))
-            Assert.Equal(8, form.bodyNat.Maximum)
-        Finally
-            form.Close()
-        End Try
+        form.limitsCheckBox.Checked = False
+        PickEdge(form, "Exceptional Body")
+        PickEdge(form, "Infirm -1")
+        Assert.Equal(8, form.bodyNat.Maximum)
+        Remove(form.edgesFlawsDataGrid, 0, form.removeEdgeFlaw)
+        Assert.Equal({"Infirm -1"}, Names(form.edgesFlawsDataGrid))
+        Assert.Equal(8, form.bodyNat.Maximum)
     End Sub
 
     <Fact>
     Public Sub ContactsAndEnemiesAreAddedByNameAndRemoved()
         Dim form = OpenForm()
-        Try
-            Pick(form.contactsComBox, "Contact", Named("Fixer Joe"))
-            Pick(form.contactsComBox, "Enemy, Level 2", Named("Lone Star Cop"))
-            Assert.Equal({"Fixer Joe|1|Contact", "Lone Star Cop|2|Enemy"}, Rows(form.contactsDataGrid).Select(Function(r) r(0) & "|" & r(1) & "|" & r(2)).ToArray())
-            Remove(form.contactsDataGrid, 0, form.removeContact)
-            Assert.Equal({"Lone Star Cop"}, Names(form.contactsDataGrid))
-        Finally
-            form.Close()
-        End Try
+        Pick(form.contactsComBox, "Contact", Named("Fixer Joe"))
+        Pick(form.contactsComBox, "Enemy, Level 2", Named("Lone Star Cop"))
+        Assert.Equal({"Fixer Joe|1|Contact", "Lone Star Cop|2|Enemy"}, Rows(form.contactsDataGrid).Select(Function(r) r(0) & "|" & r(1) & "|" & r(2)).ToArray())
+        Remove(form.contactsDataGrid, 0, form.removeContact)
+        Assert.Equal({"Lone Star Cop"}, Names(form.contactsDataGrid))
     End Sub
 
     <Fact>
     Public Sub ContactWithNoNameCostsNothing()
         Dim form = OpenForm()
-        Try
-            Dim sticks = DirectCast(form.credstickDataGrid.DataSource, DataTable)
-            sticks.Rows.Add("Credstick", "Edges Test", "10000", "")
-            sticks.Rows.Add("Credstick", "Edges Test", "0", "")
-            OnTab(form.credstickDataGrid)
-            form.credstickDataGrid.ClearSelection()
-            form.credstickDataGrid.Rows(0).Selected = True
-            Pick(form.contactsComBox, "Buddy", DialogAnswers.Press(DialogResult.Cancel))
-            Pick(form.contactsComBox, "Contact", DialogAnswers.Press(DialogResult.Cancel))
-            Pick(form.contactsComBox, "Buddy", Named("Buddy Bob"))
-            Pick(form.contactsComBox, "Contact", Named("One"))
-            Pick(form.contactsComBox, "Contact", Named("Two"))
-            Assert.Equal({"Buddy Bob", "One", "Two"}, Names(form.contactsDataGrid))
-        Finally
-            form.Close()
-        End Try
+        Dim sticks = DirectCast(form.credstickDataGrid.DataSource, DataTable)
+        sticks.Rows.Add("Credstick", "Edges Test", "10000", "")
+        sticks.Rows.Add("Credstick", "Edges Test", "0", "")
+        OnTab(form.credstickDataGrid)
+        form.credstickDataGrid.ClearSelection()
+        form.credstickDataGrid.Rows(0).Selected = True
+        Pick(form.contactsComBox, "Buddy", DialogAnswers.Press(DialogResult.Cancel))
+        Pick(form.contactsComBox, "Contact", DialogAnswers.Press(DialogResult.Cancel))
+        Pick(form.contactsComBox, "Buddy", Named("Buddy Bob"))
+        Pick(form.contactsComBox, "Contact", Named("One"))
+        Pick(form.contactsComBox, "Contact", Named("Two"))
+        Assert.Equal({"Buddy Bob", "One", "Two"}, Names(form.contactsDataGrid))
     End Sub
 
     <Fact>
     Public Sub BecomingAGhoulAddsItsFlawsTraitsAndCost()
         Dim form = OpenForm()
-        Try
-            BecomeGhoul(form, 5, 5)
-            Assert.Equal({"Sensitive System Non-Magical - Ghoul", "Mild Allergy to Sunlight - Ghoul", "Blind - Ghoul", "Enhanced Hearing and Smell - Ghoul"}, Names(form.edgesFlawsDataGrid))
-            Assert.Equal(30 - Program.Menu().raceCostGhoul, form.goodKarma.Value)
-            Assert.Equal(5.0, CDbl(form.essence.Text))
-            Assert.Equal(3, form.intelNat.Value)
-            Assert.StartsWith("Dietary Requirement", form.notesTextBox.Text)
-            Ghoul(form, False)
-            Assert.True(form.GhoulCheckBox.Checked)
-        Finally
-            form.Close()
-        End Try
+        BecomeGhoul(form, 5, 5)
+        Assert.Equal({"Sensitive System Non-Magical - Ghoul", "Mild Allergy to Sunlight - Ghoul", "Blind - Ghoul", "Enhanced Hearing and Smell - Ghoul"}, Names(form.edgesFlawsDataGrid))
+        Assert.Equal(30 - Program.Menu().raceCostGhoul, form.goodKarma.Value)
+        Assert.Equal(5.0, CDbl(form.essence.Text))
+        Assert.Equal(3, form.intelNat.Value)
+        Assert.StartsWith("Dietary Requirement", form.notesTextBox.Text)
+        Ghoul(form, False)
+        Assert.True(form.GhoulCheckBox.Checked)
     End Sub
 
     <Fact>
     Public Sub GhoulRefusedForKarmaGivesNothingBack()
         Dim form = OpenForm()
-        Try
-            form.goodKarma.Value = Program.Menu().raceCostGhoul - 1
-            Ghoul(form, True, DialogAnswers.Press(DialogResult.OK))
-            Assert.False(form.GhoulCheckBox.Checked)
-            Assert.Equal(Program.Menu().raceCostGhoul - 1, form.goodKarma.Value)
-            Assert.Equal("6", form.essence.Text)
-        Finally
-            form.Close()
-        End Try
+        form.goodKarma.Value = Program.Menu().raceCostGhoul - 1
+        Ghoul(form, True, DialogAnswers.Press(DialogResult.OK))
+        Assert.False(form.GhoulCheckBox.Checked)
+        Assert.Equal(Program.Menu().raceCostGhoul - 1, form.goodKarma.Value)
+        Assert.Equal("6", form.essence.Text)
     End Sub
 
     <Fact>
     Public Sub GhoulRefusedForEssenceGivesBackKarmaAndItsFlawOnly()
         Dim form = OpenForm()
-        Try
-            form.essence.Text = "0.8"
-            BecomeGhoul(form, 5, 5)
-            Assert.False(form.GhoulCheckBox.Checked)
-            Assert.Equal(30, form.goodKarma.Value)
-            Assert.Equal(0.8, CDbl(form.essence.Text))
-            Assert.Empty(Names(form.edgesFlawsDataGrid))
-            PickEdge(form, "Bio-Rejection Non-Magical")
-            Assert.Equal({"Bio-Rejection Non-Magical"}, Names(form.edgesFlawsDataGrid))
-        Finally
-            form.Close()
-        End Try
+        form.essence.Text = "0.8"
+        BecomeGhoul(form, 5, 5)
+        Assert.False(form.GhoulCheckBox.Checked)
+        Assert.Equal(30, form.goodKarma.Value)
+        Assert.Equal(0.8, CDbl(form.essence.Text))
+        Assert.Empty(Names(form.edgesFlawsDataGrid))
+        PickEdge(form, "Bio-Rejection Non-Magical")
+        Assert.Equal({"Bio-Rejection Non-Magical"}, Names(form.edgesFlawsDataGrid))
     End Sub
 
     <Fact>
     Public Sub GhoulRefusedAtCharismaPutsIntelligenceBack()
         Dim form = OpenForm()
-        Try
-            BecomeGhoul(form, 3, 1)
-            Assert.False(form.GhoulCheckBox.Checked)
-            Assert.Equal(3, form.intelNat.Value)
-            Assert.Equal(30, form.goodKarma.Value)
-        Finally
-            form.Close()
-        End Try
+        BecomeGhoul(form, 3, 1)
+        Assert.False(form.GhoulCheckBox.Checked)
+        Assert.Equal(3, form.intelNat.Value)
+        Assert.Equal(30, form.goodKarma.Value)
     End Sub
 
     <Fact>

@@ -3,9 +3,11 @@
 ''' Each test opens the form from the main menu, gives the character a magic tradition, and closes both forms again.
 ''' </summary>
 Public Class MagicTests
+    Implements IDisposable
 
     Private Shared ReadOnly stuffPath As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Jackpoint Files", "DBs", "Stuff.jpf")
     Private menu As Jackpoint.menuOne
+    Private opened As Jackpoint.characterUpdater
 
     ''' <summary>Opens the form from the main menu and picks the magic tradition (and the aspect after a ":").</summary>
     Private Function Open(ByVal tradition As String) As Jackpoint.characterUpdater
@@ -13,6 +15,7 @@ Public Class MagicTests
         menu.Show()
         menu.characterCreatorBtn.PerformClick()
         Dim form As Jackpoint.characterUpdater = Forms.characterUpdater
+        opened = form
         form.goodKarma.Value = 100
         form.TabControl1.SelectedTab = form.TabPage4
         Commit(form.magicComBox, tradition.Split(":"c)(0))
@@ -23,6 +26,11 @@ Public Class MagicTests
     Private Sub Done(ByVal form As Jackpoint.characterUpdater)
         form.Close()
         menu.Close()
+    End Sub
+
+    ''' <summary>Closes the form that the test opened last, and the main menu, unless the test closed them.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If opened IsNot Nothing AndAlso Not opened.IsDisposed Then Done(opened)
     End Sub
 
     ''' <summary>Picks an item as a user does, which raises SelectionChangeCommitted.</summary>
@@ -108,107 +116,87 @@ Public Class MagicTests
     <Fact>
     Public Sub BuySpellPointPaysFromSelectedCredstick()
         Dim form = Open("Hermetic Mage")
-        Try
-            Commit(form.resourceComBox, "90000")
-            For i = 1 To 3
-                form.buySpellPt.PerformClick()
-            Next
-            Using answers As New DialogAnswers(DialogAnswers.Press(DialogResult.OK))
-                form.buySpellPt.PerformClick()
-                Assert.Equal(1, answers.Seen.Count)
-            End Using
-            Assert.Equal("9", form.spellPoints.Text)
-        Finally
-            Done(form)
-        End Try
+        Commit(form.resourceComBox, "90000")
+        For i = 1 To 3
+            form.buySpellPt.PerformClick()
+        Next
+        Using answers As New DialogAnswers(DialogAnswers.Press(DialogResult.OK))
+            form.buySpellPt.PerformClick()
+            Assert.Equal(1, answers.Seen.Count)
+        End Using
+        Assert.Equal("9", form.spellPoints.Text)
     End Sub
 
     <Fact>
     Public Sub LearnSpellChargesItsForce()
         Dim form = Open("Hermetic Mage")
-        Try
-            Dim spell = Plain(form)
-            Using answers As New DialogAnswers(Number(4))
-                Commit(form.spellsComBox, spell)
-            End Using
-            Assert.Equal({spell}, Column(form.spellsDataGrid, 0))
-            Assert.Equal({"4"}, Column(form.spellsDataGrid, 1))
-            Assert.Equal("2", form.spellPoints.Text)
-        Finally
-            Done(form)
-        End Try
+        Dim spell = Plain(form)
+        Using answers As New DialogAnswers(Number(4))
+            Commit(form.spellsComBox, spell)
+        End Using
+        Assert.Equal({spell}, Column(form.spellsDataGrid, 0))
+        Assert.Equal({"4"}, Column(form.spellsDataGrid, 1))
+        Assert.Equal("2", form.spellPoints.Text)
     End Sub
 
     <Fact>
     Public Sub QualifiedSpellTakesItsTarget()
         Dim form = Open("Hermetic Mage")
-        Try
-            Using answers As New DialogAnswers(Sub(f)
-                                                   DirectCast(f, Jackpoint.contacts).SStypeName.Text = "Elves"
-                                                   DirectCast(f, Jackpoint.contacts).OK.PerformClick()
-                                               End Sub, Number(2))
-                Commit(form.spellsComBox, "Detect (Life Form)")
-            End Using
-            Assert.Equal({"Detect (Life Form) - Elves"}, Column(form.spellsDataGrid, 0))
-            Assert.Equal("4", form.spellPoints.Text)
-        Finally
-            Done(form)
-        End Try
+        Using answers As New DialogAnswers(Sub(f)
+                                               DirectCast(f, Jackpoint.contacts).SStypeName.Text = "Elves"
+                                               DirectCast(f, Jackpoint.contacts).OK.PerformClick()
+                                           End Sub, Number(2))
+            Commit(form.spellsComBox, "Detect (Life Form)")
+        End Using
+        Assert.Equal({"Detect (Life Form) - Elves"}, Column(form.spellsDataGrid, 0))
+        Assert.Equal("4", form.spellPoints.Text)
     End Sub
 
     ''' <summary>Also S10: Cancel on Change Force applied the change.</summary>
     <Fact>
     Public Sub ChangeSpellForceChargesTheDifferenceAndCancelKeepsIt()
         Dim form = Open("Hermetic Mage")
-        Try
-            Using answers As New DialogAnswers(Number(2), Sub(f)
-                                                              DirectCast(f, Jackpoint.changeANumber).howManyPoints.Value = 5
-                                                              f.DialogResult = DialogResult.Cancel
-                                                          End Sub, Number(5))
-                Commit(form.spellsComBox, Plain(form))
-                Pick(form.spellsDataGrid, 0)
-                form.changeSpellForce.PerformClick()
-                Assert.Equal({"2"}, Column(form.spellsDataGrid, 1))
-                Assert.Equal("4", form.spellPoints.Text)
-                form.changeSpellForce.PerformClick()
-            End Using
-            Assert.Equal({"5"}, Column(form.spellsDataGrid, 1))
-            Assert.Equal("1", form.spellPoints.Text)
-        Finally
-            Done(form)
-        End Try
+        Using answers As New DialogAnswers(Number(2), Sub(f)
+                                                          DirectCast(f, Jackpoint.changeANumber).howManyPoints.Value = 5
+                                                          f.DialogResult = DialogResult.Cancel
+                                                      End Sub, Number(5))
+            Commit(form.spellsComBox, Plain(form))
+            Pick(form.spellsDataGrid, 0)
+            form.changeSpellForce.PerformClick()
+            Assert.Equal({"2"}, Column(form.spellsDataGrid, 1))
+            Assert.Equal("4", form.spellPoints.Text)
+            form.changeSpellForce.PerformClick()
+        End Using
+        Assert.Equal({"5"}, Column(form.spellsDataGrid, 1))
+        Assert.Equal("1", form.spellPoints.Text)
     End Sub
 
     ''' <summary>Also removing a spell, and S9: the custom spell was stored without its force, so removing it threw.</summary>
     <Fact>
     Public Sub CustomSpellIsLearnedAtItsForceAndRemovalRefundsIt()
         Dim form = Open("Hermetic Mage")
-        Try
-            Using answers As New DialogAnswers(Sub(f)
-                                                   Dim spell = DirectCast(f, Jackpoint.newSpell)
-                                                   spell.newSpellNameTextBox.Text = "Test Bolt"
-                                                   spell.newSpellLevel.Value = 3
-                                                   spell.newSpellTypeComBox.SelectedItem = "Mana"
-                                                   spell.newSpellTarget.Text = "4"
-                                                   spell.newSpellDuration.SelectedItem = "Instant"
-                                                   spell.newSpellDrainNum.SelectedItem = "+1"
-                                                   spell.newSpellDrainLevel.SelectedItem = "(M)"
-                                                   spell.newSpellType2ComBox.SelectedItem = "Combat"
-                                                   spell.bookTextBox.Text = "SR.1"
-                                                   spell.Ok1.PerformClick()
-                                               End Sub)
-                form.addSpell.PerformClick()
-            End Using
-            Assert.Contains("Test Bolt", Items(form.spellsComBox))
-            Assert.Equal({"3"}, Column(form.spellsDataGrid, 1))
-            Assert.Equal("3", form.spellPoints.Text)
-            Pick(form.spellsDataGrid, 0)
-            form.removeSpell.PerformClick()
-            Assert.Empty(Column(form.spellsDataGrid, 0))
-            Assert.Equal("6", form.spellPoints.Text)
-        Finally
-            Done(form)
-        End Try
+        Using answers As New DialogAnswers(Sub(f)
+                                               Dim spell = DirectCast(f, Jackpoint.newSpell)
+                                               spell.newSpellNameTextBox.Text = "Test Bolt"
+                                               spell.newSpellLevel.Value = 3
+                                               spell.newSpellTypeComBox.SelectedItem = "Mana"
+                                               spell.newSpellTarget.Text = "4"
+                                               spell.newSpellDuration.SelectedItem = "Instant"
+                                               spell.newSpellDrainNum.SelectedItem = "+1"
+                                               spell.newSpellDrainLevel.SelectedItem = "(M)"
+                                               spell.newSpellType2ComBox.SelectedItem = "Combat"
+                                               spell.bookTextBox.Text = "SR.1"
+                                               spell.Ok1.PerformClick()
+                                           End Sub)
+            form.addSpell.PerformClick()
+        End Using
+        Assert.Contains("Test Bolt", Items(form.spellsComBox))
+        Assert.Equal({"3"}, Column(form.spellsDataGrid, 1))
+        Assert.Equal("3", form.spellPoints.Text)
+        Pick(form.spellsDataGrid, 0)
+        form.removeSpell.PerformClick()
+        Assert.Empty(Column(form.spellsDataGrid, 0))
+        Assert.Equal("6", form.spellPoints.Text)
     End Sub
 
     ''' <summary>S5: the MitS book filter looked for "MitM." and never hid anything.</summary>
@@ -217,16 +205,12 @@ Public Class MagicTests
         Program.Menu().Show()
         Program.Menu().allowMitS = False
         Dim form = Open("Physical Adept")
-        Try
-            Using answers As New DialogAnswers(CustomPower("Test MitS", "", "MitS.20"), CustomPower("Test SR", "", "SR.20"))
-                form.addPower.PerformClick()
-                form.addPower.PerformClick()
-            End Using
-            Assert.DoesNotContain("Test MitS", Items(form.powersComBox))
-            Assert.Contains("Test SR", Items(form.powersComBox))
-        Finally
-            Done(form)
-        End Try
+        Using answers As New DialogAnswers(CustomPower("Test MitS", "", "MitS.20"), CustomPower("Test SR", "", "SR.20"))
+            form.addPower.PerformClick()
+            form.addPower.PerformClick()
+        End Using
+        Assert.DoesNotContain("Test MitS", Items(form.powersComBox))
+        Assert.Contains("Test SR", Items(form.powersComBox))
     End Sub
 
     ' ---- Aspects and totems (J16, J17) ----
@@ -234,65 +218,49 @@ Public Class MagicTests
     <Fact>
     Public Sub AspectLimitsSpellsAndSpirits()
         Dim form = Open("Aspected Magician:Fire Elementalist")
-        Try
-            Assert.Equal(Stock("spell", "type2", "Combat"), Items(form.spellsComBox))
-            Assert.Equal({"Fire Elemental"}, Items(form.spiritsComBox))
-            Assert.True(form.spellsComBox.Visible)
-            Assert.Equal("6", form.spellPoints.Text)
-        Finally
-            Done(form)
-        End Try
+        Assert.Equal(Stock("spell", "type2", "Combat"), Items(form.spellsComBox))
+        Assert.Equal({"Fire Elemental"}, Items(form.spiritsComBox))
+        Assert.True(form.spellsComBox.Visible)
+        Assert.Equal("6", form.spellPoints.Text)
     End Sub
 
     <Fact>
     Public Sub TotemGivesItsSpellsSpiritsAndNotes()
         Dim form = Open("Aspected Magician:Shamanist")
-        Try
-            Commit(form.totemsComBox, "Bear")
-            Assert.Equal(Stock("spell", "type2", "Health"), Items(form.spellsComBox))
-            Assert.Equal({"Forest Spirit"}, Items(form.spiritsComBox))
-            Assert.StartsWith("Bear Totem", form.notesTextBox.Text)
-        Finally
-            Done(form)
-        End Try
+        Commit(form.totemsComBox, "Bear")
+        Assert.Equal(Stock("spell", "type2", "Health"), Items(form.spellsComBox))
+        Assert.Equal({"Forest Spirit"}, Items(form.spiritsComBox))
+        Assert.StartsWith("Bear Totem", form.notesTextBox.Text)
     End Sub
 
     <Fact>
     Public Sub GatorAsksForWildernessOrCity()
         Dim form = Open("Aspected Magician:Shamanist")
-        Try
-            ' One DialogAnswers for each showing of the reused default instance.
-            Using answers As New DialogAnswers(Sub(f) DirectCast(f, Jackpoint.wildOrUrbanTotem).OK.PerformClick())
-                Commit(form.totemsComBox, "Gator")
-            End Using
-            Assert.Equal({"Lake Spirit", "River Spirit", "Swamp Spirit"}, Items(form.spiritsComBox))
-            Using answers As New DialogAnswers(Sub(f)
-                                                   DirectCast(f, Jackpoint.wildOrUrbanTotem).wildOrUrbanComBox.SelectedItem = "Urban"
-                                                   DirectCast(f, Jackpoint.wildOrUrbanTotem).OK.PerformClick()
-                                               End Sub)
-                Commit(form.totemsComBox, "Gator")
-            End Using
-            Assert.Equal({"City Spirit"}, Items(form.spiritsComBox))
-        Finally
-            Done(form)
-        End Try
+        ' One DialogAnswers for each showing of the reused default instance.
+        Using answers As New DialogAnswers(Sub(f) DirectCast(f, Jackpoint.wildOrUrbanTotem).OK.PerformClick())
+            Commit(form.totemsComBox, "Gator")
+        End Using
+        Assert.Equal({"Lake Spirit", "River Spirit", "Swamp Spirit"}, Items(form.spiritsComBox))
+        Using answers As New DialogAnswers(Sub(f)
+                                               DirectCast(f, Jackpoint.wildOrUrbanTotem).wildOrUrbanComBox.SelectedItem = "Urban"
+                                               DirectCast(f, Jackpoint.wildOrUrbanTotem).OK.PerformClick()
+                                           End Sub)
+            Commit(form.totemsComBox, "Gator")
+        End Using
+        Assert.Equal({"City Spirit"}, Items(form.spiritsComBox))
     End Sub
 
     ''' <summary>S6 (Snake lost its Detection spells) and S21 (stray quote at the end of the Cat text).</summary>
     <Fact>
     Public Sub SnakeKeepsDetectionAndCatTextEndsClean()
         Dim form = Open("Aspected Magician:Shamanist")
-        Try
-            Using answers As New DialogAnswers(Sub(f) DirectCast(f, Jackpoint.wildOrUrbanTotem).OK.PerformClick())
-                Commit(form.totemsComBox, "Snake")
-            End Using
-            Dim granted = Stock("spell", "type2", "Detection").Concat(Stock("spell", "type2", "Illusion")).Concat(Stock("spell", "type2", "Health"))
-            Assert.Equal(granted.OrderBy(Function(s) s), Items(form.spellsComBox))
-            Commit(form.totemsComBox, "Cat")
-            Assert.EndsWith("lowest level.", form.notesTextBox.Text)
-        Finally
-            Done(form)
-        End Try
+        Using answers As New DialogAnswers(Sub(f) DirectCast(f, Jackpoint.wildOrUrbanTotem).OK.PerformClick())
+            Commit(form.totemsComBox, "Snake")
+        End Using
+        Dim granted = Stock("spell", "type2", "Detection").Concat(Stock("spell", "type2", "Illusion")).Concat(Stock("spell", "type2", "Health"))
+        Assert.Equal(granted.OrderBy(Function(s) s), Items(form.spellsComBox))
+        Commit(form.totemsComBox, "Cat")
+        Assert.EndsWith("lowest level.", form.notesTextBox.Text)
     End Sub
 
     ''' <summary>S17: Eagle charged twice the cyberware essence and refunded it once.</summary>
@@ -312,20 +280,15 @@ Public Class MagicTests
             Assert.Equal("5.5", form.essence.Text)
         Finally
             menu.cyberDT2.Clear()
-            Done(form)
         End Try
     End Sub
 
     <Fact>
     Public Sub CustomTotemGivesAllSpellsAndNatureSpirits()
         Dim form = Open("Shaman")
-        Try
-            Commit(form.totemsComBox, "Use Custom Totem")
-            Assert.Equal(Stock("spell", "name", ""), Items(form.spellsComBox))
-            Assert.Contains("Sea Spirit", Items(form.spiritsComBox))
-        Finally
-            Done(form)
-        End Try
+        Commit(form.totemsComBox, "Use Custom Totem")
+        Assert.Equal(Stock("spell", "name", ""), Items(form.spellsComBox))
+        Assert.Contains("Sea Spirit", Items(form.spiritsComBox))
     End Sub
 
     ' ---- Adept powers (J18-J20, J25, J28) ----
@@ -333,85 +296,65 @@ Public Class MagicTests
     <Fact>
     Public Sub BuyImprovedQuicknessRaisesTheAttribute()
         Dim form = Open("Physical Adept")
-        Try
-            Dim quickness = form.quickNat.Value
-            Dim least = form.quickNat.Minimum
-            Using answers As New DialogAnswers(Number(2))
-                Commit(form.powersComBox, "Improved Quickness")
-            End Using
-            Assert.Equal({"2"}, Column(form.powersDataGrid, 1))
-            Assert.Equal({quickness + 2, least + 2}, {form.quickNat.Value, form.quickNat.Minimum})
-            Assert.Equal(6 - 2 * Cost("Improved Quickness"), CDbl(form.PowerPoints.Text))
-        Finally
-            Done(form)
-        End Try
+        Dim quickness = form.quickNat.Value
+        Dim least = form.quickNat.Minimum
+        Using answers As New DialogAnswers(Number(2))
+            Commit(form.powersComBox, "Improved Quickness")
+        End Using
+        Assert.Equal({"2"}, Column(form.powersDataGrid, 1))
+        Assert.Equal({quickness + 2, least + 2}, {form.quickNat.Value, form.quickNat.Minimum})
+        Assert.Equal(6 - 2 * Cost("Improved Quickness"), CDbl(form.PowerPoints.Text))
     End Sub
 
     <Fact>
     Public Sub RemovePowerRefundsAndUndoesIt()
         Dim form = Open("Physical Adept")
-        Try
-            Commit(form.powersComBox, "Improved Reflexes Level 1")
-            Assert.Equal("2", form.InitNat.Text)
-            Pick(form.powersDataGrid, 0)
-            form.removePower.PerformClick()
-            Assert.Empty(Column(form.powersDataGrid, 0))
-            Assert.Equal("1", form.InitNat.Text)
-            Assert.Equal("6", form.PowerPoints.Text)
-        Finally
-            Done(form)
-        End Try
+        Commit(form.powersComBox, "Improved Reflexes Level 1")
+        Assert.Equal("2", form.InitNat.Text)
+        Pick(form.powersDataGrid, 0)
+        form.removePower.PerformClick()
+        Assert.Empty(Column(form.powersDataGrid, 0))
+        Assert.Equal("1", form.InitNat.Text)
+        Assert.Equal("6", form.PowerPoints.Text)
     End Sub
 
     ''' <summary>S18: Mystic Armor's gear row had no avail and no book, which broke the gear tooltips.</summary>
     <Fact>
     Public Sub MysticArmorGearRowHasAvailAndBook()
         Dim form = Open("Physical Adept")
-        Try
-            Using answers As New DialogAnswers(Number(2))
-                Commit(form.powersComBox, "Mystic Armor")
-            End Using
-            Dim armor = menu.gearDT2.Rows(0)
-            Assert.Equal({"Mystic Armor", "0/2", "", Power("Mystic Armor")("book")}, {armor(0), armor(2), armor(9), armor(10)})
-            form.gearToolTips()
-        Finally
-            Done(form)
-        End Try
+        Using answers As New DialogAnswers(Number(2))
+            Commit(form.powersComBox, "Mystic Armor")
+        End Using
+        Dim armor = menu.gearDT2.Rows(0)
+        Assert.Equal({"Mystic Armor", "0/2", "", Power("Mystic Armor")("book")}, {armor(0), armor(2), armor(9), armor(10)})
+        form.gearToolTips()
     End Sub
 
     ''' <summary>S19: relevelling Magical Power left the spell total and adeptMagic stale.</summary>
     <Fact>
     Public Sub MagicalPowerRelevelSetsSpellPointsThatLast()
         Dim form = Open("Hermetic Adept")
-        Try
-            Using answers As New DialogAnswers(Number(1), DialogAnswers.Press(DialogResult.OK), Number(2), Number(3), DialogAnswers.Press(DialogResult.OK), Number(1))
-                Commit(form.powersComBox, "Magical Power")
-                Pick(form.powersDataGrid, 0)
-                form.changePowerLevel.PerformClick()
-                Assert.Equal("12", form.spellPoints.Text)
-                Commit(form.spellsComBox, Plain(form))
-                Pick(form.powersDataGrid, 0)
-                form.changePowerLevel.PerformClick()
-            End Using
-            Assert.Empty(Column(form.spellsDataGrid, 0))
-            form.calculateEssAndBioAndMP()
-            Assert.Equal("6", form.spellPoints.Text)
-        Finally
-            Done(form)
-        End Try
+        Using answers As New DialogAnswers(Number(1), DialogAnswers.Press(DialogResult.OK), Number(2), Number(3), DialogAnswers.Press(DialogResult.OK), Number(1))
+            Commit(form.powersComBox, "Magical Power")
+            Pick(form.powersDataGrid, 0)
+            form.changePowerLevel.PerformClick()
+            Assert.Equal("12", form.spellPoints.Text)
+            Commit(form.spellsComBox, Plain(form))
+            Pick(form.powersDataGrid, 0)
+            form.changePowerLevel.PerformClick()
+        End Using
+        Assert.Empty(Column(form.spellsDataGrid, 0))
+        form.calculateEssAndBioAndMP()
+        Assert.Equal("6", form.spellPoints.Text)
     End Sub
 
     ''' <summary>S23/A20: the items read "Adapt" and the code "Adept", so a multi-path adept got no powers or points.</summary>
     <Fact>
     Public Sub MultiPathAdeptGetsPowersAndSpells()
         Dim form = Open("Shamanic Adept")
-        Try
-            Assert.Equal({"6", "0"}, {form.PowerPoints.Text, form.spellPoints.Text})
-            Assert.True(form.powersComBox.Visible)
-            Assert.True(form.totemsComBox.Visible)
-        Finally
-            Done(form)
-        End Try
+        Assert.Equal({"6", "0"}, {form.PowerPoints.Text, form.spellPoints.Text})
+        Assert.True(form.powersComBox.Visible)
+        Assert.True(form.totemsComBox.Visible)
     End Sub
 
     ''' <summary>
@@ -421,47 +364,39 @@ Public Class MagicTests
     <Fact>
     Public Sub CustomPowersAreBoughtOnceOrInLevels()
         Dim form = Open("Physical Adept")
-        Try
-            Using answers As New DialogAnswers(CustomPower("Test Once", "", "SR.2"), CustomPower("Test Levels", "2", "SR.2"), DialogAnswers.Press(DialogResult.OK), Number(4))
-                form.addPower.PerformClick()
-                form.addPower.PerformClick()
-                Pick(form.powersDataGrid, 0)
-                form.changePowerLevel.PerformClick()
-                Pick(form.powersDataGrid, 1)
-                form.changePowerLevel.PerformClick()
-            End Using
-            Assert.Equal({"1", "4"}, Column(form.powersDataGrid, 1))
-            Assert.Equal({"No", "Yes"}, Column(form.powersDataGrid, 3))
-            Assert.Equal({"SR.2", "SR.2"}, Column(form.powersDataGrid, 4))
-            Assert.Equal("3.5", form.PowerPoints.Text)
-            form.calculateEssAndBioAndMP()
-            Assert.Equal("3.5", form.PowerPoints.Text)
+        Using answers As New DialogAnswers(CustomPower("Test Once", "", "SR.2"), CustomPower("Test Levels", "2", "SR.2"), DialogAnswers.Press(DialogResult.OK), Number(4))
+            form.addPower.PerformClick()
+            form.addPower.PerformClick()
+            Pick(form.powersDataGrid, 0)
+            form.changePowerLevel.PerformClick()
             Pick(form.powersDataGrid, 1)
-            form.removePower.PerformClick()
-            Assert.Equal("5.5", form.PowerPoints.Text)
-        Finally
-            Done(form)
-        End Try
+            form.changePowerLevel.PerformClick()
+        End Using
+        Assert.Equal({"1", "4"}, Column(form.powersDataGrid, 1))
+        Assert.Equal({"No", "Yes"}, Column(form.powersDataGrid, 3))
+        Assert.Equal({"SR.2", "SR.2"}, Column(form.powersDataGrid, 4))
+        Assert.Equal("3.5", form.PowerPoints.Text)
+        form.calculateEssAndBioAndMP()
+        Assert.Equal("3.5", form.PowerPoints.Text)
+        Pick(form.powersDataGrid, 1)
+        form.removePower.PerformClick()
+        Assert.Equal("5.5", form.PowerPoints.Text)
     End Sub
 
     <Fact>
     Public Sub GeasBuysTheNextPowerForLess()
         Dim form = Open("Physical Adept")
-        Try
-            form.goodKarma.Value = 50
-            form.willNat.Value = 2
-            Using answers As New DialogAnswers(Geas("Needs a fetish"), Number(2))
-                form.buyGeasaBtn.PerformClick()
-                Pick(form.geasaDataGrid, 0)
-                form.buyGeasPowerCheckBox.Checked = True
-                Commit(form.powersComBox, "Improved Quickness")
-            End Using
-            Dim full = 2 * Cost("Improved Quickness")
-            Assert.Equal(6 - Math.Ceiling(full * 0.75 * 4) / 4, CDbl(form.PowerPoints.Text))
-            Assert.False(form.buyGeasPowerCheckBox.Checked)
-        Finally
-            Done(form)
-        End Try
+        form.goodKarma.Value = 50
+        form.willNat.Value = 2
+        Using answers As New DialogAnswers(Geas("Needs a fetish"), Number(2))
+            form.buyGeasaBtn.PerformClick()
+            Pick(form.geasaDataGrid, 0)
+            form.buyGeasPowerCheckBox.Checked = True
+            Commit(form.powersComBox, "Improved Quickness")
+        End Using
+        Dim full = 2 * Cost("Improved Quickness")
+        Assert.Equal(6 - Math.Ceiling(full * 0.75 * 4) / 4, CDbl(form.PowerPoints.Text))
+        Assert.False(form.buyGeasPowerCheckBox.Checked)
     End Sub
 
     ' ---- Spirits (J26, J27 and Change Force) ----
@@ -469,56 +404,44 @@ Public Class MagicTests
     <Fact>
     Public Sub BindSpiritCostsForcePlusTwiceServices()
         Dim form = Open("Hermetic Mage")
-        Try
-            Using answers As New DialogAnswers(Spirit("Gust", 2, 1))
-                Commit(form.spiritsComBox, "Air Elemental")
-            End Using
-            Using answers As New DialogAnswers(Spirit("Gale", 7, 0), DialogAnswers.Press(DialogResult.OK))
-                Commit(form.spiritsComBox, "Air Elemental")
-            End Using
-            Assert.Equal({"Gust"}, Column(form.spiritsDataGrid, 0))
-            Assert.Equal({"Air Elemental", "2", "1"}, {Column(form.spiritsDataGrid, 1)(0), Column(form.spiritsDataGrid, 2)(0), Column(form.spiritsDataGrid, 3)(0)})
-            Assert.Equal("2", form.spellPoints.Text)
-        Finally
-            Done(form)
-        End Try
+        Using answers As New DialogAnswers(Spirit("Gust", 2, 1))
+            Commit(form.spiritsComBox, "Air Elemental")
+        End Using
+        Using answers As New DialogAnswers(Spirit("Gale", 7, 0), DialogAnswers.Press(DialogResult.OK))
+            Commit(form.spiritsComBox, "Air Elemental")
+        End Using
+        Assert.Equal({"Gust"}, Column(form.spiritsDataGrid, 0))
+        Assert.Equal({"Air Elemental", "2", "1"}, {Column(form.spiritsDataGrid, 1)(0), Column(form.spiritsDataGrid, 2)(0), Column(form.spiritsDataGrid, 3)(0)})
+        Assert.Equal("2", form.spellPoints.Text)
     End Sub
 
     <Fact>
     Public Sub ReleaseSpiritRefundsItsCost()
         Dim form = Open("Hermetic Mage")
-        Try
-            Using answers As New DialogAnswers(Spirit("Gust", 2, 1))
-                Commit(form.spiritsComBox, "Air Elemental")
-            End Using
-            Pick(form.spiritsDataGrid, 0)
-            form.removeSpirit.PerformClick()
-            Assert.Empty(Column(form.spiritsDataGrid, 0))
-            Assert.Equal("6", form.spellPoints.Text)
-        Finally
-            Done(form)
-        End Try
+        Using answers As New DialogAnswers(Spirit("Gust", 2, 1))
+            Commit(form.spiritsComBox, "Air Elemental")
+        End Using
+        Pick(form.spiritsDataGrid, 0)
+        form.removeSpirit.PerformClick()
+        Assert.Empty(Column(form.spiritsDataGrid, 0))
+        Assert.Equal("6", form.spellPoints.Text)
     End Sub
 
     <Fact>
     Public Sub ChangeSpiritForceChargesTheDifference()
         Dim form = Open("Hermetic Mage")
-        Try
-            Using answers As New DialogAnswers(Spirit("Gust", 2, 1), Number(4), Sub(f) f.DialogResult = DialogResult.Cancel, Number(7), DialogAnswers.Press(DialogResult.OK))
-                Commit(form.spiritsComBox, "Air Elemental")
-                Pick(form.spiritsDataGrid, 0)
-                form.changeSpiritForce.PerformClick()
-                Assert.Equal({"4"}, Column(form.spiritsDataGrid, 2))
-                Assert.Equal("0", form.spellPoints.Text)
-                form.changeSpiritForce.PerformClick()
-                form.changeSpiritForce.PerformClick()
-                Assert.Equal(1, answers.Seen.Where(Function(s) s.StartsWith("Warning")).Count())
-            End Using
+        Using answers As New DialogAnswers(Spirit("Gust", 2, 1), Number(4), Sub(f) f.DialogResult = DialogResult.Cancel, Number(7), DialogAnswers.Press(DialogResult.OK))
+            Commit(form.spiritsComBox, "Air Elemental")
+            Pick(form.spiritsDataGrid, 0)
+            form.changeSpiritForce.PerformClick()
             Assert.Equal({"4"}, Column(form.spiritsDataGrid, 2))
             Assert.Equal("0", form.spellPoints.Text)
-        Finally
-            Done(form)
-        End Try
+            form.changeSpiritForce.PerformClick()
+            form.changeSpiritForce.PerformClick()
+            Assert.Equal(1, answers.Seen.Where(Function(s) s.StartsWith("Warning")).Count())
+        End Using
+        Assert.Equal({"4"}, Column(form.spiritsDataGrid, 2))
+        Assert.Equal("0", form.spellPoints.Text)
     End Sub
 
     ' ---- Geasa and initiation (J22-J24) ----
@@ -526,61 +449,49 @@ Public Class MagicTests
     <Fact>
     Public Sub GeasaAreLimitedByWillpower()
         Dim form = Open("Hermetic Mage")
-        Try
-            form.goodKarma.Value = 50
-            form.willNat.Value = 1
-            Using answers As New DialogAnswers(Geas("Only at night"), DialogAnswers.Press(DialogResult.OK))
-                form.buyGeasaBtn.PerformClick()
-                form.buyGeasaBtn.PerformClick()
-                Assert.StartsWith("Warning", answers.Seen(1))
-            End Using
-            Assert.Equal({"Only at night"}, Column(form.geasaDataGrid, 0))
-            Assert.Equal({"MitS.31"}, Column(form.geasaDataGrid, 1))
-        Finally
-            Done(form)
-        End Try
+        form.goodKarma.Value = 50
+        form.willNat.Value = 1
+        Using answers As New DialogAnswers(Geas("Only at night"), DialogAnswers.Press(DialogResult.OK))
+            form.buyGeasaBtn.PerformClick()
+            form.buyGeasaBtn.PerformClick()
+            Assert.StartsWith("Warning", answers.Seen(1))
+        End Using
+        Assert.Equal({"Only at night"}, Column(form.geasaDataGrid, 0))
+        Assert.Equal({"MitS.31"}, Column(form.geasaDataGrid, 1))
     End Sub
 
     <Fact>
     Public Sub RemoveGeas()
         Dim form = Open("Hermetic Mage")
-        Try
-            form.goodKarma.Value = 50
-            form.willNat.Value = 3
-            Using answers As New DialogAnswers(Geas("Only at night"))
-                form.buyGeasaBtn.PerformClick()
-            End Using
-            Pick(form.geasaDataGrid, 0)
-            form.removeGeas.PerformClick()
-            Assert.Empty(Column(form.geasaDataGrid, 0))
-        Finally
-            Done(form)
-        End Try
+        form.goodKarma.Value = 50
+        form.willNat.Value = 3
+        Using answers As New DialogAnswers(Geas("Only at night"))
+            form.buyGeasaBtn.PerformClick()
+        End Using
+        Pick(form.geasaDataGrid, 0)
+        form.removeGeas.PerformClick()
+        Assert.Empty(Column(form.geasaDataGrid, 0))
     End Sub
 
     <Fact>
     Public Sub InitiateChargesSpellPointsAndLearnsMetamagic()
         Dim form = Open("Hermetic Mage")
-        Try
-            form.spellPoints.Text = "20"
-            Using answers As New DialogAnswers(Sub(f)
-                                                   Dim choice = DirectCast(f, Jackpoint.initiation)
-                                                   choice.RadioButton2.Checked = True
-                                                   choice.RadioButton4.Checked = True
-                                                   choice.Button1.PerformClick()
-                                               End Sub,
-                                               Sub(f)
-                                                   DirectCast(f, Jackpoint.pickAMetamagic).ComboBox1.SelectedItem = "Centering"
-                                                   DirectCast(f, Jackpoint.pickAMetamagic).Button1.PerformClick()
-                                               End Sub)
-                form.initiateBtn.PerformClick()
-            End Using
-            Assert.Equal({"11", "1", "7"}, {form.spellPoints.Text, form.initiateGrade.Text, form.magic.Text})
-            Dim metamagic = DirectCast(form.skillsDataGrid.DataSource, DataTable).Rows(0)
-            Assert.Equal({"Centering", "Metamagic", "MitS.72"}, {metamagic(0), metamagic(1), metamagic(4)})
-        Finally
-            Done(form)
-        End Try
+        form.spellPoints.Text = "20"
+        Using answers As New DialogAnswers(Sub(f)
+                                               Dim choice = DirectCast(f, Jackpoint.initiation)
+                                               choice.RadioButton2.Checked = True
+                                               choice.RadioButton4.Checked = True
+                                               choice.Button1.PerformClick()
+                                           End Sub,
+                                           Sub(f)
+                                               DirectCast(f, Jackpoint.pickAMetamagic).ComboBox1.SelectedItem = "Centering"
+                                               DirectCast(f, Jackpoint.pickAMetamagic).Button1.PerformClick()
+                                           End Sub)
+            form.initiateBtn.PerformClick()
+        End Using
+        Assert.Equal({"11", "1", "7"}, {form.spellPoints.Text, form.initiateGrade.Text, form.magic.Text})
+        Dim metamagic = DirectCast(form.skillsDataGrid.DataSource, DataTable).Rows(0)
+        Assert.Equal({"Centering", "Metamagic", "MitS.72"}, {metamagic(0), metamagic(1), metamagic(4)})
     End Sub
 
     ' ---- Each tradition saved and loaded back ----
