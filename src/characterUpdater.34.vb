@@ -177,13 +177,26 @@ Partial Public Class characterUpdater
                 ' The index comes from the first selected cell, not from SelectedRows(0) tested
                 ' above.
                 selectedStick = credstickDataGrid.SelectedCells(0).RowIndex
-                ' Plain, Silver, Gold, Platinum and Ebony sticks pass column 2 unchanged. The
-                ' match is on the exact full name.
+                ' The stick that will be selected after the removal pays and takes the refund;
+                ' with no other stick the refund is all the money left. (Only bought sticks,
+                ' whose names start "Credstick", are removed below.)
+                If Not credstickDataGrid.Rows(selectedStick).Cells(0).Value Like "Credstick*" Then
+                ElseIf selectedStick < credstickDataGrid.Rows.Count - 2 Then
+                    credstickDataGrid.Rows(selectedStick + 1).Selected = True
+                ElseIf selectedStick > 0 Then
+                    credstickDataGrid.Rows(selectedStick - 1).Selected = True
+                Else : selectedCredstickFunds = 0
+                End If
+                ' Plain, Silver, Gold, Platinum and Ebony sticks, and forgeries rated 13+ (the stick
+                ' keeps no rating), pass column 2 unchanged. The match is on the exact full name.
+                ' One If/ElseIf chain, so the row that moves up into selectedStick after a removal
+                ' is not tested as well.
                 If (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick" _
                     Or credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Silver" _
                     Or credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Gold" _
                     Or credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Platinum" _
-                    Or credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Ebony") Then
+                    Or credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Ebony" _
+                    Or credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 13+") Then
                     spendNuyen(0, credstickDataGrid.Rows(selectedStick).Cells(2).Value, 1, "No", 0)
                     ' Removal goes through the table using the grid index. This only removes the
                     ' intended row while both orders match.
@@ -198,11 +211,7 @@ Partial Public Class characterUpdater
                         Else : credstickDataGrid.Rows(selectedStick - 1).Cells(0).Selected = True
                         End If
                     End If
-                End If
-                ' These checks are separate Ifs, not ElseIf, and each reads the grid row at
-                ' selectedStick afresh. After a removal above, that index holds whichever row
-                ' moved into it.
-                If (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 1") Then
+                ElseIf (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 1") Then
                     ' Subtracting a negative adds. A Rating 1 stick holding 500 passes 1500.
                     ' Ratings 1 to 12 add 1000, 4000, 9000, 16000, 25000, 30000, 35000, 40000,
                     ' 90000, 100000, 110000 and 120000.
@@ -215,8 +224,7 @@ Partial Public Class characterUpdater
                         Else : credstickDataGrid.Rows(selectedStick - 1).Cells(0).Selected = True
                         End If
                     End If
-                End If
-                If (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 2") Then
+                ElseIf (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 2") Then
                     spendNuyen(0, credstickDataGrid.Rows(selectedStick).Cells(2).Value - -4000, 1, "No", 0) 'subtraction includes cost for the stick itself but we NEED it to be part of it since nuyen values don't reflect it
                     credstickDT2.Rows.Remove(credstickDT2.Rows(selectedStick))
                     ' Next, if the number of credsticks left is greater than zero (which it probably is), we then move the selection up the list
@@ -226,8 +234,7 @@ Partial Public Class characterUpdater
                         Else : credstickDataGrid.Rows(selectedStick - 1).Cells(0).Selected = True
                         End If
                     End If
-                End If
-                If (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 3") Then
+                ElseIf (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 3") Then
                     spendNuyen(0, credstickDataGrid.Rows(selectedStick).Cells(2).Value - -9000, 1, "No", 0) 'subtraction includes cost for the stick itself but we NEED it to be part of it since nuyen values don't reflect it
                     credstickDT2.Rows.Remove(credstickDT2.Rows(selectedStick))
                     ' Next, if the number of credsticks left is greater than zero (which it probably is), we then move the selection up the list
@@ -237,8 +244,7 @@ Partial Public Class characterUpdater
                         Else : credstickDataGrid.Rows(selectedStick - 1).Cells(0).Selected = True
                         End If
                     End If
-                End If
-                If (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 4") Then
+                ElseIf (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 4") Then
                     spendNuyen(0, credstickDataGrid.Rows(selectedStick).Cells(2).Value - -16000, 1, "No", 0) 'subtraction includes cost for the stick itself but we NEED it to be part of it since nuyen values don't reflect it
                     credstickDT2.Rows.Remove(credstickDT2.Rows(selectedStick))
                     ' Next, if the number of credsticks left is greater than zero (which it probably is), we then move the selection up the list
@@ -248,8 +254,7 @@ Partial Public Class characterUpdater
                         Else : credstickDataGrid.Rows(selectedStick - 1).Cells(0).Selected = True
                         End If
                     End If
-                End If
-                If (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 5") Then
+                ElseIf (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 5") Then
                     spendNuyen(0, credstickDataGrid.Rows(selectedStick).Cells(2).Value - -25000, 1, "No", 0) 'subtraction includes cost for the stick itself but we NEED it to be part of it since nuyen values don't reflect it
                     credstickDT2.Rows.Remove(credstickDT2.Rows(selectedStick))
                     ' Next, if the number of credsticks left is greater than zero (which it probably is), we then move the selection up the list
@@ -259,8 +264,7 @@ Partial Public Class characterUpdater
                         Else : credstickDataGrid.Rows(selectedStick - 1).Cells(0).Selected = True
                         End If
                     End If
-                End If
-                If (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 6") Then
+                ElseIf (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 6") Then
                     spendNuyen(0, credstickDataGrid.Rows(selectedStick).Cells(2).Value - -30000, 1, "No", 0) 'subtraction includes cost for the stick itself but we NEED it to be part of it since nuyen values don't reflect it
                     credstickDT2.Rows.Remove(credstickDT2.Rows(selectedStick))
                     ' Next, if the number of credsticks left is greater than zero (which it probably is), we then move the selection up the list
@@ -270,8 +274,7 @@ Partial Public Class characterUpdater
                         Else : credstickDataGrid.Rows(selectedStick - 1).Cells(0).Selected = True
                         End If
                     End If
-                End If
-                If (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 7") Then
+                ElseIf (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 7") Then
                     spendNuyen(0, credstickDataGrid.Rows(selectedStick).Cells(2).Value - -35000, 1, "No", 0) 'subtraction includes cost for the stick itself but we NEED it to be part of it since nuyen values don't reflect it
                     credstickDT2.Rows.Remove(credstickDT2.Rows(selectedStick))
                     ' Next, if the number of credsticks left is greater than zero (which it probably is), we then move the selection up the list
@@ -281,8 +284,7 @@ Partial Public Class characterUpdater
                         Else : credstickDataGrid.Rows(selectedStick - 1).Cells(0).Selected = True
                         End If
                     End If
-                End If
-                If (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 8") Then
+                ElseIf (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 8") Then
                     spendNuyen(0, credstickDataGrid.Rows(selectedStick).Cells(2).Value - -40000, 1, "No", 0) 'subtraction includes cost for the stick itself but we NEED it to be part of it since nuyen values don't reflect it
                     credstickDT2.Rows.Remove(credstickDT2.Rows(selectedStick))
                     ' Next, if the number of credsticks left is greater than zero (which it probably is), we then move the selection up the list
@@ -292,8 +294,7 @@ Partial Public Class characterUpdater
                         Else : credstickDataGrid.Rows(selectedStick - 1).Cells(0).Selected = True
                         End If
                     End If
-                End If
-                If (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 9") Then
+                ElseIf (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 9") Then
                     spendNuyen(0, credstickDataGrid.Rows(selectedStick).Cells(2).Value - -90000, 1, "No", 0) 'subtraction includes cost for the stick itself but we NEED it to be part of it since nuyen values don't reflect it
                     credstickDT2.Rows.Remove(credstickDT2.Rows(selectedStick))
                     ' Next, if the number of credsticks left is greater than zero (which it probably is), we then move the selection up the list
@@ -303,8 +304,7 @@ Partial Public Class characterUpdater
                         Else : credstickDataGrid.Rows(selectedStick - 1).Cells(0).Selected = True
                         End If
                     End If
-                End If
-                If (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 10") Then
+                ElseIf (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 10") Then
                     spendNuyen(0, credstickDataGrid.Rows(selectedStick).Cells(2).Value - -100000, 1, "No", 0) 'subtraction includes cost for the stick itself but we NEED it to be part of it since nuyen values don't reflect it
                     credstickDT2.Rows.Remove(credstickDT2.Rows(selectedStick))
                     ' Next, if the number of credsticks left is greater than zero (which it probably is), we then move the selection up the list
@@ -314,8 +314,7 @@ Partial Public Class characterUpdater
                         Else : credstickDataGrid.Rows(selectedStick - 1).Cells(0).Selected = True
                         End If
                     End If
-                End If
-                If (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 11") Then
+                ElseIf (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 11") Then
                     spendNuyen(0, credstickDataGrid.Rows(selectedStick).Cells(2).Value - -110000, 1, "No", 0) 'subtraction includes cost for the stick itself but we NEED it to be part of it since nuyen values don't reflect it
                     credstickDT2.Rows.Remove(credstickDT2.Rows(selectedStick))
                     ' Next, if the number of credsticks left is greater than zero (which it probably is), we then move the selection up the list
@@ -325,8 +324,7 @@ Partial Public Class characterUpdater
                         Else : credstickDataGrid.Rows(selectedStick - 1).Cells(0).Selected = True
                         End If
                     End If
-                End If
-                If (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 12") Then
+                ElseIf (credstickDataGrid.Rows(selectedStick).Cells(0).Value = "Credstick, Forgery Rating 12") Then
                     spendNuyen(0, credstickDataGrid.Rows(selectedStick).Cells(2).Value - -120000, 1, "No", 0) 'subtraction includes cost for the stick itself but we NEED it to be part of it since nuyen values don't reflect it
                     credstickDT2.Rows.Remove(credstickDT2.Rows(selectedStick))
                     ' Next, if the number of credsticks left is greater than zero (which it probably is), we then move the selection up the list
