@@ -147,8 +147,8 @@ Partial Public Class characterUpdater
     'we want to minimize the number of random number generator classes we use
     Private d6Random As New Random(System.DateTime.Now.Ticks Mod 2147483647)
 
-    Private essenceNumber As Double = 0.0
-    Private startingEssenceNumber As Double = 0.0
+    Private essenceNumber As Double = 6.0
+    Private startingEssenceNumber As Double = 6.0
 
     Private bodyEdgeHolder As Integer = 0
     Private quickEdgeHolder As Integer = 0

@@ -62,6 +62,7 @@ Partial Public Class characterUpdater
         animalReactNat.Text = characterDT.Rows(0).Item("animalReact")
         ' Add info about essence, magic, etc to the correct fields
         essence.Text = characterDT.Rows(0).Item("essence")
+        essenceNumber = essence.Text
         essIndex.Text = characterDT.Rows(0).Item("essenceIndex")
         bioIndex.Text = characterDT.Rows(0).Item("bioIndex")
         magic.Text = characterDT.Rows(0).Item("magic")

@@ -9,7 +9,7 @@ Public Class EquipmentTests
     Private ReadOnly form As Jackpoint.characterUpdater
 
     Public Sub New()
-        ' A fresh start from the main menu: a new, non-magical character with 100 karma and Body 4.
+        ' A fresh start from the main menu: a new character with 100 karma and Body 4, no tradition picked.
         Forms.characterUpdater = Nothing
         Forms.menuOne = Nothing
         menu = Program.Menu()
@@ -17,7 +17,6 @@ Public Class EquipmentTests
         form = Forms.characterUpdater
         form.Show()
         form.goodKarma.Value = 100
-        Pick(form.magicComBox, "Non-Magical")
         form.bodyNat.Value = 4
     End Sub
 
