@@ -55,10 +55,14 @@ Partial Public Class characterUpdater
         ReactAug.Text = characterDT.Rows(0).Item("augReact")
         InitNat.Text = characterDT.Rows(0).Item("initDice")
         InitAug.Text = characterDT.Rows(0).Item("augInitDice")
-        ' Handle animal attributes (if any)
-        animalBodyNat.Text = characterDT.Rows(0).Item("animalBody")
-        animalStrNat.Text = characterDT.Rows(0).Item("animalStr")
-        animalQuickNat.Text = characterDT.Rows(0).Item("animalQuick")
+        ' Handle animal attributes (if any). Their maximums stay 1 until Shapeshifter is picked in the race
+        ' box, which a load does not do, so they are raised to the saved values first.
+        animalBodyNat.Maximum = Math.Max(animalBodyNat.Maximum, CDec(characterDT.Rows(0).Item("animalBody")))
+        animalStrNat.Maximum = Math.Max(animalStrNat.Maximum, CDec(characterDT.Rows(0).Item("animalStr")))
+        animalQuickNat.Maximum = Math.Max(animalQuickNat.Maximum, CDec(characterDT.Rows(0).Item("animalQuick")))
+        animalBodyNat.Value = characterDT.Rows(0).Item("animalBody")
+        animalStrNat.Value = characterDT.Rows(0).Item("animalStr")
+        animalQuickNat.Value = characterDT.Rows(0).Item("animalQuick")
         animalReactNat.Text = characterDT.Rows(0).Item("animalReact")
         ' Add info about essence, magic, etc to the correct fields
         essence.Text = characterDT.Rows(0).Item("essence")

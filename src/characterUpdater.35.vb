@@ -217,17 +217,61 @@ Partial Public Class characterUpdater
     End Sub
 
     ''' <summary>
-    ''' Under Mono a bound grid that shows the blank new row loses track of a row added to its table
-    ''' in code: the new row takes the added row's place, so Rows.Count - 2 is no longer the row
-    ''' just added and the last row cannot be selected. The new row is taken away while a row is
-    ''' added and put back after it, so it stays last, as the code expects (.NET keeps it last anyway).
+    ''' Under Mono a bound grid opens a pending row (all DBNull) whenever its current cell lands on the
+    ''' blank new row: when a row is added to or removed from its table in code, and when the user
+    ''' clicks the blank row. The code expects the blank row to stay last and empty (Rows.Count - 2 is
+    ''' the row just added), as .NET keeps it. So the blank row is taken away while a row of the table is
+    ''' added or removed, and while the mouse is down on it. A cell selected in code (Cells(1).Selected)
+    ''' selects its row on .NET, and the code reads SelectedRows: under Mono the cell's row is selected here,
+    ''' and no other row, as MultiSelect is off.
     ''' </summary>
     Private Sub grids_DataSourceChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles skillsDataGrid.DataSourceChanged, credstickDataGrid.DataSourceChanged, spellsDataGrid.DataSourceChanged, powersDataGrid.DataSourceChanged, spiritsDataGrid.DataSourceChanged, geasaDataGrid.DataSourceChanged, WeaponsDataGrid.DataSourceChanged, gearDataGrid.DataSourceChanged, cyberDataGrid.DataSourceChanged, edgesFlawsDataGrid.DataSourceChanged, contactsDataGrid.DataSourceChanged, cyberdeckDataGrid.DataSourceChanged, vehiclesDataGrid.DataSourceChanged
-        Dim grid As DataGridView = sender
-        Dim table As DataTable = TryCast(grid.DataSource, DataTable)
+        Dim table As DataTable = TryCast(sender.DataSource, DataTable)
         If table IsNot Nothing Then
-            AddHandler table.RowChanging, Sub(s, args) If args.Action = DataRowAction.Add And Not grid.IsDisposed Then grid.AllowUserToAddRows = False
-            AddHandler table.RowChanged, Sub(s, args) If args.Action = DataRowAction.Add And Not grid.IsDisposed Then grid.AllowUserToAddRows = True
+            ' Taken off first: a table shown again must not get them twice.
+            RemoveHandler table.RowChanging, AddressOf gridTables_RowChanging
+            RemoveHandler table.RowDeleting, AddressOf gridTables_RowChanging
+            RemoveHandler table.RowChanged, AddressOf gridTables_RowChanged
+            RemoveHandler table.RowDeleted, AddressOf gridTables_RowChanged
+            AddHandler table.RowChanging, AddressOf gridTables_RowChanging
+            AddHandler table.RowDeleting, AddressOf gridTables_RowChanging
+            AddHandler table.RowChanged, AddressOf gridTables_RowChanged
+            AddHandler table.RowDeleted, AddressOf gridTables_RowChanged
+        End If
+    End Sub
+
+    Private Sub gridTables_RowChanging(ByVal sender As Object, ByVal e As DataRowChangeEventArgs)
+        If e.Action = DataRowAction.Add Or e.Action = DataRowAction.Delete Then showNewRow(sender, False)
+    End Sub
+
+    Private Sub gridTables_RowChanged(ByVal sender As Object, ByVal e As DataRowChangeEventArgs)
+        If e.Action = DataRowAction.Add Or e.Action = DataRowAction.Delete Then showNewRow(sender, True)
+    End Sub
+
+    Private Sub showNewRow(ByVal table As DataTable, ByVal show As Boolean)
+        For Each grid As DataGridView In {skillsDataGrid, credstickDataGrid, spellsDataGrid, powersDataGrid, spiritsDataGrid, geasaDataGrid, WeaponsDataGrid, gearDataGrid, cyberDataGrid, edgesFlawsDataGrid, contactsDataGrid, cyberdeckDataGrid, vehiclesDataGrid}
+            If grid.DataSource Is table Then grid.AllowUserToAddRows = show
+        Next
+    End Sub
+
+    Private Sub grids_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles skillsDataGrid.MouseDown, credstickDataGrid.MouseDown, spellsDataGrid.MouseDown, powersDataGrid.MouseDown, spiritsDataGrid.MouseDown, geasaDataGrid.MouseDown, WeaponsDataGrid.MouseDown, gearDataGrid.MouseDown, cyberDataGrid.MouseDown, edgesFlawsDataGrid.MouseDown, contactsDataGrid.MouseDown, cyberdeckDataGrid.MouseDown, vehiclesDataGrid.MouseDown
+        If sender.HitTest(e.X, e.Y).RowIndex = sender.NewRowIndex Then sender.AllowUserToAddRows = False
+    End Sub
+
+    Private Sub grids_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles skillsDataGrid.MouseUp, credstickDataGrid.MouseUp, spellsDataGrid.MouseUp, powersDataGrid.MouseUp, spiritsDataGrid.MouseUp, geasaDataGrid.MouseUp, WeaponsDataGrid.MouseUp, gearDataGrid.MouseUp, cyberDataGrid.MouseUp, edgesFlawsDataGrid.MouseUp, contactsDataGrid.MouseUp, cyberdeckDataGrid.MouseUp, vehiclesDataGrid.MouseUp
+        sender.AllowUserToAddRows = True
+    End Sub
+
+    Private Sub grids_CellStateChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellStateChangedEventArgs) Handles skillsDataGrid.CellStateChanged, credstickDataGrid.CellStateChanged, spellsDataGrid.CellStateChanged, powersDataGrid.CellStateChanged, spiritsDataGrid.CellStateChanged, geasaDataGrid.CellStateChanged, WeaponsDataGrid.CellStateChanged, gearDataGrid.CellStateChanged, cyberDataGrid.CellStateChanged, edgesFlawsDataGrid.CellStateChanged, contactsDataGrid.CellStateChanged, cyberdeckDataGrid.CellStateChanged, vehiclesDataGrid.CellStateChanged
+        ' A click selects the row itself; while a button is down the grid is left to it.
+        If e.Cell.Selected And Not e.Cell.OwningRow.Selected And e.Cell.RowIndex <> sender.NewRowIndex And Control.MouseButtons = MouseButtons.None Then
+            e.Cell.OwningRow.Selected = True
+            For Each row As DataGridViewRow In sender.SelectedRows
+                If row IsNot e.Cell.OwningRow Then row.Selected = False
+            Next
+            For Each cell As DataGridViewCell In sender.SelectedCells
+                If cell.OwningRow IsNot e.Cell.OwningRow Then cell.Selected = False
+            Next
         End If
     End Sub
 
