@@ -543,6 +543,7 @@ Partial Public Class characterUpdater
                                     stopHere = True
                                 End If
 
+                            Else : stopHere = True
                             End If
                         End If
 
@@ -583,6 +584,7 @@ Partial Public Class characterUpdater
                                     stopHere = True
                                 End If
 
+                            Else : stopHere = True
                             End If
 
                         End If
@@ -624,6 +626,7 @@ Partial Public Class characterUpdater
                                     stopHere = True
                                 End If
 
+                            Else : stopHere = True
                             End If
 
                         End If
@@ -664,6 +667,7 @@ Partial Public Class characterUpdater
                                     stopHere = True
                                 End If
 
+                            Else : stopHere = True
                             End If
 
                         End If
@@ -700,6 +704,7 @@ Partial Public Class characterUpdater
 
                                 End If
 
+                            Else : stopHere = True
                             End If
 
                         End If
@@ -739,6 +744,7 @@ Partial Public Class characterUpdater
                                     stopHere = True
                                 End If
 
+                            Else : stopHere = True
                             End If
 
                             menuOne.falseIDOrNot = False

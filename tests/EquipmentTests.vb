@@ -373,6 +373,17 @@ Public Class EquipmentTests
         Assert.Equal({"Resources"}, Names(form.credstickDataGrid))
     End Sub
 
+    <Fact>
+    Public Sub CancelledCredstickAmountBuysNothing()
+        Money(20000)
+        Using New DialogAnswers(DialogAnswers.Press(DialogResult.Cancel))
+            Pick(form.miscGearComBox, "Credstick")
+        End Using
+        Assert.Equal({"Resources"}, Names(form.credstickDataGrid))
+        Assert.Empty(Names(form.gearDataGrid))
+        Assert.Equal(20000, Funds(0))
+    End Sub
+
     ' ---------------------------------------------------------------- Cyberware, bioware, nanoware
 
     <Fact>
