@@ -542,8 +542,9 @@ Partial Public Class characterUpdater
                                                 If stopHere = False Then
                                                     ' Host ECU plus the negative item ECU: a host at 10
                                                     ' and an item at -3 leave 7. A result below zero,
-                                                    ' such as 2 + -3, puts the host's old value back and
-                                                    ' stops.
+                                                    ' such as 2 + -3, puts the host's old value back,
+                                                    ' gives back the price and, outside eyes and ears,
+                                                    ' the essence, and stops.
                                                     Dim hold1 As Double = menuOne.cyberDT2.Rows(cyberosRow)(3)
                                                     Dim hold2 As Double = holder(3)
                                                     menuOne.cyberDT2.Rows(cyberosRow)(3) = hold1 + hold2
@@ -551,6 +552,8 @@ Partial Public Class characterUpdater
                                                         MsgBox("There is not enough ECU left in that item to store this item.", MsgBoxStyle.Exclamation, "Warning")
                                                         stopHere = True
                                                         menuOne.cyberDT2.Rows(cyberosRow)(3) = hold1
+                                                        spendNuyen(0, holder(5), holder(6), holder(8), holder(2))
+                                                        If eyePair = False And earPair = False Then spendEssence(0, holder(1))
                                                     End If
                                                     If stopHere = False Then
                                                         If cyberDataGrid.Rows.Count > 2 Then 'there is at least one real row

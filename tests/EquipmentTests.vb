@@ -494,6 +494,20 @@ Public Class EquipmentTests
     End Sub
 
     <Fact>
+    Public Sub WareThatDoesNotFitItsHostsEcuCostsNothing()
+        Money(200000)
+        BuyWare("Hand, Cyber-Synthetic, Right", Grade("Standard"), Install("It's on its Own"))
+        BuyWare("Spur, Retractable", Grade("Standard"), Install("Hand, Cyber-Synthetic, Right"), Sub(f)
+                                                                                                        DirectCast(f, Jackpoint.ecuEssence).newCyberECU.Text = "5"
+                                                                                                        DirectCast(f, Jackpoint.ecuEssence).newCyberEssence.Text = "0.05"
+                                                                                                        DirectCast(f, Jackpoint.ecuEssence).OK.PerformClick()
+                                                                                                    End Sub)
+        Assert.Equal({"Hand, Cyber-Synthetic, Right"}, Names(form.cyberDataGrid))
+        Assert.Equal(200000 - 30000, Funds(0))
+        Assert.Equal(6 - 0.25, CDbl(form.essence.Text), 6)
+    End Sub
+
+    <Fact>
     Public Sub CyberdeckImplantBringsItsDeckAndTakesItAway()
         Money(200000)
         BuyWare("Allegiance Sigma", Grade("Standard"), Install("It's on its Own"))
