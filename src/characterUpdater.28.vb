@@ -53,8 +53,8 @@ Partial Public Class characterUpdater
                     If cyberDataGrid.Rows(rowIndex).Cells(11).Value = "Yes" Then
                         For Each My.Forms.menuOne.cyberDR In My.Forms.menuOne.cyberDT2.Rows
                             ' The host is found by name, so every host row with that name
-                            ' gives up the child's essence from column 3. With the host at 0.5
-                            ' and a 0.2 child, the host drops to 0.3.
+                            ' gets back the child's ECU from column 3, which is stored negative.
+                            ' With the host at 0 and a -4 child, the host is back at 4.
                             If My.Forms.menuOne.cyberDR(0) = cyberDataGrid.Rows(rowIndex).Cells(12).Value Then
                                 installedEss = CDbl(My.Forms.menuOne.cyberDR(3))
                                 removedEss = CDbl(cyberDataGrid.Rows(rowIndex).Cells(3).Value)

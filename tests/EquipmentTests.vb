@@ -508,6 +508,17 @@ Public Class EquipmentTests
     End Sub
 
     <Fact>
+    Public Sub HandRazorsTakeTheirHostsEcuAndGiveItBackWhenRemoved()
+        Money(200000)
+        BuyWare("Hand, Cyber-Synthetic, Right", Grade("Standard"), Install("It's on its Own"))
+        BuyWare("Hand Razors", Grade("Standard"), Install("Hand, Cyber-Synthetic, Right"))
+        Assert.Equal("0", CStr(Cell(form.cyberDataGrid, "Hand, Cyber-Synthetic, Right", 3)))
+        SelectRow(form.cyberDataGrid, "Hand Razors")
+        Press(6, form.removeCyberware)
+        Assert.Equal("4", CStr(Cell(form.cyberDataGrid, "Hand, Cyber-Synthetic, Right", 3)))
+    End Sub
+
+    <Fact>
     Public Sub CyberdeckImplantBringsItsDeckAndTakesItAway()
         Money(200000)
         BuyWare("Allegiance Sigma", Grade("Standard"), Install("It's on its Own"))
