@@ -229,6 +229,7 @@ Partial Class newVehicle
         'speed
         '
         Me.speed.Location = New System.Drawing.Point(226, 17)
+        Me.speed.Maximum = New Decimal(New Integer() {100000, 0, 0, 0})
         Me.speed.Name = "speed"
         Me.speed.Size = New System.Drawing.Size(43, 24)
         Me.speed.TabIndex = 123

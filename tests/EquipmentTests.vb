@@ -628,6 +628,7 @@ Public Class EquipmentTests
                                     For Each box In {v.speed, v.accel, v.body, v.sig}
                                         box.Value = 2
                                     Next
+                                    v.speed.Text = "160"
                                     v.cost.Value = 8000
                                     v.OK.PerformClick()
                                 End Sub)
@@ -635,6 +636,7 @@ Public Class EquipmentTests
         End Using
         Assert.Contains("Scrap Buggy", form.carsComBox.Items.Cast(Of String)())
         Assert.Equal({"Scrap Buggy"}, Names(form.vehiclesDataGrid))
+        Assert.Equal("160", CStr(Cell(form.vehiclesDataGrid, "Scrap Buggy", 2)))
         Assert.Equal(200000 - 8000, Funds(0))
     End Sub
 End Class
