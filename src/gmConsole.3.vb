@@ -64,6 +64,11 @@ Partial Public Class gmConsole
             Magic.Text = charactersDT.Rows(PCNPCnum).Item("magic")
             adeptMagic.Text = charactersDT.Rows(PCNPCnum).Item("adeptMagic")
             initiateGrade.Text = charactersDT.Rows(PCNPCnum).Item("initiateGrade")
+            ' The boxes below still have the limits of the character shown before, which would clip this
+            ' one's values; each box's ValueChanged handler sets its limit again.
+            For Each usedBox As NumericUpDown In {KarmaPUsed, CombatPUsed, SpellPUsed, DeckingPUsed, ControlPUsed, TaskPUsed, AstralPUsed, OverFlowBox}
+                usedBox.Maximum = Decimal.MaxValue
+            Next
             KPool.Text = charactersDT.Rows(PCNPCnum).Item("karmaPool")
             KarmaPUsed.Text = charactersDT.Rows(PCNPCnum).Item("karmaPoolUsed")
             GKarma.Text = charactersDT.Rows(PCNPCnum).Item("goodKarma")

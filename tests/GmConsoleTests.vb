@@ -305,6 +305,24 @@ Public Class GmConsoleTests
         Assert.Equal({0D, 1D}, {con.CombatPUsed.Value, con.KarmaPUsed.Value})
     End Sub
 
+    <Fact>
+    Public Sub SwitchingCharactersKeepsEachOnesOverflowAndPoolsUsed()
+        ThreeInPlay("body=2", "combatPool=9")
+        SelectRow("Bravo")
+        con.CombatPUsed.Value = 8
+        SelectRow("Alpha")
+        Answer(Sub() con.OverFlowBox.Value = 5)
+        SelectRow("Bravo")
+        SelectRow("Alpha")
+        Assert.Equal(5D, con.OverFlowBox.Value)
+        SelectRow("Bravo")
+        con.TabControl1.SelectedIndex = 6
+        con.poolByItself.Checked = True
+        Dice(3)
+        con.RemainCombat.PerformClick()
+        Assert.Equal({"03 ", "9"}, {con.poolThisRoll.Text, con.CombatPUsed.Text})
+    End Sub
+
     ''' <summary>Also M3: the ticks the character form writes ("True") chose the natural values (a row not shown keeps them).</summary>
     <Fact>
     Public Sub InitiativeRollsSortsAndNumbersTheTickedRows()
