@@ -13,10 +13,13 @@ Partial Public Class gmConsole
         writer.WriteStartElement("characters")
 
         ' Every character already in play is written back first, in table order, so the new spirit
-        ' always ends up as the last child of the root element.
-        For Each charactersDR In charactersDT.Rows
-            writeACharacter(charactersDR, writer, charactersDS)
-        Next
+        ' always ends up as the last child of the root element. With no tables loaded there are no
+        ' existing rows to write back.
+        If charactersDS.Tables.Count <> 0 Then
+            For Each charactersDR In charactersDT.Rows
+                writeACharacter(charactersDR, writer, charactersDS)
+            Next
+        End If
 
         If chooseCharactersSpiritOrNew.ShowDialog = Windows.Forms.DialogResult.Yes Then
             ' The flag is "New" only while this branch runs and is cleared at the end of the
@@ -399,6 +402,20 @@ Partial Public Class gmConsole
                             writer.WriteEndElement()
                             writer.Flush()
                         Next
+                        ' A spirit without spells gets one empty spell element, and every spirit an
+                        ' empty geas element, so that a roster of new spirits alone still has the
+                        ' spell and geas tables the sheet and the roster writes read.
+                        If spellsDV.Count = 0 Then
+                            writer.WriteStartElement("spell")
+                            For Each column In {"name", "force", "type", "target", "duration", "drain", "type2", "book"}
+                                writer.WriteElementString(column, "")
+                            Next
+                            writer.WriteEndElement()
+                        End If
+                        writer.WriteStartElement("geas")
+                        writer.WriteElementString("descript", "")
+                        writer.WriteElementString("book", "")
+                        writer.WriteEndElement()
 
                         ' Power columns are read by index in the order name, level, cost,
                         ' specialCost, book.

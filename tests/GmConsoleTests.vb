@@ -549,6 +549,12 @@ Public Class GmConsoleTests
     End Sub
 
     <Fact>
+    Public Sub NewSpiritGoesIntoTheShippedEmptyRoster()
+        Answer(AddressOf con.addSpiritToPlay.PerformClick, DialogAnswers.Press(DialogResult.Yes), PickSpirit("Fire Elemental"), SpiritStats("Cinder", 3, 1))
+        Assert.Equal({"Cinder"}, Names())
+    End Sub
+
+    <Fact>
     Public Sub NewForestSpiritGetsTheLandSpiritStats()
         ThreeInPlay()
         Answer(AddressOf con.addSpiritToPlay.PerformClick, DialogAnswers.Press(DialogResult.Yes), PickSpirit("Forest Spirit"), SpiritStats("Oak", 4, 1))
