@@ -86,11 +86,14 @@ Partial Public Class gmConsole
         Dim charactersXW As XmlWriter = XmlWriter.Create(AppDomain.CurrentDomain.BaseDirectory & "Jackpoint Files\Characters\Characters.jpf")
         charactersXW.WriteStartDocument()
         charactersXW.WriteStartElement("characters")
-        ' This loop reuses the charactersDR field, which is left on the last row.
-        For Each charactersDR In charactersDT.Rows
-            ' Every row is written, including "inAnimalForm" flags changed on screen.
-            writeACharacter(charactersDR, charactersXW, charactersDS)
-        Next
+        ' This loop reuses the charactersDR field, which is left on the last row. With no tables
+        ' loaded there are no rows to write.
+        If charactersDS.Tables.Count <> 0 Then
+            For Each charactersDR In charactersDT.Rows
+                ' Every row is written, including "inAnimalForm" flags changed on screen.
+                writeACharacter(charactersDR, charactersXW, charactersDS)
+            Next
+        End If
         charactersXW.WriteEndElement()
         charactersXW.Flush()
         charactersXW.WriteEndDocument()

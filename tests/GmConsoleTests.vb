@@ -507,6 +507,14 @@ Public Class GmConsoleTests
     End Sub
 
     <Fact>
+    Public Sub PerceptionWithNobodyInPlayLeavesTheRosterReadable()
+        con.groupPerception.PerformClick()
+        con.Close()
+        menu.gmConsoleBtn.PerformClick()
+        Assert.Empty(Names())
+    End Sub
+
+    <Fact>
     Public Sub ArrowBeforeTheFirstInitiativeMovesTheRowUp()
         ThreeInPlay()
         Assert.Equal({"3", "2", "1"}, Column(1))
