@@ -45,7 +45,10 @@ Partial Public Class gmConsole
                     ' 13 tables; otherwise the new file holds the character element with no spirit
                     ' elements. Past that check, the spirit, spell, power and weapon tables are
                     ' looked up by name, and the last three need a spirit_id column for the
-                    ' filters below.
+                    ' filters below; the form writes none into a table that no spirit has a row in.
+                    For Each childTable In {"spell", "power", "weapon"}
+                        If Not aCharacter.Tables(childTable).Columns.Contains("spirit_Id") Then aCharacter.Tables(childTable).Columns.Add("spirit_Id", GetType(Integer))
+                    Next
                     Dim spiritCount As Integer = 0
                     For Each spiritsDR As DataRow In aCharacter.Tables("spirit").Rows
                         Dim spellsDV As DataView, powerDV As DataView, weaponsDV As DataView

@@ -542,6 +542,11 @@ Partial Public Class gmConsole
                         stophere = True
                     End If
                     If stophere = False Then
+                        ' The form writes no spirit_Id column into a table that none of the spirits has
+                        ' a row in, and the filters below need it.
+                        For Each childTable In {"spell", "power", "weapon"}
+                            If Not spiritCharactersDS.Tables(childTable).Columns.Contains("spirit_Id") Then spiritCharactersDS.Tables(childTable).Columns.Add("spirit_Id", GetType(Integer))
+                        Next
                         Dim spellsDV As DataView = spiritCharactersDS.Tables.Item("spell").DefaultView
                         Dim powersDV As DataView = spiritCharactersDS.Tables.Item("power").DefaultView
                         Dim weaponsDV As DataView = spiritCharactersDS.Tables.Item("weapon").DefaultView

@@ -73,8 +73,9 @@ Public Class GmConsoleTests
                 Dim spirit As String() = fields.Select(Function(f, i) If(i < 11, "", If(i < 28, s(2), If(i < 56, "", If(i < 59, "0", If(i < 68, "True", "False")))))).ToArray()
                 spirit(0) = "0" : spirit(1) = s(0) : spirit(2) = s(1) : spirit(11) = "0" : spirit(24) = "1" : spirit(25) = "1"
                 spirit(28) = s(2) : spirit(29) = s(3) : spirit(35) = s(2) : spirit(74) = ""
+                ' The form writes a bound spirit its template's spells, powers and weapons only: none here.
                 spirits.Append("<spirit>" & Elements(fields.Where(Function(f) f <> "descripLength"), spirit.Where(Function(v, i) i <> 9)) &
-                    Children(New List(Of String), "contact name rating type notes book") & "</spirit>")
+                    Text.RegularExpressions.Regex.Replace(Children(New List(Of String), "contact name rating type notes book"), "<(spell|power|weapon)>.*?</\1>", "") & "</spirit>")
             ElseIf Array.IndexOf(fields, key) >= 0 Then
                 values(Array.IndexOf(fields, key)) = value
             Else
