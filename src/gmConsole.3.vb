@@ -143,18 +143,21 @@ Partial Public Class gmConsole
             credstickDataGrid.DataSource = credstickDV
             credstickDT = credstickDV.ToTable
 
-            weaponsDV = charactersDS.Tables("weapon").DefaultView
+            ' The weapon, spell, geas and power grids get views of their own, not the shared
+            ' DefaultViews: a spirit may have none of these, and under Mono a grid on an empty view
+            ' adds its blank new row to that view, which writeACharacter's ToTable would copy.
+            weaponsDV = New DataView(charactersDS.Tables("weapon"))
             weaponsDV.RowFilter = "character_id = " & PCNPCnum.ToString()
             WeaponsDataGrid.DataSource = weaponsDV
             weaponDT = weaponsDV.ToTable
 
-            spellsDV = charactersDS.Tables("spell").DefaultView
+            spellsDV = New DataView(charactersDS.Tables("spell"))
             spellsDV.RowFilter = "character_id = " & PCNPCnum.ToString()
             spellsDataGrid.DataSource = spellsDV
             spellsDT = spellsDV.ToTable
 
             'Yep, get yourself a geas
-            geasaDV = charactersDS.Tables("geas").DefaultView
+            geasaDV = New DataView(charactersDS.Tables("geas"))
             geasaDV.RowFilter = "character_id = " & PCNPCnum.ToString()
             geasaDataGrid.DataSource = geasaDV
             geasDT2 = geasaDV.ToTable
@@ -295,7 +298,7 @@ Partial Public Class gmConsole
                 showContacts = False
             End If
 
-            powersDV = charactersDS.Tables("power").DefaultView
+            powersDV = New DataView(charactersDS.Tables("power"))
             powersDV.RowFilter = "character_id = " & PCNPCnum.ToString()
             powersDataGrid.DataSource = powersDV
             powersDT = powersDV.ToTable

@@ -466,6 +466,16 @@ Public Class GmConsoleTests
     End Sub
 
     <Fact>
+    Public Sub ShowingASpiritsSheetKeepsTheRosterOnTheNextWrite()
+        ThreeInPlay("spirit=Forest Spirit|Woody|4|2")
+        SelectRow("Bravo")
+        Answer(AddressOf con.addSpiritToPlay.PerformClick, DialogAnswers.Press(DialogResult.No), PickSpirit("Woody"))
+        SelectRow("Woody")
+        Answer(AddressOf con.addSpiritToPlay.PerformClick, DialogAnswers.Press(DialogResult.Yes), PickSpirit("Earth Elemental"), SpiritStats("Rubble", 5, 2))
+        Assert.Equal({"Alpha", "Bravo", "Charlie", "Woody", "Rubble"}, Roster().Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("name"))))
+    End Sub
+
+    <Fact>
     Public Sub JournalsAreCreatedSavedAndOpened()
         Dim journal As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Game Master Files", "GmConsoleTests journal.gmf")
         made.Add(journal)
