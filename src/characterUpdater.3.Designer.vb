@@ -592,6 +592,7 @@ Partial Class characterUpdater
         '
         Me.goodKarma.Location = New System.Drawing.Point(390, 260)
         Me.goodKarma.Margin = New System.Windows.Forms.Padding(3, 0, 1, 1)
+        Me.goodKarma.Maximum = New Decimal(New Integer() {1000, 0, 0, 0})
         Me.goodKarma.Name = "goodKarma"
         Me.goodKarma.ReadOnly = True
         Me.goodKarma.Size = New System.Drawing.Size(38, 24)

@@ -311,6 +311,8 @@ Partial Public Class characterUpdater
         limitsCheckBox.Checked = True
         availCheckBox.Checked = True
         SICheckBox.Checked = True
+        ' A new character starts with the build budget.
+        goodKarma.Value = menuOne.pointsSetTo
 
         ' Updates attribute limits on management page
         bodLimit.Text = bodyLimitNum

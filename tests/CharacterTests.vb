@@ -13,15 +13,24 @@ Public Class CharacterTests
 
     ' ---------------------------------------------------------------- helpers
 
-    Private Function Open(Optional ByVal karma As Integer = 100) As Jackpoint.characterUpdater
+    Private Function Open() As Jackpoint.characterUpdater
         Program.Menu()
         Dim form As New Jackpoint.characterUpdater
         opened = form
         form.Show()
         form.TabControl1.SelectedIndex = 3
-        form.goodKarma.Value = karma
         Return form
     End Function
+
+    ''' <summary>Takes Shapeshifter, Hermetic Mage, 1,000,000 nuyen, Otaku and Body 2, which leave 1 karma of a new character's 120.</summary>
+    Private Shared Sub SpendAllButOne(ByVal form As Jackpoint.characterUpdater)
+        form.raceComBox.SelectedItem = "Shapeshifter"
+        Commit(form.magicComBox, "Hermetic Mage")
+        Commit(form.resourceComBox, "1000000")
+        form.otakuCheckBox.Checked = True
+        form.bodyNat.UpButton()
+        form.bodyNat.UpButton()
+    End Sub
 
     ''' <summary>Closes the form that the test opened last, unless the test closed it.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -136,24 +145,36 @@ Public Class CharacterTests
     ' ---------------------------------------------------------------- race, magic, resources, Otaku
 
     <Fact>
+    Public Sub NewCharacterStartsWithTheBudgetAndKeepsWhatRefundsGiveBack()
+        Dim menu = Program.Menu()
+        Dim form = Open()
+        Assert.Equal(menu.pointsSetTo, form.goodKarma.Value)
+        form.raceComBox.SelectedItem = "Elf"
+        Commit(form.resourceComBox, "500")
+        form.raceComBox.SelectedItem = "Human"
+        Assert.Equal(menu.pointsSetTo - menu.resourceCost500, form.goodKarma.Value)
+        Assert.Equal("Human", form.raceTextBox.Text)
+    End Sub
+
+    <Fact>
     Public Sub RaceChargesItsCostAndShapeshifterShowsAnimalAttributes()
         Dim menu = Program.Menu()
         Dim form = Open()
         form.TabControl1.SelectedIndex = 3
         form.raceComBox.SelectedItem = "Elf"
-        Assert.Equal(100 - menu.raceCostElfTroll, form.goodKarma.Value)
+        Assert.Equal(menu.pointsSetTo - menu.raceCostElfTroll, form.goodKarma.Value)
         Assert.Equal("Elf", form.raceTextBox.Text)
         Assert.False(form.animalBodyNat.Visible)
         form.raceComBox.SelectedItem = "Shapeshifter"
-        Assert.Equal(100 - menu.raceCostShapeshifter, form.goodKarma.Value)
+        Assert.Equal(menu.pointsSetTo - menu.raceCostShapeshifter, form.goodKarma.Value)
         Assert.True(form.SSTypeComBox.Visible And form.animalBodyNat.Visible)
         form.animalBodyNat.UpButton()
         form.animalBodyNat.UpButton()
         Assert.Equal(2D, form.animalBodyNat.Value)
-        Assert.Equal(100 - menu.raceCostShapeshifter - 2 * menu.attributeCost, form.goodKarma.Value)
+        Assert.Equal(menu.pointsSetTo - menu.raceCostShapeshifter - 2 * menu.attributeCost, form.goodKarma.Value)
         ' Leaving the race takes the animal attributes down again and refunds them.
         form.raceComBox.SelectedItem = "Human"
-        Assert.Equal(100 - menu.raceCostHuman, form.goodKarma.Value)
+        Assert.Equal(menu.pointsSetTo - menu.raceCostHuman, form.goodKarma.Value)
         Assert.False(form.animalBodyNat.Visible Or form.SSTypeComBox.Visible)
     End Sub
 
@@ -165,7 +186,7 @@ Public Class CharacterTests
             form.raceComBox.SelectedItem = "Other"
         End Using
         Assert.Equal(0, form.raceComBox.SelectedIndex)
-        Assert.Equal(100D, form.goodKarma.Value)
+        Assert.Equal(menu.pointsSetTo, form.goodKarma.Value)
         Using answers As New DialogAnswers(Sub(f)
                                                Dim race = DirectCast(f, Jackpoint.newRace)
                                                race.raceName.Text = "Sasquatch"
@@ -176,27 +197,37 @@ Public Class CharacterTests
                                            End Sub)
             form.raceComBox.SelectedItem = "Other"
         End Using
-        Assert.Equal(93D, form.goodKarma.Value)
+        Assert.Equal(menu.pointsSetTo - 7, form.goodKarma.Value)
         Assert.Equal("Sasquatch", form.raceTextBox.Text)
         Assert.Equal("Sasquatch", menu.raceNameOther)
         Assert.Equal({"8", "6", "4"}, {form.bodLimit.Text, form.strLimit.Text, form.willLimit.Text})
         Assert.Equal(8D, form.bodyNat.Maximum)
         form.raceComBox.SelectedItem = "Dwarf"
         Assert.Equal({"6", "6"}, {form.bodLimit.Text, form.willLimit.Text})
-        Assert.Equal(100 - menu.raceCostDwarfOrk, form.goodKarma.Value)
+        Assert.Equal(menu.pointsSetTo - menu.raceCostDwarfOrk, form.goodKarma.Value)
     End Sub
 
     <Fact>
-    Public Sub UnaffordableRaceMagicAndResourcesAreRolledBack()
-        Dim form = Open(5)
+    Public Sub UnaffordableRaceMagicResourcesAndOtakuAreRolledBack()
+        Dim form = Open()
+        ' Every attribute at its maximum, with the limits off, leaves too little karma for any of them.
+        form.limitsCheckBox.Checked = False
+        For Each attribute In {form.bodyNat, form.quickNat, form.strNat, form.charNat, form.intelNat, form.willNat}
+            While attribute.Value < attribute.Maximum
+                attribute.UpButton()
+            End While
+        Next
+        Dim karma As Decimal = form.goodKarma.Value
         Using answers As New DialogAnswers()
-            form.raceComBox.SelectedItem = "Troll"
+            form.raceComBox.SelectedItem = "Shapeshifter"
             Commit(form.magicComBox, "Hermetic Mage")
             Commit(form.resourceComBox, "1000000")
-            Assert.Equal(3, answers.Seen.Count)
+            form.otakuCheckBox.Checked = True
+            Assert.Equal(4, answers.Seen.Count)
         End Using
         Assert.Equal({"Human", "Non-Magical", "5000"}, {form.raceComBox.SelectedItem, form.magicComBox.SelectedItem, form.resourceComBox.SelectedItem})
-        Assert.Equal(5D, form.goodKarma.Value)
+        Assert.False(form.otakuCheckBox.Checked)
+        Assert.Equal(karma, form.goodKarma.Value)
         Assert.Equal("", form.raceTextBox.Text)
         Assert.Equal(0, Rows(form, "credstickDT2").Count)
     End Sub
@@ -209,7 +240,7 @@ Public Class CharacterTests
         Commit(form.magicComBox, "Hermetic Mage")
         Assert.Equal("full", Field(form, "magicType"))
         Assert.Equal("Hermetic Mage", form.magicTypeTextBox.Text)
-        Assert.Equal(100 - menu.magicCostFull, form.goodKarma.Value)
+        Assert.Equal(menu.pointsSetTo - menu.magicCostFull, form.goodKarma.Value)
         Assert.True(form.spellsComBox.Visible And form.spiritsComBox.Visible)
         Assert.NotEmpty(form.spellsComBox.Items)
         Assert.False(form.powersComBox.Visible Or form.totemsComBox.Visible)
@@ -219,7 +250,7 @@ Public Class CharacterTests
         Assert.False(form.spellsComBox.Visible)
         Commit(form.magicComBox, "Physical Adept")
         Assert.Equal("adept", Field(form, "magicType"))
-        Assert.Equal(100 - menu.magicCostAspected, form.goodKarma.Value)
+        Assert.Equal(menu.pointsSetTo - menu.magicCostAspected, form.goodKarma.Value)
         Assert.True(form.powersComBox.Visible)
         Assert.NotEmpty(form.powersComBox.Items)
         Assert.False(form.totemsComBox.Visible Or form.spellsComBox.Visible)
@@ -230,7 +261,7 @@ Public Class CharacterTests
         Assert.True(form.aspectedComBox.Visible)
         Commit(form.magicComBox, "Non-Magical")
         Assert.False(form.aspectedComBox.Visible)
-        Assert.Equal(100D, form.goodKarma.Value)
+        Assert.Equal(menu.pointsSetTo, form.goodKarma.Value)
     End Sub
 
     <Fact>
@@ -239,7 +270,7 @@ Public Class CharacterTests
         Dim form = Open()
         form.availCheckBox.Checked = False
         Commit(form.resourceComBox, "20000")
-        Assert.Equal(100 - menu.resourceCost20000, form.goodKarma.Value)
+        Assert.Equal(menu.pointsSetTo - menu.resourceCost20000, form.goodKarma.Value)
         Assert.Equal({"Resources", "20000"}, {form.credstickDataGrid.SelectedRows(0).Cells(0).Value, form.credstickDataGrid.SelectedRows(0).Cells(2).Value})
         Assert.Equal(20000, Field(form, "selectedCredstickFunds"))
         Commit(form.pistolWComBox, form.pistolWComBox.Items(0))
@@ -249,7 +280,7 @@ Public Class CharacterTests
         Dim funds As Integer = Rows(form, "credstickDT2")(0)(2)
         Commit(form.resourceComBox, "5000")
         Assert.Equal(funds - 15000, CInt(Rows(form, "credstickDT2")(0)(2)))
-        Assert.Equal(100 - menu.resourceCost5000, form.goodKarma.Value)
+        Assert.Equal(menu.pointsSetTo - menu.resourceCost5000, form.goodKarma.Value)
     End Sub
 
     <Fact>
@@ -257,15 +288,9 @@ Public Class CharacterTests
         Dim menu = Program.Menu()
         Dim form = Open()
         form.otakuCheckBox.Checked = True
-        Assert.Equal(100 - menu.raceCostOtaku, form.goodKarma.Value)
+        Assert.Equal(menu.pointsSetTo - menu.raceCostOtaku, form.goodKarma.Value)
         form.otakuCheckBox.Checked = False
-        Assert.Equal(100D, form.goodKarma.Value)
-        form.goodKarma.Value = 1
-        Using answers As New DialogAnswers()
-            form.otakuCheckBox.Checked = True
-        End Using
-        Assert.False(form.otakuCheckBox.Checked)
-        Assert.Equal(1D, form.goodKarma.Value)
+        Assert.Equal(menu.pointsSetTo, form.goodKarma.Value)
     End Sub
 
     ' ---------------------------------------------------------------- attributes
@@ -276,20 +301,21 @@ Public Class CharacterTests
         Dim form = Open()
         form.bodyNat.UpButton()
         form.bodyNat.UpButton()
-        Assert.Equal(100 - 2 * menu.attributeCost, form.goodKarma.Value)
+        Assert.Equal(menu.pointsSetTo - 2 * menu.attributeCost, form.goodKarma.Value)
         Assert.Equal("2", form.BodAug.Text)
         form.bodyNat.DownButton()
-        Assert.Equal(100 - menu.attributeCost, form.goodKarma.Value)
+        Assert.Equal(menu.pointsSetTo - menu.attributeCost, form.goodKarma.Value)
         Assert.Equal("1", form.BodAug.Text)
         form.intelNat.UpButton()
         form.quickNat.UpButton()
         Assert.Equal({"5", "1", "1"}, {form.kSkillPts.Text, form.lSkillPts.Text, form.ReactNat.Text})
-        Assert.Equal(100 - 3 * menu.attributeCost, form.goodKarma.Value)
+        Assert.Equal(menu.pointsSetTo - 3 * menu.attributeCost, form.goodKarma.Value)
     End Sub
 
     <Fact>
     Public Sub RefusedAttributeRaiseGivesNoKarma()
-        Dim form = Open(1)
+        Dim form = Open()
+        SpendAllButOne(form)
         Using answers As New DialogAnswers()
             form.quickNat.UpButton()
         End Using
@@ -300,15 +326,13 @@ Public Class CharacterTests
     <Fact>
     Public Sub RefusedAnimalRaiseDoesNotBlockTheNextChange()
         Dim form = Open()
-        form.raceComBox.SelectedItem = "Shapeshifter"
-        form.goodKarma.Value = 1
+        SpendAllButOne(form)
         Using answers As New DialogAnswers()
             form.animalBodyNat.UpButton()
         End Using
         Assert.Equal(0D, form.animalBodyNat.Value)
         Assert.Equal(1D, form.goodKarma.Value)
-        form.goodKarma.Value = 50
-        form.bodyNat.UpButton()
+        form.bodyNat.DownButton()
         Assert.Equal("1", form.BodAug.Text)
     End Sub
 
@@ -322,7 +346,7 @@ Public Class CharacterTests
         Assert.Equal(2, Rows(form, "skillsDT2").Count)
         form.intelNat.UpButton()
         Assert.Equal(3D, form.intelNat.Value)
-        Assert.Equal(100 - 3 * menu.attributeCost, form.goodKarma.Value)
+        Assert.Equal(menu.pointsSetTo - 3 * menu.attributeCost, form.goodKarma.Value)
     End Sub
 
     ' ---------------------------------------------------------------- skills
@@ -342,7 +366,7 @@ Public Class CharacterTests
         Assert.Equal({"Karate", "4"}, {skills(0)(0), skills(0)(2)})
         Assert.Equal("Maneuver", skills(1)(1))
         Assert.Equal(3, form.skillsDataGrid.Rows.Count)
-        Assert.Equal(100 - 4 * menu.skillCostAboveLA - 2, form.goodKarma.Value)
+        Assert.Equal(menu.pointsSetTo - 4 * menu.skillCostAboveLA - 2, form.goodKarma.Value)
     End Sub
 
     <Fact>
@@ -356,7 +380,7 @@ Public Class CharacterTests
         End Using
         Dim skills = Rows(form, "skillsDT2")
         Assert.Equal({"Law by Country - UCAS", "Knowledge", "3"}, {skills(0)(0), skills(0)(1), skills(0)(2)})
-        Assert.Equal(100D, form.goodKarma.Value)
+        Assert.Equal(Program.Menu().pointsSetTo, form.goodKarma.Value)
     End Sub
 
     <Fact>
@@ -376,16 +400,16 @@ Public Class CharacterTests
         Dim menu = Program.Menu()
         Dim form = Open()
         AddSkill(form.aSkillsComBox, Active(form), 2)
-        Assert.Equal(100 - 2 * menu.skillCostAboveLA, form.goodKarma.Value)
+        Assert.Equal(menu.pointsSetTo - 2 * menu.skillCostAboveLA, form.goodKarma.Value)
         form.skillsDataGrid.Rows(0).Selected = True
         Using answers As New DialogAnswers(Level(3))
             form.changeLevel.PerformClick()
         End Using
         Assert.Equal("3", Rows(form, "skillsDT2")(0)(2))
-        Assert.Equal(100 - 3 * menu.skillCostAboveLA, form.goodKarma.Value)
+        Assert.Equal(menu.pointsSetTo - 3 * menu.skillCostAboveLA, form.goodKarma.Value)
         form.removeSkill.PerformClick()
         Assert.Equal(0, Rows(form, "skillsDT2").Count)
-        Assert.Equal(100D, form.goodKarma.Value)
+        Assert.Equal(menu.pointsSetTo, form.goodKarma.Value)
     End Sub
 
     <Fact>
@@ -404,7 +428,7 @@ Public Class CharacterTests
             form.addNewSkillBtn.PerformClick()
         End Using
         Assert.Contains("Gliding", form.aSkillsComBox.Items.Cast(Of String)())
-        Assert.Equal(100 - 3 * menu.skillCostAboveLA, form.goodKarma.Value)
+        Assert.Equal(menu.pointsSetTo - 3 * menu.skillCostAboveLA, form.goodKarma.Value)
         form.skillsDataGrid.Rows(0).Selected = True
         Using answers As New DialogAnswers(Sub(f)
                                                Dim skill = DirectCast(f, Jackpoint.newSkill)
@@ -420,7 +444,8 @@ Public Class CharacterTests
 
     <Fact>
     Public Sub UnaffordableSkillIsNotAdded()
-        Dim form = Open(1)
+        Dim form = Open()
+        SpendAllButOne(form)
         Using answers As New DialogAnswers(Level(3))
             Commit(form.aSkillsComBox, Active(form))
             Assert.Equal(1, answers.Seen.Where(Function(s) s.StartsWith("Warning")).Count())
@@ -449,7 +474,7 @@ Public Class CharacterTests
         Assert.Equal({"Spending: OFF", "Limits: OFF", "Availability: OFF", "Street Index: OFF"}, {form.spendingCheckBox.Text, form.limitsCheckBox.Text, form.availCheckBox.Text, form.SICheckBox.Text})
         ' Spending off makes changes free, limits off lets attributes pass the racial limit.
         form.bodyNat.Value = 8
-        Assert.Equal(100D, form.goodKarma.Value)
+        Assert.Equal(Program.Menu().pointsSetTo, form.goodKarma.Value)
         form.limitsCheckBox.Checked = True
         form.spendingCheckBox.Checked = True
         Assert.Equal({"Spending: ON", "Limits: ON"}, {form.spendingCheckBox.Text, form.limitsCheckBox.Text})
@@ -469,7 +494,6 @@ Public Class CharacterTests
         Dim funds As String = ""
         Try
             form.TabControl1.SelectedIndex = 3
-            form.goodKarma.Value = 100
             form.characterName.Text = "Round Trip"
             form.availCheckBox.Checked = False
             form.raceComBox.SelectedItem = "Elf"

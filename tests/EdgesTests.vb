@@ -10,14 +10,13 @@ Public Class EdgesTests
     Private opened As Jackpoint.characterUpdater
 
     ''' <summary>
-    ''' Opens the character form as the menu does, with 30 karma (raised on the Stats! tab).
+    ''' Opens the character form as the menu does, with the karma a new character starts with.
     ''' </summary>
     Private Function OpenForm() As Jackpoint.characterUpdater
         Program.Menu()
         Dim form As Jackpoint.characterUpdater = Forms.characterUpdater
         opened = form
         form.Show()
-        form.goodKarma.Value = 30
         Return form
     End Function
 
@@ -91,16 +90,17 @@ Public Class EdgesTests
     End Function
 
     ''' <summary>
-    ''' Sets Intelligence and Charisma, and Willpower 0 so that the ghoul's roll counts no dice (no sixes), gives back
-    ''' the 30 karma and ticks the ghoul box, pressing OK in the window it opens.
+    ''' Sets Intelligence and Charisma, and Willpower 0 so that the ghoul's roll counts no dice (no sixes), and ticks
+    ''' the ghoul box, pressing OK in the window it opens. Returns the karma there was before the tick.
     ''' </summary>
-    Private Shared Sub BecomeGhoul(ByVal form As Jackpoint.characterUpdater, ByVal intel As Integer, ByVal charisma As Integer)
+    Private Shared Function BecomeGhoul(ByVal form As Jackpoint.characterUpdater, ByVal intel As Integer, ByVal charisma As Integer) As Decimal
         form.intelNat.Value = intel
         form.charNat.Value = charisma
         form.willNat.Value = 0
-        form.goodKarma.Value = 30
+        Dim karma As Decimal = form.goodKarma.Value
         Ghoul(form, True, DialogAnswers.Press(DialogResult.OK))
-    End Sub
+        Return karma
+    End Function
 
     ''' <summary>
     ''' Clicks Save and Print Character with the xdg-open stand-in on the PATH and returns the printed sheet's XML as
@@ -137,14 +137,15 @@ Public Class EdgesTests
     <Fact>
     Public Sub EdgesAndFlawsAreTakenFromTheirDropDownsAndRemoved()
         Dim form = OpenForm()
+        Dim karma As Decimal = form.goodKarma.Value
         PickEdge(form, "Exceptional Body")
         PickEdge(form, "Infirm -1")
         Assert.Equal({"Exceptional Body", "Infirm -1"}, Names(form.edgesFlawsDataGrid))
-        Assert.Equal(30 - Rows(form.edgesFlawsDataGrid).Sum(Function(r) CInt(r(1))), form.goodKarma.Value)
+        Assert.Equal(karma - Rows(form.edgesFlawsDataGrid).Sum(Function(r) CInt(r(1))), form.goodKarma.Value)
         Assert.Equal(7, form.bodyNat.Maximum)
         Remove(form.edgesFlawsDataGrid, 0, form.removeEdgeFlaw)
         Assert.Equal({"Infirm -1"}, Names(form.edgesFlawsDataGrid))
-        Assert.Equal(30 - CInt(Rows(form.edgesFlawsDataGrid)(0)(1)), form.goodKarma.Value)
+        Assert.Equal(karma - CInt(Rows(form.edgesFlawsDataGrid)(0)(1)), form.goodKarma.Value)
         Assert.Equal(6, form.bodyNat.Maximum)
     End Sub
 
@@ -186,7 +187,7 @@ Public Class EdgesTests
             End Using
             Assert.Contains("Lucky Streak", form.EFSocialComBox.Items.Cast(Of String)().ToArray())
             Assert.Equal({"Lucky Streak"}, Names(form.edgesFlawsDataGrid))
-            Assert.Equal(28, form.goodKarma.Value)
+            Assert.Equal(Program.Menu().pointsSetTo - 2, form.goodKarma.Value)
             SaveAndPrint(form)
             form.Close()
             form = OpenForm()
@@ -246,9 +247,9 @@ Public Class EdgesTests
     <Fact>
     Public Sub BecomingAGhoulAddsItsFlawsTraitsAndCost()
         Dim form = OpenForm()
-        BecomeGhoul(form, 5, 5)
+        Dim karma As Decimal = BecomeGhoul(form, 5, 5)
         Assert.Equal({"Sensitive System Non-Magical - Ghoul", "Mild Allergy to Sunlight - Ghoul", "Blind - Ghoul", "Enhanced Hearing and Smell - Ghoul"}, Names(form.edgesFlawsDataGrid))
-        Assert.Equal(30 - Program.Menu().raceCostGhoul, form.goodKarma.Value)
+        Assert.Equal(karma - Program.Menu().raceCostGhoul, form.goodKarma.Value)
         Assert.Equal(5.0, CDbl(form.essence.Text))
         Assert.Equal(3, form.intelNat.Value)
         Assert.StartsWith("Dietary Requirement", form.notesTextBox.Text)
@@ -259,10 +260,16 @@ Public Class EdgesTests
     <Fact>
     Public Sub GhoulRefusedForKarmaGivesNothingBack()
         Dim form = OpenForm()
-        form.goodKarma.Value = Program.Menu().raceCostGhoul - 1
+        ' Otaku, Shapeshifter, Hermetic Mage and 1,000,000 nuyen leave less karma than a ghoul costs.
+        form.otakuCheckBox.Checked = True
+        Pick(form.raceComBox, "Shapeshifter")
+        Pick(form.magicComBox, "Hermetic Mage")
+        Pick(form.resourceComBox, "1000000")
+        Dim karma As Decimal = form.goodKarma.Value
+        Assert.True(karma < Program.Menu().raceCostGhoul)
         Ghoul(form, True, DialogAnswers.Press(DialogResult.OK))
         Assert.False(form.GhoulCheckBox.Checked)
-        Assert.Equal(Program.Menu().raceCostGhoul - 1, form.goodKarma.Value)
+        Assert.Equal(karma, form.goodKarma.Value)
         Assert.Equal("6", form.essence.Text)
     End Sub
 
@@ -270,9 +277,9 @@ Public Class EdgesTests
     Public Sub GhoulRefusedForEssenceGivesBackKarmaAndItsFlawOnly()
         Dim form = OpenForm()
         form.essence.Text = "0.8"
-        BecomeGhoul(form, 5, 5)
+        Dim karma As Decimal = BecomeGhoul(form, 5, 5)
         Assert.False(form.GhoulCheckBox.Checked)
-        Assert.Equal(30, form.goodKarma.Value)
+        Assert.Equal(karma, form.goodKarma.Value)
         Assert.Equal(0.8, CDbl(form.essence.Text))
         Assert.Empty(Names(form.edgesFlawsDataGrid))
         PickEdge(form, "Bio-Rejection Non-Magical")
@@ -282,10 +289,10 @@ Public Class EdgesTests
     <Fact>
     Public Sub GhoulRefusedAtCharismaPutsIntelligenceBack()
         Dim form = OpenForm()
-        BecomeGhoul(form, 3, 1)
+        Dim karma As Decimal = BecomeGhoul(form, 3, 1)
         Assert.False(form.GhoulCheckBox.Checked)
         Assert.Equal(3, form.intelNat.Value)
-        Assert.Equal(30, form.goodKarma.Value)
+        Assert.Equal(karma, form.goodKarma.Value)
     End Sub
 
     <Fact>

@@ -9,14 +9,13 @@ Public Class EquipmentTests
     Private ReadOnly form As Jackpoint.characterUpdater
 
     Public Sub New()
-        ' A fresh start from the main menu: a new character with 100 karma and Body 4, no tradition picked.
+        ' A fresh start from the main menu: a new character with its starting karma and Body 4, no tradition picked.
         Forms.characterUpdater = Nothing
         Forms.menuOne = Nothing
         menu = Program.Menu()
         menu.Show()
         form = Forms.characterUpdater
         form.Show()
-        form.goodKarma.Value = 100
         form.bodyNat.Value = 4
     End Sub
 

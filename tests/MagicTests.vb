@@ -16,7 +16,6 @@ Public Class MagicTests
         menu.characterCreatorBtn.PerformClick()
         Dim form As Jackpoint.characterUpdater = Forms.characterUpdater
         opened = form
-        form.goodKarma.Value = 100
         form.TabControl1.SelectedTab = form.TabPage4
         Commit(form.magicComBox, tradition.Split(":"c)(0))
         If tradition.Contains(":") Then Commit(form.aspectedComBox, tradition.Split(":"c)(1))
@@ -386,7 +385,6 @@ Public Class MagicTests
     <Fact>
     Public Sub GeasBuysTheNextPowerForLess()
         Dim form = Open("Physical Adept")
-        form.goodKarma.Value = 50
         form.willNat.Value = 2
         Using answers As New DialogAnswers(Geas("Needs a fetish"), Number(2))
             form.buyGeasaBtn.PerformClick()
@@ -449,7 +447,6 @@ Public Class MagicTests
     <Fact>
     Public Sub GeasaAreLimitedByWillpower()
         Dim form = Open("Hermetic Mage")
-        form.goodKarma.Value = 50
         form.willNat.Value = 1
         Using answers As New DialogAnswers(Geas("Only at night"), DialogAnswers.Press(DialogResult.OK))
             form.buyGeasaBtn.PerformClick()
@@ -463,7 +460,6 @@ Public Class MagicTests
     <Fact>
     Public Sub RemoveGeas()
         Dim form = Open("Hermetic Mage")
-        form.goodKarma.Value = 50
         form.willNat.Value = 3
         Using answers As New DialogAnswers(Geas("Only at night"))
             form.buyGeasaBtn.PerformClick()
