@@ -115,6 +115,8 @@ Partial Public Class characterUpdater
             magicTypeTextBox.Text = magicComBox.SelectedItem
             ' Everything is hidden first, then the tradition's own controls are shown.
             magicType = "none"
+            magicNumber = 0
+            magic.Text = magicNumber
             hideSpellStuff()
             hideSpiritStuff()
             hideAdeptStuff()
@@ -156,8 +158,9 @@ Partial Public Class characterUpdater
                 showInitiateStuff()
                 showgeasastuff()
             End If
-            ' Magic, spell points and power points follow from Essence.
+            ' Magic, spell points and power points follow from Essence, and the pools from Magic.
             calculateEssAndBioAndMP()
+            calculate()
         End If
         stopHere = False
     End Sub

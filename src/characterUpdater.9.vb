@@ -318,7 +318,7 @@ Partial Public Class characterUpdater
         animalStrLimit.Hide()
         ' The loop variable is shared by all three loops below and carries no value between them.
         Dim animalAttributeEraser As Integer = 0                        'handles resetting animal stats if you're playing as a dragon, and then changing back to another race
-        If animalBodyNat.Value > 1 + animalBodyEdgeHolder Then          'basically lowers the animal attributes until they reach their minimum
+        If animalBodyNat.Value > animalBodyNat.Minimum Then         'basically lowers the animal attributes until they reach their minimum
             Dim count, add As Integer
             add = 1
             ' The value is stepped down one at a time, count = Value - Minimum times, so it ends
@@ -329,7 +329,7 @@ Partial Public Class characterUpdater
                 animalBodyNat.Value = animalBodyNat.Value - 1
             Next
         End If
-        If animalQuickNat.Value > 1 + animalQuickEdgeHolder Then
+        If animalQuickNat.Value > animalQuickNat.Minimum Then
             Dim count, add As Integer
             add = 1
             count = animalQuickNat.Value - animalQuickNat.Minimum
@@ -337,7 +337,7 @@ Partial Public Class characterUpdater
                 animalQuickNat.Value = animalQuickNat.Value - 1
             Next
         End If
-        If animalStrNat.Value > 1 + animalStrEdgeHolder Then
+        If animalStrNat.Value > animalStrNat.Minimum Then
             Dim count, add As Integer
             add = 1
             count = animalStrNat.Value - animalStrNat.Minimum

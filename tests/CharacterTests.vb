@@ -170,9 +170,10 @@ Public Class CharacterTests
         Assert.True(form.SSTypeComBox.Visible And form.animalBodyNat.Visible)
         form.animalBodyNat.UpButton()
         form.animalBodyNat.UpButton()
+        form.animalStrNat.UpButton()
         Assert.Equal(2D, form.animalBodyNat.Value)
-        Assert.Equal(menu.pointsSetTo - menu.raceCostShapeshifter - 2 * menu.attributeCost, form.goodKarma.Value)
-        ' Leaving the race takes the animal attributes down again and refunds them.
+        Assert.Equal(menu.pointsSetTo - menu.raceCostShapeshifter - 3 * menu.attributeCost, form.goodKarma.Value)
+        ' Leaving the race takes the animal attributes down again, a Strength of 1 too, and refunds them.
         form.raceComBox.SelectedItem = "Human"
         Assert.Equal(menu.pointsSetTo - menu.raceCostHuman, form.goodKarma.Value)
         Assert.False(form.animalBodyNat.Visible Or form.SSTypeComBox.Visible)
@@ -262,6 +263,16 @@ Public Class CharacterTests
         Commit(form.magicComBox, "Non-Magical")
         Assert.False(form.aspectedComBox.Visible)
         Assert.Equal(menu.pointsSetTo, form.goodKarma.Value)
+        Assert.Equal("0", form.magic.Text)
+    End Sub
+
+    <Fact>
+    Public Sub TraditionAfterTheAttributesWorksOutTheSpellAndAstralPools()
+        Dim form = Open()
+        form.intelNat.UpButton()
+        form.willNat.UpButton()
+        Commit(form.magicComBox, "Hermetic Mage")
+        Assert.Equal({"2", "1"}, {form.SpellP.Text, form.AstralP.Text})
     End Sub
 
     <Fact>
