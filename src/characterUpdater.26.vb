@@ -26,6 +26,10 @@ Partial Public Class characterUpdater
                     Else
                         goodKarma.Value = goodKarma.Value - menuOne.raceCostGhoul
                         totalPointsSpent = totalPointsSpent + menuOne.raceCostGhoul
+                        ' Charged before the required flaw is bought, whose Sensitive System would
+                        ' double it. Paired with spendEssence(0.0, 0.5) in the unchecked branch.
+                        spendEssence(0.5, 0.0)
+                        If stopHere = False Then ghoulEssencePaid = True
                     End If
                     If stopHere = False Then
                         Dim alreadyGot As Boolean
@@ -73,13 +77,7 @@ Partial Public Class characterUpdater
                             End If
                             autoChanged = False
                         End If
-                    End If
-                    If stopHere = False Then
-                        ' Paired with spendEssence(0.0, 0.5) in the unchecked branch. It can set
-                        ' stopHere, so the flag is checked again straight after.
-                        spendEssence(0.5, 0.0)
                         If stopHere = False Then
-                            ghoulEssencePaid = True
                             autoChanged = True
                             spendingCheckBox.Checked = False
                             Dim rollArray(willAugNum + 2) As Integer
@@ -376,18 +374,21 @@ Partial Public Class characterUpdater
                                 sunDR(0) = "Mild Allergy to Sunlight - Ghoul"
                                 sunDR(1) = 0
                                 sunDR(2) = "Physical"
+                                sunDR(3) = ""
                                 edgesFlawsDT2.Rows.Add(sunDR)
 
                                 Dim blindDR As DataRow = edgesFlawsDT2.NewRow
                                 blindDR(0) = "Blind - Ghoul"
                                 blindDR(1) = 0
                                 blindDR(2) = "Physical"
+                                blindDR(3) = ""
                                 edgesFlawsDT2.Rows.Add(blindDR)
 
                                 Dim enhnDR As DataRow = edgesFlawsDT2.NewRow
                                 enhnDR(0) = "Enhanced Hearing and Smell - Ghoul"
                                 enhnDR(1) = 0
                                 enhnDR(2) = "Mental"
+                                enhnDR(3) = ""
                                 edgesFlawsDT2.Rows.Add(enhnDR)
 
                                 ' Racial limits change only after every step has succeeded.
@@ -429,8 +430,6 @@ Partial Public Class characterUpdater
                 ' ghoulOn is cleared just before the box is unchecked.
                 If ghoulOn = False Then
                     ghoulText = ""
-                    If ghoulEssencePaid = True Then spendEssence(0.0, 0.5)
-                    ghoulEssencePaid = False
                     ' Subtracting the negated cost refunds raceCostGhoul, undoing the charge made
                     ' when the box was checked.
                     goodKarma.Value = goodKarma.Value - -menuOne.raceCostGhoul
@@ -469,6 +468,9 @@ Partial Public Class characterUpdater
                             End If
                         Next
                     Next
+                    ' Given back once the required flaw is gone, as it was charged before the flaw.
+                    If ghoulEssencePaid = True Then spendEssence(0.0, 0.5)
+                    ghoulEssencePaid = False
                 End If
             End If
         End If

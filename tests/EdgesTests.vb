@@ -250,7 +250,7 @@ Public Class EdgesTests
         Dim karma As Decimal = BecomeGhoul(form, 5, 5)
         Assert.Equal({"Sensitive System Non-Magical - Ghoul", "Mild Allergy to Sunlight - Ghoul", "Blind - Ghoul", "Enhanced Hearing and Smell - Ghoul"}, Names(form.edgesFlawsDataGrid))
         Assert.Equal(karma - Program.Menu().raceCostGhoul, form.goodKarma.Value)
-        Assert.Equal(5.0, CDbl(form.essence.Text))
+        Assert.Equal(5.5, CDbl(form.essence.Text))
         Assert.Equal(3, form.intelNat.Value)
         Assert.StartsWith("Dietary Requirement", form.notesTextBox.Text)
         Ghoul(form, False)
@@ -276,11 +276,13 @@ Public Class EdgesTests
     <Fact>
     Public Sub GhoulRefusedForEssenceGivesBackKarmaAndItsFlawOnly()
         Dim form = OpenForm()
-        form.essence.Text = "0.8"
+        form.essence.Text = "0.5"
+        ' Choosing a tradition reads Essence from its box.
+        Pick(form.magicComBox, "Non-Magical")
         Dim karma As Decimal = BecomeGhoul(form, 5, 5)
         Assert.False(form.GhoulCheckBox.Checked)
         Assert.Equal(karma, form.goodKarma.Value)
-        Assert.Equal(0.8, CDbl(form.essence.Text))
+        Assert.Equal(0.5, CDbl(form.essence.Text))
         Assert.Empty(Names(form.edgesFlawsDataGrid))
         PickEdge(form, "Bio-Rejection Non-Magical")
         Assert.Equal({"Bio-Rejection Non-Magical"}, Names(form.edgesFlawsDataGrid))
@@ -315,6 +317,21 @@ Public Class EdgesTests
             For Each shown In {"Edges Test", "Ork", "Hermetic Mage", "Exceptional Body"}
                 Assert.Contains("<td>" & shown & "</td>", page.ToString().Replace("<h1>", "<td>").Replace("</h1>", "</td>"))
             Next
+        Finally
+            CloseAndRestore(form, stuff)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub GhoulIsSavedAndPrintedWithItsFlaws()
+        Dim stuff As String = File.ReadAllText(stuffPath)
+        Dim form = OpenForm()
+        Try
+            form.characterName.Text = "Edges Test"
+            BecomeGhoul(form, 5, 5)
+            Dim flaw As String = "<name>Enhanced Hearing and Smell - Ghoul</name>"
+            Assert.Contains(flaw, SaveAndPrint(form))
+            Assert.Contains(flaw, File.ReadAllText(Path.Combine(files, "Characters", "Edges Test.jpf")))
         Finally
             CloseAndRestore(form, stuff)
         End Try
