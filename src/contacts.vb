@@ -41,6 +41,9 @@ Public Class contacts
                 Exit Sub
             End If
         End If
+        ' The other modes need a name too: the dialog stays open until one is typed. The contact
+        ' mode's caller refuses an empty name with its own message.
+        If SStypeName.Text.Trim = "" And menuOne.tempTypeHolder <> "contact" Then Exit Sub
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub

@@ -139,15 +139,20 @@ Public Class MagicTests
         Assert.Equal("2", form.spellPoints.Text)
     End Sub
 
+    ''' <summary>Also: OK on an empty target leaves the dialog open.</summary>
     <Fact>
     Public Sub QualifiedSpellTakesItsTarget()
         Dim form = Open("Hermetic Mage")
+        Dim refused As Boolean
         Using answers As New DialogAnswers(Sub(f)
+                                               DirectCast(f, Jackpoint.contacts).OK.PerformClick()
+                                               refused = f.DialogResult = DialogResult.None
                                                DirectCast(f, Jackpoint.contacts).SStypeName.Text = "Elves"
                                                DirectCast(f, Jackpoint.contacts).OK.PerformClick()
                                            End Sub, Number(2))
             Commit(form.spellsComBox, "Detect (Life Form)")
         End Using
+        Assert.True(refused)
         Assert.Equal({"Detect (Life Form) - Elves"}, Column(form.spellsDataGrid, 0))
         Assert.Equal("4", form.spellPoints.Text)
     End Sub
