@@ -382,8 +382,9 @@ Partial Public Class characterUpdater
 
             If stopHere = False Then
                 ' Subtracting -1 makes VB convert the text to a number and raises the count by
-                ' one.
+                ' one. The bought point counts as one spent less, so a recount from Magic keeps it.
                 spellPoints.Text = spellPoints.Text - -1
+                totalMagicPointsSpent = totalMagicPointsSpent - 1
             End If
 
         End If

@@ -113,6 +113,7 @@ Public Class MagicTests
 
     ' ---- Spells (J11-J15) ----
 
+    ''' <summary>Also: the bought points outlast the Magic point that a cyberlink takes.</summary>
     <Fact>
     Public Sub BuySpellPointPaysFromSelectedCredstick()
         Dim form = Open("Hermetic Mage")
@@ -125,6 +126,10 @@ Public Class MagicTests
             Assert.Equal(1, answers.Seen.Count)
         End Using
         Assert.Equal("9", form.spellPoints.Text)
+        Using answers As New DialogAnswers(DialogAnswers.Press(DialogResult.OK), DialogAnswers.Press(DialogResult.OK))
+            Commit(form.CyberComBox, "BattleTac Cyberlink")
+        End Using
+        Assert.Equal({"5", "8"}, {form.magic.Text, form.spellPoints.Text})
     End Sub
 
     <Fact>
