@@ -118,6 +118,12 @@ Partial Public Class characterUpdater
     End Sub
 
     Private Sub totemsComBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles totemsComBox.SelectionChangeCommitted
+        ' Gator and Snake ask for wilderness or city before anything changes, so that Cancel puts
+        ' the previous totem back whole.
+        If (totemsComBox.SelectedIndex = 8 Or totemsComBox.SelectedIndex = 16) AndAlso wildOrUrbanTotem.ShowDialog() <> Windows.Forms.DialogResult.OK Then
+            totemsComBox.SelectedIndex = totemSelection
+            Exit Sub
+        End If
         ' Undoes the Eagle adjustment before any new totem is applied. Half of essHolder is the
         ' plain cyberware total. Resetting it to 0 stops a second refund.
         If essHolder > 0 Then
@@ -246,9 +252,8 @@ Partial Public Class characterUpdater
             End If
         End If
         If totemsComBox.SelectedIndex = 8 Then  ''Gator
-            ' If the wilderness or urban dialog is not confirmed with OK, totemText and the spirit
-            ' list stay as they were before this branch.
-            If wildOrUrbanTotem.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            ' The wilderness or urban dialog was answered at the top of the handler.
+            If wildOrUrbanTotem.DialogResult = Windows.Forms.DialogResult.OK Then
                 If wildOrUrbanTotem.wildOrUrbanComBox.SelectedItem = "Wilderness" Then
                     totemText = "Gator Totem Advantages: +2 dice for Combat and Detection spells and for Lake, River or Swamp spirits (shaman's choice)  Disadvantages: -1 die Illusion spells and it takes a Willpower(6) test for a Gator shaman to break off an attack, chase or other direct action."
                     If magicType = "shamanist" Then
@@ -339,7 +344,7 @@ Partial Public Class characterUpdater
             End If
         End If
         If totemsComBox.SelectedIndex = 16 Then  'Snake
-            If wildOrUrbanTotem.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            If wildOrUrbanTotem.DialogResult = Windows.Forms.DialogResult.OK Then
                 If wildOrUrbanTotem.wildOrUrbanComBox.SelectedItem = "Wilderness" Then
                     totemText = "Snake Totem Advantages: +2 dice for Detection, Health and Illusion spells and for any one spirt of the land (shaman's choice)  Disadvantages: -1 die for all spells cast during combat"
                     If magicType = "shamanist" Then
@@ -370,6 +375,7 @@ Partial Public Class characterUpdater
 
         populateSpells()
         writeToNotes()
+        totemSelection = totemsComBox.SelectedIndex
         ' Clears the flag when an Eagle rejection set it, so it cannot block the next action.
         stopHere = False
     End Sub

@@ -62,6 +62,7 @@ Partial Public Class characterUpdater
     Private raceSelection As Integer = 0
     Private ssSelection As Integer = 0
     Private magicSelection As Integer = 0
+    Private totemSelection As Integer = 0
     Private resourcesSelection As Integer = 1
     Private resourcePts As Integer = 0
 

@@ -243,6 +243,7 @@ Public Class MagicTests
         Assert.StartsWith("Bear Totem", form.notesTextBox.Text)
     End Sub
 
+    ''' <summary>Also: Cancel on Snake's wilderness or city choice keeps Gator whole.</summary>
     <Fact>
     Public Sub GatorAsksForWildernessOrCity()
         Dim form = Open("Aspected Magician:Shamanist")
@@ -258,6 +259,12 @@ Public Class MagicTests
             Commit(form.totemsComBox, "Gator")
         End Using
         Assert.Equal({"City Spirit"}, Items(form.spiritsComBox))
+        Using answers As New DialogAnswers(DialogAnswers.Press(DialogResult.Cancel))
+            Commit(form.totemsComBox, "Snake")
+        End Using
+        Assert.Equal("Gator", form.totemsComBox.SelectedItem)
+        Assert.Equal({"City Spirit"}, Items(form.spiritsComBox))
+        Assert.Equal(Stock("spell", "type2", "Combat").Concat(Stock("spell", "type2", "Detection")).OrderBy(Function(s) s), Items(form.spellsComBox))
     End Sub
 
     ''' <summary>S6 (Snake lost its Detection spells) and S21 (stray quote at the end of the Cat text).</summary>
