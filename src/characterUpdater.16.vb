@@ -38,6 +38,7 @@ Partial Public Class characterUpdater
                         If changePowerForm.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                             spendPowerPoints(changePowerForm.howManyPoints.Value, powersDataGrid.Rows(row).Cells(1).Value, powersDataGrid.Rows(row).Cells(2).Value)
                             If stopHere = False Then
+                                movePowerAttribute(powersDataGrid.Rows(row).Cells(0).Value, changePowerForm.howManyPoints.Value - powersDataGrid.Rows(row).Cells(1).Value)
                                 powersDataGrid.Rows(row).Cells(1).Value = changePowerForm.howManyPoints.Value
                             End If
                         End If
@@ -58,6 +59,37 @@ Partial Public Class characterUpdater
         changePowerForm.Dispose()
         menuOne.tempChangeHolder = Nothing
 
+    End Sub
+
+    ''' <summary>
+    ''' Moves the attribute that Improved Body, Quickness or Strength (or its animal form) raises by
+    ''' the levels added, or taken off when negative: Value and Minimum, as buying the power does.
+    ''' </summary>
+    Sub movePowerAttribute(ByVal power As String, ByVal levels As Integer)
+        Dim attribute As NumericUpDown = Nothing
+        If power = "Improved Body" Then attribute = bodyNat
+        If power = "Improved Quickness" Then attribute = quickNat
+        If power = "Improved Strength" Then attribute = strNat
+        If power = "Improved Body (Animal)" Then attribute = animalBodyNat
+        If power = "Improved Quickness (Animal)" Then attribute = animalQuickNat
+        If power = "Improved Strength (Animal)" Then attribute = animalStrNat
+        If attribute IsNot Nothing Then
+            autoChanged = True
+            spendingCheckBox.Checked = False
+            limitsCheckBox.Checked = False
+            ' Value goes up before Minimum and Minimum down before Value, so Value is never under
+            ' Minimum.
+            If levels > 0 Then attribute.Value = attribute.Value + levels
+            attribute.Minimum = attribute.Minimum + levels
+            If levels < 0 Then attribute.Value = attribute.Value + levels
+            If spendingIsChecked = True Then
+                spendingCheckBox.Checked = True
+            End If
+            If limitsIsChecked = True Then
+                limitsCheckBox.Checked = True
+            End If
+            autoChanged = False
+        End If
     End Sub
 
     ''' <summary>

@@ -310,6 +310,7 @@ Public Class MagicTests
 
     ' ---- Adept powers (J18-J20, J25, J28) ----
 
+    ''' <summary>Also: a level change moves the attribute by the difference, and removal takes the levels off.</summary>
     <Fact>
     Public Sub BuyImprovedQuicknessRaisesTheAttribute()
         Dim form = Open("Physical Adept")
@@ -321,6 +322,13 @@ Public Class MagicTests
         Assert.Equal({"2"}, Column(form.powersDataGrid, 1))
         Assert.Equal({quickness + 2, least + 2}, {form.quickNat.Value, form.quickNat.Minimum})
         Assert.Equal(6 - 2 * Cost("Improved Quickness"), CDbl(form.PowerPoints.Text))
+        Using answers As New DialogAnswers(Number(3))
+            Pick(form.powersDataGrid, 0)
+            form.changePowerLevel.PerformClick()
+        End Using
+        Assert.Equal({quickness + 3, least + 3}, {form.quickNat.Value, form.quickNat.Minimum})
+        form.removePower.PerformClick()
+        Assert.Equal({quickness, least}, {form.quickNat.Value, form.quickNat.Minimum})
     End Sub
 
     <Fact>
