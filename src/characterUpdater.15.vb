@@ -89,6 +89,9 @@ Partial Public Class characterUpdater
                             ' stopHere is tested again right after, so a refusal flagged during
                             ' the spend ends the purchase here.
                             spendPowerPoints(tempChange.howManyPoints.Value, 0, tempDR(2))
+                            ' The row keeps the cost per level as paid, so a geas discount is
+                            ' refunded as it was charged.
+                            If geasaUsedToBuyPower = True Then tempDR(2) = roundItUpToNearestQuarter(tempChange.howManyPoints.Value * tempDR(2) * 0.75) / tempChange.howManyPoints.Value
                             If stopHere = False Then
 
                                 If powersDR(0) = "Mystic Armor" Then
@@ -288,6 +291,7 @@ Partial Public Class characterUpdater
                     Else
                         ' Powers not bought in levels always take exactly one level.
                         spendPowerPoints(1, 0, tempDR(2))
+                        If geasaUsedToBuyPower = True Then tempDR(2) = roundItUpToNearestQuarter(tempDR(2) * 0.75)
 
                         If stopHere = False Then
 

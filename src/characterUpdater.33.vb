@@ -119,17 +119,19 @@ Partial Public Class characterUpdater
 
             If geasaDataGrid.SelectedRows(0).Cells(0).Value <> Nothing Then
                 ' The flag follows the box only while a geas is selected; otherwise it keeps its
-                ' old value.
+                ' old value and a tick is taken back, which runs this handler again unticked.
                 If buyGeasPowerCheckBox.Checked = True Then
                     geasaUsedToBuyPower = True
                 Else
                     geasaUsedToBuyPower = False
                 End If
-            Else
+            ElseIf buyGeasPowerCheckBox.Checked = True Then
                 MsgBox("You have to select a geas first", MsgBoxStyle.Exclamation, "Warning")
+                buyGeasPowerCheckBox.Checked = False
             End If
-        Else
+        ElseIf buyGeasPowerCheckBox.Checked = True Then
             MsgBox("You have to select a geas first", MsgBoxStyle.Exclamation, "Warning")
+            buyGeasPowerCheckBox.Checked = False
         End If
     End Sub
 

@@ -408,12 +408,15 @@ Public Class MagicTests
         Assert.Equal("5.5", form.PowerPoints.Text)
     End Sub
 
+    ''' <summary>Also: a tick with no geas selected is taken back, and removal refunds the discounted cost.</summary>
     <Fact>
     Public Sub GeasBuysTheNextPowerForLess()
         Dim form = Open("Physical Adept")
         form.goodKarma.Value = 50
         form.willNat.Value = 2
-        Using answers As New DialogAnswers(Geas("Needs a fetish"), Number(2))
+        Using answers As New DialogAnswers(DialogAnswers.Press(DialogResult.OK), Geas("Needs a fetish"), Number(2))
+            form.buyGeasPowerCheckBox.Checked = True
+            Assert.False(form.buyGeasPowerCheckBox.Checked)
             form.buyGeasaBtn.PerformClick()
             Pick(form.geasaDataGrid, 0)
             form.buyGeasPowerCheckBox.Checked = True
@@ -422,6 +425,9 @@ Public Class MagicTests
         Dim full = 2 * Cost("Improved Quickness")
         Assert.Equal(6 - Math.Ceiling(full * 0.75 * 4) / 4, CDbl(form.PowerPoints.Text))
         Assert.False(form.buyGeasPowerCheckBox.Checked)
+        Pick(form.powersDataGrid, 0)
+        form.removePower.PerformClick()
+        Assert.Equal("6", form.PowerPoints.Text)
     End Sub
 
     ' ---- Spirits (J26, J27 and Change Force) ----
