@@ -29,7 +29,7 @@ Partial Public Class characterUpdater
                 ' points as the second.
                 spendSpellPoints(initiateCost, 0)
 
-                initiateGrade.Text = 1
+                initiateGrade.Text = Val(initiateGrade.Text) + 1
 
                 ' Each of RadioButton5, 6 and 7 adds one to magic, but only RadioButton5 also
                 ' offers a metamagic.

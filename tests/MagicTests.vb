@@ -504,23 +504,27 @@ Public Class MagicTests
         Assert.Empty(Column(form.geasaDataGrid, 0))
     End Sub
 
+    ''' <summary>Also: a second initiation raises the grade to 2.</summary>
     <Fact>
     Public Sub InitiateChargesSpellPointsAndLearnsMetamagic()
         Dim form = Open("Hermetic Mage")
         form.spellPoints.Text = "20"
-        Using answers As New DialogAnswers(Sub(f)
-                                               Dim choice = DirectCast(f, Jackpoint.initiation)
-                                               choice.RadioButton2.Checked = True
-                                               choice.RadioButton4.Checked = True
-                                               choice.Button1.PerformClick()
-                                           End Sub,
+        Dim groupWithOrdeal As Action(Of Form) = Sub(f)
+                                                     Dim choice = DirectCast(f, Jackpoint.initiation)
+                                                     choice.RadioButton2.Checked = True
+                                                     choice.RadioButton4.Checked = True
+                                                     choice.Button1.PerformClick()
+                                                 End Sub
+        Using answers As New DialogAnswers(groupWithOrdeal,
                                            Sub(f)
                                                DirectCast(f, Jackpoint.pickAMetamagic).ComboBox1.SelectedItem = "Centering"
                                                DirectCast(f, Jackpoint.pickAMetamagic).Button1.PerformClick()
-                                           End Sub)
+                                           End Sub, groupWithOrdeal, DialogAnswers.Press(DialogResult.OK))
+            form.initiateBtn.PerformClick()
+            Assert.Equal({"11", "1", "7"}, {form.spellPoints.Text, form.initiateGrade.Text, form.magic.Text})
             form.initiateBtn.PerformClick()
         End Using
-        Assert.Equal({"11", "1", "7"}, {form.spellPoints.Text, form.initiateGrade.Text, form.magic.Text})
+        Assert.Equal({"2", "2", "8"}, {form.spellPoints.Text, form.initiateGrade.Text, form.magic.Text})
         Dim metamagic = DirectCast(form.skillsDataGrid.DataSource, DataTable).Rows(0)
         Assert.Equal({"Centering", "Metamagic", "MitS.72"}, {metamagic(0), metamagic(1), metamagic(4)})
     End Sub
