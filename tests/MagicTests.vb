@@ -112,6 +112,7 @@ Public Class MagicTests
 
     ' ---- Spells (J11-J15) ----
 
+    ''' <summary>Also: the bought points outlast the Magic point that a cyberlink takes.</summary>
     <Fact>
     Public Sub BuySpellPointPaysFromSelectedCredstick()
         Dim form = Open("Hermetic Mage")
@@ -124,6 +125,10 @@ Public Class MagicTests
             Assert.Equal(1, answers.Seen.Count)
         End Using
         Assert.Equal("9", form.spellPoints.Text)
+        Using answers As New DialogAnswers(DialogAnswers.Press(DialogResult.OK), DialogAnswers.Press(DialogResult.OK))
+            Commit(form.CyberComBox, "BattleTac Cyberlink")
+        End Using
+        Assert.Equal({"5", "8"}, {form.magic.Text, form.spellPoints.Text})
     End Sub
 
     <Fact>
@@ -138,15 +143,20 @@ Public Class MagicTests
         Assert.Equal("2", form.spellPoints.Text)
     End Sub
 
+    ''' <summary>Also: OK on an empty target leaves the dialog open.</summary>
     <Fact>
     Public Sub QualifiedSpellTakesItsTarget()
         Dim form = Open("Hermetic Mage")
+        Dim refused As Boolean
         Using answers As New DialogAnswers(Sub(f)
+                                               DirectCast(f, Jackpoint.contacts).OK.PerformClick()
+                                               refused = f.DialogResult = DialogResult.None
                                                DirectCast(f, Jackpoint.contacts).SStypeName.Text = "Elves"
                                                DirectCast(f, Jackpoint.contacts).OK.PerformClick()
                                            End Sub, Number(2))
             Commit(form.spellsComBox, "Detect (Life Form)")
         End Using
+        Assert.True(refused)
         Assert.Equal({"Detect (Life Form) - Elves"}, Column(form.spellsDataGrid, 0))
         Assert.Equal("4", form.spellPoints.Text)
     End Sub
@@ -232,6 +242,7 @@ Public Class MagicTests
         Assert.StartsWith("Bear Totem", form.notesTextBox.Text)
     End Sub
 
+    ''' <summary>Also: Cancel on Snake's wilderness or city choice keeps Gator whole.</summary>
     <Fact>
     Public Sub GatorAsksForWildernessOrCity()
         Dim form = Open("Aspected Magician:Shamanist")
@@ -247,6 +258,12 @@ Public Class MagicTests
             Commit(form.totemsComBox, "Gator")
         End Using
         Assert.Equal({"City Spirit"}, Items(form.spiritsComBox))
+        Using answers As New DialogAnswers(DialogAnswers.Press(DialogResult.Cancel))
+            Commit(form.totemsComBox, "Snake")
+        End Using
+        Assert.Equal("Gator", form.totemsComBox.SelectedItem)
+        Assert.Equal({"City Spirit"}, Items(form.spiritsComBox))
+        Assert.Equal(Stock("spell", "type2", "Combat").Concat(Stock("spell", "type2", "Detection")).OrderBy(Function(s) s), Items(form.spellsComBox))
     End Sub
 
     ''' <summary>S6 (Snake lost its Detection spells) and S21 (stray quote at the end of the Cat text).</summary>
@@ -292,6 +309,7 @@ Public Class MagicTests
 
     ' ---- Adept powers (J18-J20, J25, J28) ----
 
+    ''' <summary>Also: a level change moves the attribute by the difference, and removal takes the levels off.</summary>
     <Fact>
     Public Sub BuyImprovedQuicknessRaisesTheAttribute()
         Dim form = Open("Physical Adept")
@@ -303,6 +321,13 @@ Public Class MagicTests
         Assert.Equal({"2"}, Column(form.powersDataGrid, 1))
         Assert.Equal({quickness + 2, least + 2}, {form.quickNat.Value, form.quickNat.Minimum})
         Assert.Equal(6 - 2 * Cost("Improved Quickness"), CDbl(form.PowerPoints.Text))
+        Using answers As New DialogAnswers(Number(3))
+            Pick(form.powersDataGrid, 0)
+            form.changePowerLevel.PerformClick()
+        End Using
+        Assert.Equal({quickness + 3, least + 3}, {form.quickNat.Value, form.quickNat.Minimum})
+        form.removePower.PerformClick()
+        Assert.Equal({quickness, least}, {form.quickNat.Value, form.quickNat.Minimum})
     End Sub
 
     <Fact>
@@ -382,11 +407,14 @@ Public Class MagicTests
         Assert.Equal("5.5", form.PowerPoints.Text)
     End Sub
 
+    ''' <summary>Also: a tick with no geas selected is taken back, and removal refunds the discounted cost.</summary>
     <Fact>
     Public Sub GeasBuysTheNextPowerForLess()
         Dim form = Open("Physical Adept")
         form.willNat.Value = 2
-        Using answers As New DialogAnswers(Geas("Needs a fetish"), Number(2))
+        Using answers As New DialogAnswers(DialogAnswers.Press(DialogResult.OK), Geas("Needs a fetish"), Number(2))
+            form.buyGeasPowerCheckBox.Checked = True
+            Assert.False(form.buyGeasPowerCheckBox.Checked)
             form.buyGeasaBtn.PerformClick()
             Pick(form.geasaDataGrid, 0)
             form.buyGeasPowerCheckBox.Checked = True
@@ -395,6 +423,9 @@ Public Class MagicTests
         Dim full = 2 * Cost("Improved Quickness")
         Assert.Equal(6 - Math.Ceiling(full * 0.75 * 4) / 4, CDbl(form.PowerPoints.Text))
         Assert.False(form.buyGeasPowerCheckBox.Checked)
+        Pick(form.powersDataGrid, 0)
+        form.removePower.PerformClick()
+        Assert.Equal("6", form.PowerPoints.Text)
     End Sub
 
     ' ---- Spirits (J26, J27 and Change Force) ----
@@ -469,23 +500,27 @@ Public Class MagicTests
         Assert.Empty(Column(form.geasaDataGrid, 0))
     End Sub
 
+    ''' <summary>Also: a second initiation raises the grade to 2.</summary>
     <Fact>
     Public Sub InitiateChargesSpellPointsAndLearnsMetamagic()
         Dim form = Open("Hermetic Mage")
         form.spellPoints.Text = "20"
-        Using answers As New DialogAnswers(Sub(f)
-                                               Dim choice = DirectCast(f, Jackpoint.initiation)
-                                               choice.RadioButton2.Checked = True
-                                               choice.RadioButton4.Checked = True
-                                               choice.Button1.PerformClick()
-                                           End Sub,
+        Dim groupWithOrdeal As Action(Of Form) = Sub(f)
+                                                     Dim choice = DirectCast(f, Jackpoint.initiation)
+                                                     choice.RadioButton2.Checked = True
+                                                     choice.RadioButton4.Checked = True
+                                                     choice.Button1.PerformClick()
+                                                 End Sub
+        Using answers As New DialogAnswers(groupWithOrdeal,
                                            Sub(f)
                                                DirectCast(f, Jackpoint.pickAMetamagic).ComboBox1.SelectedItem = "Centering"
                                                DirectCast(f, Jackpoint.pickAMetamagic).Button1.PerformClick()
-                                           End Sub)
+                                           End Sub, groupWithOrdeal, DialogAnswers.Press(DialogResult.OK))
+            form.initiateBtn.PerformClick()
+            Assert.Equal({"11", "1", "7"}, {form.spellPoints.Text, form.initiateGrade.Text, form.magic.Text})
             form.initiateBtn.PerformClick()
         End Using
-        Assert.Equal({"11", "1", "7"}, {form.spellPoints.Text, form.initiateGrade.Text, form.magic.Text})
+        Assert.Equal({"2", "2", "8"}, {form.spellPoints.Text, form.initiateGrade.Text, form.magic.Text})
         Dim metamagic = DirectCast(form.skillsDataGrid.DataSource, DataTable).Rows(0)
         Assert.Equal({"Centering", "Metamagic", "MitS.72"}, {metamagic(0), metamagic(1), metamagic(4)})
     End Sub
