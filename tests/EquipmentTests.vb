@@ -9,14 +9,13 @@ Public Class EquipmentTests
     Private ReadOnly form As Jackpoint.characterUpdater
 
     Public Sub New()
-        ' A fresh start from the main menu: a new character with 100 karma and Body 4, no tradition picked.
+        ' A fresh start from the main menu: a new character with its starting karma and Body 4, no tradition picked.
         Forms.characterUpdater = Nothing
         Forms.menuOne = Nothing
         menu = Program.Menu()
         menu.Show()
         form = Forms.characterUpdater
         form.Show()
-        form.goodKarma.Value = 100
         form.bodyNat.Value = 4
     End Sub
 
@@ -373,6 +372,17 @@ Public Class EquipmentTests
         Assert.Equal({"Resources"}, Names(form.credstickDataGrid))
     End Sub
 
+    <Fact>
+    Public Sub CancelledCredstickAmountBuysNothing()
+        Money(20000)
+        Using New DialogAnswers(DialogAnswers.Press(DialogResult.Cancel))
+            Pick(form.miscGearComBox, "Credstick")
+        End Using
+        Assert.Equal({"Resources"}, Names(form.credstickDataGrid))
+        Assert.Empty(Names(form.gearDataGrid))
+        Assert.Equal(20000, Funds(0))
+    End Sub
+
     ' ---------------------------------------------------------------- Cyberware, bioware, nanoware
 
     <Fact>
@@ -480,6 +490,31 @@ Public Class EquipmentTests
         Assert.Equal("1", CStr(Cell(form.cyberDataGrid, "Hand, Cyber-Synthetic, Right", 3)))
         Assert.Equal({"Cyber Taser"}, Names(form.WeaponsDataGrid))
         Assert.Equal(6 - 0.25 - 0.1, CDbl(form.essence.Text), 6)
+    End Sub
+
+    <Fact>
+    Public Sub WareThatDoesNotFitItsHostsEcuCostsNothing()
+        Money(200000)
+        BuyWare("Hand, Cyber-Synthetic, Right", Grade("Standard"), Install("It's on its Own"))
+        BuyWare("Spur, Retractable", Grade("Standard"), Install("Hand, Cyber-Synthetic, Right"), Sub(f)
+                                                                                                        DirectCast(f, Jackpoint.ecuEssence).newCyberECU.Text = "5"
+                                                                                                        DirectCast(f, Jackpoint.ecuEssence).newCyberEssence.Text = "0.05"
+                                                                                                        DirectCast(f, Jackpoint.ecuEssence).OK.PerformClick()
+                                                                                                    End Sub)
+        Assert.Equal({"Hand, Cyber-Synthetic, Right"}, Names(form.cyberDataGrid))
+        Assert.Equal(200000 - 30000, Funds(0))
+        Assert.Equal(6 - 0.25, CDbl(form.essence.Text), 6)
+    End Sub
+
+    <Fact>
+    Public Sub HandRazorsTakeTheirHostsEcuAndGiveItBackWhenRemoved()
+        Money(200000)
+        BuyWare("Hand, Cyber-Synthetic, Right", Grade("Standard"), Install("It's on its Own"))
+        BuyWare("Hand Razors", Grade("Standard"), Install("Hand, Cyber-Synthetic, Right"))
+        Assert.Equal("0", CStr(Cell(form.cyberDataGrid, "Hand, Cyber-Synthetic, Right", 3)))
+        SelectRow(form.cyberDataGrid, "Hand Razors")
+        Press(6, form.removeCyberware)
+        Assert.Equal("4", CStr(Cell(form.cyberDataGrid, "Hand, Cyber-Synthetic, Right", 3)))
     End Sub
 
     <Fact>
@@ -592,6 +627,7 @@ Public Class EquipmentTests
                                     For Each box In {v.speed, v.accel, v.body, v.sig}
                                         box.Value = 2
                                     Next
+                                    v.speed.Text = "160"
                                     v.cost.Value = 8000
                                     v.OK.PerformClick()
                                 End Sub)
@@ -599,6 +635,7 @@ Public Class EquipmentTests
         End Using
         Assert.Contains("Scrap Buggy", form.carsComBox.Items.Cast(Of String)())
         Assert.Equal({"Scrap Buggy"}, Names(form.vehiclesDataGrid))
+        Assert.Equal("160", CStr(Cell(form.vehiclesDataGrid, "Scrap Buggy", 2)))
         Assert.Equal(200000 - 8000, Funds(0))
     End Sub
 End Class

@@ -73,8 +73,9 @@ Public Class GmConsoleTests
                 Dim spirit As String() = fields.Select(Function(f, i) If(i < 11, "", If(i < 28, s(2), If(i < 56, "", If(i < 59, "0", If(i < 68, "True", "False")))))).ToArray()
                 spirit(0) = "0" : spirit(1) = s(0) : spirit(2) = s(1) : spirit(11) = "0" : spirit(24) = "1" : spirit(25) = "1"
                 spirit(28) = s(2) : spirit(29) = s(3) : spirit(35) = s(2) : spirit(74) = ""
+                ' The form writes a bound spirit its template's spells, powers and weapons only: none here.
                 spirits.Append("<spirit>" & Elements(fields.Where(Function(f) f <> "descripLength"), spirit.Where(Function(v, i) i <> 9)) &
-                    Children(New List(Of String), "contact name rating type notes book") & "</spirit>")
+                    Text.RegularExpressions.Regex.Replace(Children(New List(Of String), "contact name rating type notes book"), "<(spell|power|weapon)>.*?</\1>", "") & "</spirit>")
             ElseIf Array.IndexOf(fields, key) >= 0 Then
                 values(Array.IndexOf(fields, key)) = value
             Else
@@ -305,6 +306,24 @@ Public Class GmConsoleTests
         Assert.Equal({0D, 1D}, {con.CombatPUsed.Value, con.KarmaPUsed.Value})
     End Sub
 
+    <Fact>
+    Public Sub SwitchingCharactersKeepsEachOnesOverflowAndPoolsUsed()
+        ThreeInPlay("body=2", "combatPool=9")
+        SelectRow("Bravo")
+        con.CombatPUsed.Value = 8
+        SelectRow("Alpha")
+        Answer(Sub() con.OverFlowBox.Value = 5)
+        SelectRow("Bravo")
+        SelectRow("Alpha")
+        Assert.Equal(5D, con.OverFlowBox.Value)
+        SelectRow("Bravo")
+        con.TabControl1.SelectedIndex = 6
+        con.poolByItself.Checked = True
+        Dice(3)
+        con.RemainCombat.PerformClick()
+        Assert.Equal({"03 ", "9"}, {con.poolThisRoll.Text, con.CombatPUsed.Text})
+    End Sub
+
     ''' <summary>Also M3: the ticks the character form writes ("True") chose the natural values (a row not shown keeps them).</summary>
     <Fact>
     Public Sub InitiativeRollsSortsAndNumbersTheTickedRows()
@@ -447,6 +466,16 @@ Public Class GmConsoleTests
     End Sub
 
     <Fact>
+    Public Sub ShowingASpiritsSheetKeepsTheRosterOnTheNextWrite()
+        ThreeInPlay("spirit=Forest Spirit|Woody|4|2")
+        SelectRow("Bravo")
+        Answer(AddressOf con.addSpiritToPlay.PerformClick, DialogAnswers.Press(DialogResult.No), PickSpirit("Woody"))
+        SelectRow("Woody")
+        Answer(AddressOf con.addSpiritToPlay.PerformClick, DialogAnswers.Press(DialogResult.Yes), PickSpirit("Earth Elemental"), SpiritStats("Rubble", 5, 2))
+        Assert.Equal({"Alpha", "Bravo", "Charlie", "Woody", "Rubble"}, Roster().Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("name"))))
+    End Sub
+
+    <Fact>
     Public Sub JournalsAreCreatedSavedAndOpened()
         Dim journal As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Game Master Files", "GmConsoleTests journal.gmf")
         made.Add(journal)
@@ -489,6 +518,14 @@ Public Class GmConsoleTests
     End Sub
 
     <Fact>
+    Public Sub PerceptionWithNobodyInPlayLeavesTheRosterReadable()
+        con.groupPerception.PerformClick()
+        con.Close()
+        menu.gmConsoleBtn.PerformClick()
+        Assert.Empty(Names())
+    End Sub
+
+    <Fact>
     Public Sub ArrowBeforeTheFirstInitiativeMovesTheRowUp()
         ThreeInPlay()
         Assert.Equal({"3", "2", "1"}, Column(1))
@@ -528,6 +565,12 @@ Public Class GmConsoleTests
         Assert.StartsWith("Warning", attempt("Alpha", {DialogAnswers.Press(DialogResult.No)}).Seen.Last())
         Assert.StartsWith("Warning", attempt("Bravo - 1", {DialogAnswers.Press(DialogResult.No)}).Seen.Last())
         attempt("Bravo", {DialogAnswers.Press(DialogResult.No), cancelPick})
+    End Sub
+
+    <Fact>
+    Public Sub NewSpiritGoesIntoTheShippedEmptyRoster()
+        Answer(AddressOf con.addSpiritToPlay.PerformClick, DialogAnswers.Press(DialogResult.Yes), PickSpirit("Fire Elemental"), SpiritStats("Cinder", 3, 1))
+        Assert.Equal({"Cinder"}, Names())
     End Sub
 
     <Fact>
