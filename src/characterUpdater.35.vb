@@ -258,7 +258,11 @@ Partial Public Class characterUpdater
     End Sub
 
     Private Sub grids_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles skillsDataGrid.MouseDown, credstickDataGrid.MouseDown, spellsDataGrid.MouseDown, powersDataGrid.MouseDown, spiritsDataGrid.MouseDown, geasaDataGrid.MouseDown, WeaponsDataGrid.MouseDown, gearDataGrid.MouseDown, cyberDataGrid.MouseDown, edgesFlawsDataGrid.MouseDown, contactsDataGrid.MouseDown, cyberdeckDataGrid.MouseDown, vehiclesDataGrid.MouseDown
-        If sender.HitTest(e.X, e.Y).RowIndex = sender.NewRowIndex Then sender.AllowUserToAddRows = False
+        ' A click on the blank row selects nothing, so the Remove and Change buttons say that no row is selected.
+        If sender.HitTest(e.X, e.Y).RowIndex = sender.NewRowIndex Then
+            sender.ClearSelection()
+            sender.AllowUserToAddRows = False
+        End If
     End Sub
 
     Private Sub grids_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles skillsDataGrid.MouseUp, credstickDataGrid.MouseUp, spellsDataGrid.MouseUp, powersDataGrid.MouseUp, spiritsDataGrid.MouseUp, geasaDataGrid.MouseUp, WeaponsDataGrid.MouseUp, gearDataGrid.MouseUp, cyberDataGrid.MouseUp, edgesFlawsDataGrid.MouseUp, contactsDataGrid.MouseUp, cyberdeckDataGrid.MouseUp, vehiclesDataGrid.MouseUp
