@@ -412,7 +412,6 @@ Public Class CharacterTests
         Dim form = Open()
         AddSkill(form.aSkillsComBox, Active(form), 2)
         Assert.Equal(menu.pointsSetTo - 2 * menu.skillCostAboveLA, form.goodKarma.Value)
-        form.skillsDataGrid.Rows(0).Selected = True
         Using answers As New DialogAnswers(Level(3))
             form.changeLevel.PerformClick()
         End Using
@@ -440,7 +439,6 @@ Public Class CharacterTests
         End Using
         Assert.Contains("Gliding", form.aSkillsComBox.Items.Cast(Of String)())
         Assert.Equal(menu.pointsSetTo - 3 * menu.skillCostAboveLA, form.goodKarma.Value)
-        form.skillsDataGrid.Rows(0).Selected = True
         Using answers As New DialogAnswers(Sub(f)
                                                Dim skill = DirectCast(f, Jackpoint.newSkill)
                                                skill.newSkillNameTextBox.Text = "Hang Gliding"
@@ -507,13 +505,15 @@ Public Class CharacterTests
             form.TabControl1.SelectedIndex = 3
             form.characterName.Text = "Round Trip"
             form.availCheckBox.Checked = False
-            form.raceComBox.SelectedItem = "Elf"
+            form.raceComBox.SelectedItem = "Shapeshifter"
             Commit(form.magicComBox, "Hermetic Mage")
             Commit(form.resourceComBox, "20000")
             form.bodyNat.UpButton()
             form.bodyNat.UpButton()
             form.intelNat.UpButton()
             form.willNat.UpButton()
+            form.animalStrNat.UpButton()
+            form.animalStrNat.UpButton()
             AddSkill(form.aSkillsComBox, Active(form), 2)
             AddSkill(form.lSkillscomBox, Written(form), 2)
             weapon = form.pistolWComBox.Items(0)
@@ -528,8 +528,8 @@ Public Class CharacterTests
             menu.characterCreatorBtn.PerformClick()
             form = Forms.characterUpdater
             Load(form, "Round Trip")
-            Assert.Equal({"Round Trip", "Elf", "Hermetic Mage"}, {form.characterName.Text, form.raceTextBox.Text, form.magicTypeTextBox.Text})
-            Assert.Equal({2D, 0D, 1D, 1D}, {form.bodyNat.Value, form.quickNat.Value, form.intelNat.Value, form.willNat.Value})
+            Assert.Equal({"Round Trip", "Shapeshifter", "Hermetic Mage"}, {form.characterName.Text, form.raceTextBox.Text, form.magicTypeTextBox.Text})
+            Assert.Equal({2D, 0D, 1D, 1D, 2D}, {form.bodyNat.Value, form.quickNat.Value, form.intelNat.Value, form.willNat.Value, form.animalStrNat.Value})
             Assert.Equal(3, form.skillsDataGrid.Rows.Count - 1)
             Assert.Equal(Active(form), Rows(form, "skillsDT2")(0)(0))
             Assert.Equal({"Resources", funds}, {form.credstickDataGrid.Rows(0).Cells(0).Value, form.credstickDataGrid.Rows(0).Cells(2).Value})
@@ -551,7 +551,6 @@ Public Class CharacterTests
             AddSkill(form.aSkillsComBox, Active(form, 0), 2)
             Save(form)
             form.characterName.Text = "Second Loaded"
-            form.skillsDataGrid.Rows(0).Selected = True
             form.removeSkill.PerformClick()
             AddSkill(form.aSkillsComBox, Active(form, 1), 3)
             Save(form)

@@ -91,9 +91,10 @@ Public Class EquipmentTests
         End Using
     End Sub
 
-    ''' <summary>Opens the grid's tab and selects one row, as a user's click does.</summary>
+    ''' <summary>Opens the grid's tab and selects one row, as a user's click does: the row becomes the current one.</summary>
     Private Sub SelectRow(ByVal grid As DataGridView, ByVal row As Integer)
         form.TabControl1.SelectedTab = DirectCast(grid.Parent, TabPage)
+        grid.CurrentCell = grid.Rows(row).Cells(0)
         grid.ClearSelection()
         grid.Rows(row).Selected = True
     End Sub
@@ -161,6 +162,10 @@ Public Class EquipmentTests
         Press(5, form.removeWeapon)
         Assert.Equal({"Combat Knife"}, Names(form.WeaponsDataGrid))
         Assert.Equal(20000 - 40, Funds(0))
+        ' The last row is gone: the next weapon is the row selected for its accessory, and no blank row comes with it.
+        Pick(form.pistolWComBox, "Light Pistol")
+        Pick(form.WAComBox, "Laser Sight")
+        Assert.Equal({"Combat Knife", "Light Pistol", "Laser Sight"}, Names(form.WeaponsDataGrid))
     End Sub
 
     ''' <summary>Also the Street Index switch: the custom weapon's index 1.5 applies only while it is on.</summary>

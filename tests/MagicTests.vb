@@ -202,6 +202,17 @@ Public Class MagicTests
         Assert.Contains("Test Bolt", Items(form.spellsComBox))
         Assert.Equal({"3"}, Column(form.spellsDataGrid, 1))
         Assert.Equal("3", form.spellPoints.Text)
+        ' A click on the blank row selects no spell to remove, and adds none.
+        form.TabControl1.SelectedTab = DirectCast(form.spellsDataGrid.Parent, TabPage)
+        Dim blank = form.spellsDataGrid.GetCellDisplayRectangle(0, form.spellsDataGrid.NewRowIndex, False)
+        For Each mouseEvent In {"OnMouseDown", "OnMouseUp"}
+            GetType(DataGridView).GetMethod(mouseEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.spellsDataGrid, {New MouseEventArgs(MouseButtons.Left, 1, blank.X + 5, blank.Y + 5, 0)})
+        Next
+        Using answers As New DialogAnswers()
+            form.removeSpell.PerformClick()
+            Assert.Equal(1, answers.Seen.Count)
+        End Using
+        Assert.Equal({"Test Bolt"}, Column(form.spellsDataGrid, 0))
         Pick(form.spellsDataGrid, 0)
         form.removeSpell.PerformClick()
         Assert.Empty(Column(form.spellsDataGrid, 0))
@@ -322,7 +333,6 @@ Public Class MagicTests
         Assert.Equal({quickness + 2, least + 2}, {form.quickNat.Value, form.quickNat.Minimum})
         Assert.Equal(6 - 2 * Cost("Improved Quickness"), CDbl(form.PowerPoints.Text))
         Using answers As New DialogAnswers(Number(3))
-            Pick(form.powersDataGrid, 0)
             form.changePowerLevel.PerformClick()
         End Using
         Assert.Equal({quickness + 3, least + 3}, {form.quickNat.Value, form.quickNat.Minimum})
@@ -335,7 +345,6 @@ Public Class MagicTests
         Dim form = Open("Physical Adept")
         Commit(form.powersComBox, "Improved Reflexes Level 1")
         Assert.Equal("2", form.InitNat.Text)
-        Pick(form.powersDataGrid, 0)
         form.removePower.PerformClick()
         Assert.Empty(Column(form.powersDataGrid, 0))
         Assert.Equal("1", form.InitNat.Text)
