@@ -432,7 +432,6 @@ Public Class MagicTests
         Dim full = 2 * Cost("Improved Quickness")
         Assert.Equal(6 - Math.Ceiling(full * 0.75 * 4) / 4, CDbl(form.PowerPoints.Text))
         Assert.False(form.buyGeasPowerCheckBox.Checked)
-        Pick(form.powersDataGrid, 0)
         form.removePower.PerformClick()
         Assert.Equal("6", form.PowerPoints.Text)
     End Sub
