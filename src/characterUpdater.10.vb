@@ -212,12 +212,14 @@ Partial Public Class characterUpdater
         totemText = ""
         writeToNotes()
         totemsComBox.SelectedIndex = 0
+        totemSelection = 0
     End Sub
 
     Public Sub showTotemStuff()
         totemsComBox.Show()
         totemsLabel.Show()
         totemsComBox.SelectedIndex = 0
+        totemSelection = 0
     End Sub
 
     Public Sub addAllSpells()

@@ -114,7 +114,11 @@ Partial Public Class characterUpdater
 
         ' The only populateSpells call that sees the magicType chosen in this pass.
         populateSpells()
+        ' Magic follows from the aspect, and the pools from Magic.
         calculateEssAndBioAndMP()
+        calculate()
+        ' The totem box may have been reset to "Choose..." above; Cancel on Gator or Snake goes back to it.
+        totemSelection = totemsComBox.SelectedIndex
     End Sub
 
     Private Sub totemsComBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles totemsComBox.SelectionChangeCommitted

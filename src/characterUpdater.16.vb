@@ -36,10 +36,16 @@ Partial Public Class characterUpdater
                         End If
                     Else
                         If changePowerForm.ShowDialog = System.Windows.Forms.DialogResult.OK Then
-                            spendPowerPoints(changePowerForm.howManyPoints.Value, powersDataGrid.Rows(row).Cells(1).Value, powersDataGrid.Rows(row).Cells(2).Value)
+                            ' The attribute is checked and moved before the charge, and moved back
+                            ' when the points run short, so a refusal changes nothing.
+                            movePowerAttribute(powersDataGrid.Rows(row).Cells(0).Value, changePowerForm.howManyPoints.Value - powersDataGrid.Rows(row).Cells(1).Value)
                             If stopHere = False Then
-                                movePowerAttribute(powersDataGrid.Rows(row).Cells(0).Value, changePowerForm.howManyPoints.Value - powersDataGrid.Rows(row).Cells(1).Value)
-                                powersDataGrid.Rows(row).Cells(1).Value = changePowerForm.howManyPoints.Value
+                                spendPowerPoints(changePowerForm.howManyPoints.Value, powersDataGrid.Rows(row).Cells(1).Value, powersDataGrid.Rows(row).Cells(2).Value)
+                                If stopHere = False Then
+                                    powersDataGrid.Rows(row).Cells(1).Value = changePowerForm.howManyPoints.Value
+                                Else
+                                    movePowerAttribute(powersDataGrid.Rows(row).Cells(0).Value, powersDataGrid.Rows(row).Cells(1).Value - changePowerForm.howManyPoints.Value)
+                                End If
                             End If
                         End If
                     End If
@@ -64,16 +70,22 @@ Partial Public Class characterUpdater
     ''' <summary>
     ''' Moves the attribute that Improved Body, Quickness or Strength (or its animal form) raises by
     ''' the levels added, or taken off when negative: Value and Minimum, as buying the power does.
+    ''' Past the attribute's maximum it refuses as buying does and sets stopHere.
     ''' </summary>
     Sub movePowerAttribute(ByVal power As String, ByVal levels As Integer)
         Dim attribute As NumericUpDown = Nothing
-        If power = "Improved Body" Then attribute = bodyNat
-        If power = "Improved Quickness" Then attribute = quickNat
-        If power = "Improved Strength" Then attribute = strNat
-        If power = "Improved Body (Animal)" Then attribute = animalBodyNat
-        If power = "Improved Quickness (Animal)" Then attribute = animalQuickNat
-        If power = "Improved Strength (Animal)" Then attribute = animalStrNat
-        If attribute IsNot Nothing Then
+        Dim max As Integer
+        If power = "Improved Body" Then attribute = bodyNat : max = bodyMax
+        If power = "Improved Quickness" Then attribute = quickNat : max = quickMax
+        If power = "Improved Strength" Then attribute = strNat : max = strMax
+        If power = "Improved Body (Animal)" Then attribute = animalBodyNat : max = animalBodyMax
+        If power = "Improved Quickness (Animal)" Then attribute = animalQuickNat : max = animalQuickMax
+        If power = "Improved Strength (Animal)" Then attribute = animalStrNat : max = animalStrMax
+        If attribute IsNot Nothing AndAlso attribute.Value + levels > max Then
+            MsgBox("You have reached your " & If(power.EndsWith("(Animal)"), "Animal ", "") & power.Split(" ")(1) & " attribute's maximum limit.", _
+            MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Warning")
+            stopHere = True
+        ElseIf attribute IsNot Nothing Then
             autoChanged = True
             spendingCheckBox.Checked = False
             limitsCheckBox.Checked = False

@@ -245,6 +245,15 @@ Public Class MagicTests
     End Sub
 
     <Fact>
+    Public Sub AspectAfterTheAttributesWorksOutTheSpellPool()
+        Dim form = Open("Aspected Magician")
+        form.intelNat.UpButton()
+        form.willNat.UpButton()
+        Commit(form.aspectedComBox, "Fire Elementalist")
+        Assert.Equal(CStr(Math.Floor((form.intelNat.Value + form.willNat.Value + 6) / 3)), form.SpellP.Text)
+    End Sub
+
+    <Fact>
     Public Sub TotemGivesItsSpellsSpiritsAndNotes()
         Dim form = Open("Aspected Magician:Shamanist")
         Commit(form.totemsComBox, "Bear")
@@ -275,6 +284,18 @@ Public Class MagicTests
         Assert.Equal("Gator", form.totemsComBox.SelectedItem)
         Assert.Equal({"City Spirit"}, Items(form.spiritsComBox))
         Assert.Equal(Stock("spell", "type2", "Combat").Concat(Stock("spell", "type2", "Detection")).OrderBy(Function(s) s), Items(form.spellsComBox))
+    End Sub
+
+    ''' <summary>Cancel on Gator, after a new aspect cleared the totem, leaves "Choose..." rather than the totem before.</summary>
+    <Fact>
+    Public Sub GatorCancelKeepsATotemThatTheAspectCleared()
+        Dim form = Open("Aspected Magician:Shamanic Sorcerer")
+        Commit(form.totemsComBox, "Raven")
+        Commit(form.aspectedComBox, "Shamanist")
+        Using answers As New DialogAnswers(DialogAnswers.Press(DialogResult.Cancel))
+            Commit(form.totemsComBox, "Gator")
+        End Using
+        Assert.Equal("Choose...", form.totemsComBox.SelectedItem)
     End Sub
 
     ''' <summary>S6 (Snake lost its Detection spells) and S21 (stray quote at the end of the Cat text).</summary>
@@ -338,6 +359,24 @@ Public Class MagicTests
         Assert.Equal({quickness + 3, least + 3}, {form.quickNat.Value, form.quickNat.Minimum})
         form.removePower.PerformClick()
         Assert.Equal({quickness, least}, {form.quickNat.Value, form.quickNat.Minimum})
+    End Sub
+
+    ''' <summary>Also: a level change short of points leaves the attribute where it was.</summary>
+    <Fact>
+    Public Sub ChangeLevelPastTheMaximumIsRefusedWithNothingCharged()
+        Dim form = Open("Physical Adept")
+        Dim least = form.quickNat.Minimum
+        form.quickNat.Value = 4
+        Using answers As New DialogAnswers(Number(2), Number(6), DialogAnswers.Press(DialogResult.OK), Number(7))
+            Commit(form.powersComBox, "Improved Quickness")
+            form.changePowerLevel.PerformClick()
+            Assert.StartsWith("Warning", answers.Seen.Last())
+            Assert.Equal({6D, 6 - 2 * Cost("Improved Quickness")}, {form.quickNat.Value, CDbl(form.PowerPoints.Text)})
+            form.quickNat.Value = form.quickNat.Minimum
+            form.changePowerLevel.PerformClick()
+        End Using
+        Assert.Equal({"2"}, Column(form.powersDataGrid, 1))
+        Assert.Equal({least + 2, least + 2, 6 - 2 * Cost("Improved Quickness")}, {form.quickNat.Value, form.quickNat.Minimum, CDbl(form.PowerPoints.Text)})
     End Sub
 
     <Fact>
