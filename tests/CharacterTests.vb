@@ -41,21 +41,8 @@ Public Class CharacterTests
         Return GetType(Jackpoint.characterUpdater).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(form)
     End Function
 
-    ''' <summary>Picks an item as a user does, which raises SelectionChangeCommitted.</summary>
-    Private Shared Sub Commit(ByVal box As ComboBox, ByVal item As Object)
-        box.SelectedItem = item
-        GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
-    End Sub
-
-    Private Shared Function Level(ByVal value As Integer) As Action(Of Form)
-        Return Sub(f)
-                   DirectCast(f, Jackpoint.changeANumber).howManyPoints.Value = value
-                   DirectCast(f, Jackpoint.changeANumber).OK.PerformClick()
-               End Sub
-    End Function
-
     Private Shared Sub AddSkill(ByVal box As ComboBox, ByVal name As String, ByVal value As Integer)
-        Using answers As New DialogAnswers(Level(value))
+        Using answers As New DialogAnswers(Number(value))
             Commit(box, name)
         End Using
     End Sub
@@ -366,7 +353,7 @@ Public Class CharacterTests
     Public Sub ActiveSkillAboveThreeGetsAManeuver()
         Dim menu = Program.Menu()
         Dim form = Open()
-        Using answers As New DialogAnswers(Level(4), Sub(f)
+        Using answers As New DialogAnswers(Number(4), Sub(f)
                                                          Dim pick = DirectCast(f, Jackpoint.pickAManeuver)
                                                          pick.ComboBox1.SelectedIndex = 0
                                                          pick.Button1.PerformClick()
@@ -386,7 +373,7 @@ Public Class CharacterTests
         Using answers As New DialogAnswers(Sub(f)
                                                DirectCast(f, Jackpoint.contacts).SStypeName.Text = "UCAS"
                                                DirectCast(f, Jackpoint.contacts).OK.PerformClick()
-                                           End Sub, Level(3))
+                                           End Sub, Number(3))
             Commit(form.kSkillsComBox, "Law by Country")
         End Using
         Dim skills = Rows(form, "skillsDT2")
@@ -412,7 +399,7 @@ Public Class CharacterTests
         Dim form = Open()
         AddSkill(form.aSkillsComBox, Active(form), 2)
         Assert.Equal(menu.pointsSetTo - 2 * menu.skillCostAboveLA, form.goodKarma.Value)
-        Using answers As New DialogAnswers(Level(3))
+        Using answers As New DialogAnswers(Number(3))
             form.changeLevel.PerformClick()
         End Using
         Assert.Equal("3", Rows(form, "skillsDT2")(0)(2))
@@ -455,7 +442,7 @@ Public Class CharacterTests
     Public Sub UnaffordableSkillIsNotAdded()
         Dim form = Open()
         SpendAllButOne(form)
-        Using answers As New DialogAnswers(Level(3))
+        Using answers As New DialogAnswers(Number(3))
             Commit(form.aSkillsComBox, Active(form))
             Assert.Equal(1, answers.Seen.Where(Function(s) s.StartsWith("Warning")).Count())
         End Using

@@ -24,15 +24,9 @@ Public Class EquipmentTests
         menu.Close()
     End Sub
 
-    ''' <summary>Picks an item from a drop-down as a user does, which commits the choice.</summary>
-    Private Shared Sub Pick(ByVal box As ComboBox, ByVal item As String)
-        box.SelectedItem = item
-        GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
-    End Sub
-
     ''' <summary>Takes the amount of resources: it goes onto the "Resources" stick, which is selected to pay.</summary>
     Private Sub Money(ByVal amount As Integer)
-        Pick(form.resourceComBox, CStr(amount))
+        Commit(form.resourceComBox, CStr(amount))
     End Sub
 
     Private Function Funds(ByVal row As Integer) As Integer
@@ -87,7 +81,7 @@ Public Class EquipmentTests
 
     Private Sub BuyWare(ByVal name As String, ParamArray answers() As Action(Of Form))
         Using New DialogAnswers(answers)
-            Pick(form.CyberComBox, name)
+            Commit(form.CyberComBox, name)
         End Using
     End Sub
 
@@ -123,8 +117,8 @@ Public Class EquipmentTests
     <Fact>
     Public Sub BuyWeaponsPaysFromSelectedStick()
         Money(20000)
-        Pick(form.personalWComBox, "Combat Knife")
-        Pick(form.pistolWComBox, "Light Pistol")
+        Commit(form.personalWComBox, "Combat Knife")
+        Commit(form.pistolWComBox, "Light Pistol")
         Assert.Equal({"Combat Knife", "Light Pistol"}, Names(form.WeaponsDataGrid))
         Assert.Equal(20000 - 40 - 350, Funds(0))
     End Sub
@@ -132,10 +126,10 @@ Public Class EquipmentTests
     <Fact>
     Public Sub AccessoryGoesUnderSelectedWeaponAndOnlyAccessoriesAreShaded()
         Money(20000)
-        Pick(form.MGWComBox, "Light Machine Gun")
-        Pick(form.pistolWComBox, "Light Pistol")
+        Commit(form.MGWComBox, "Light Machine Gun")
+        Commit(form.pistolWComBox, "Light Pistol")
         SelectRow(form.WeaponsDataGrid, "Light Machine Gun")
-        Pick(form.WAComBox, "Laser Sight")
+        Commit(form.WAComBox, "Laser Sight")
         Assert.Equal({"Light Machine Gun", "Laser Sight", "Light Pistol"}, Names(form.WeaponsDataGrid))
         Assert.Equal({"Laser Sight"}, Shaded(form.WeaponsDataGrid))
         Assert.Equal(20000 - 2500 - 350 - 200, Funds(0))
@@ -146,7 +140,7 @@ Public Class EquipmentTests
         Money(20000)
         form.WeaponsDataGrid.ClearSelection()
         Using answers As New DialogAnswers()
-            Pick(form.WAComBox, "Laser Sight")
+            Commit(form.WAComBox, "Laser Sight")
             Assert.Equal(1, answers.Seen.Count)
         End Using
         Assert.Empty(Names(form.WeaponsDataGrid))
@@ -156,15 +150,15 @@ Public Class EquipmentTests
     <Fact>
     Public Sub RemoveWeaponRefundsIt()
         Money(20000)
-        Pick(form.personalWComBox, "Combat Knife")
-        Pick(form.pistolWComBox, "Light Pistol")
+        Commit(form.personalWComBox, "Combat Knife")
+        Commit(form.pistolWComBox, "Light Pistol")
         SelectRow(form.WeaponsDataGrid, "Light Pistol")
         Press(5, form.removeWeapon)
         Assert.Equal({"Combat Knife"}, Names(form.WeaponsDataGrid))
         Assert.Equal(20000 - 40, Funds(0))
         ' The last row is gone: the next weapon is the row selected for its accessory, and no blank row comes with it.
-        Pick(form.pistolWComBox, "Light Pistol")
-        Pick(form.WAComBox, "Laser Sight")
+        Commit(form.pistolWComBox, "Light Pistol")
+        Commit(form.WAComBox, "Laser Sight")
         Assert.Equal({"Combat Knife", "Light Pistol", "Laser Sight"}, Names(form.WeaponsDataGrid))
     End Sub
 
@@ -183,7 +177,7 @@ Public Class EquipmentTests
             Press(5, form.addWeapon)
         End Using
         form.SICheckBox.Checked = False
-        Pick(form.personalWComBox, "Shock Baton")
+        Commit(form.personalWComBox, "Shock Baton")
         Assert.Equal({"Shock Baton", "Shock Baton"}, Names(form.WeaponsDataGrid))
         Assert.Equal(20000 - 600 - 400, Funds(0))
     End Sub
@@ -192,11 +186,11 @@ Public Class EquipmentTests
     Public Sub AvailabilitySwitchLetsRareItemsThrough()
         Money(200000)
         Using answers As New DialogAnswers()
-            Pick(form.CLWComBox, "Missile Launcher")
+            Commit(form.CLWComBox, "Missile Launcher")
             Assert.Equal(1, answers.Seen.Count)
         End Using
         form.availCheckBox.Checked = False
-        Pick(form.CLWComBox, "Missile Launcher")
+        Commit(form.CLWComBox, "Missile Launcher")
         Assert.Equal({"Missile Launcher"}, Names(form.WeaponsDataGrid))
         Assert.Equal(200000 - 8000, Funds(0))
     End Sub
@@ -206,9 +200,9 @@ Public Class EquipmentTests
     <Fact>
     Public Sub BuyGearWithRatingPaysForRating()
         Money(20000)
-        Pick(form.armorComBox, "Lined Coat")
+        Commit(form.armorComBox, "Lined Coat")
         Using New DialogAnswers(Rating(3))
-            Pick(form.survivalToolsComBox, "Medkit")
+            Commit(form.survivalToolsComBox, "Medkit")
         End Using
         Assert.Equal({"Lined Coat", "Medkit"}, Names(form.gearDataGrid))
         Assert.Equal("3", Cell(form.gearDataGrid, "Medkit", 2))
@@ -218,9 +212,9 @@ Public Class EquipmentTests
     <Fact>
     Public Sub RemoveGearRefundsIt()
         Money(20000)
-        Pick(form.armorComBox, "Lined Coat")
+        Commit(form.armorComBox, "Lined Coat")
         Using New DialogAnswers(Rating(3))
-            Pick(form.survivalToolsComBox, "Medkit")
+            Commit(form.survivalToolsComBox, "Medkit")
         End Using
         SelectRow(form.gearDataGrid, "Medkit")
         Press(6, form.removeGear)
@@ -236,7 +230,7 @@ Public Class EquipmentTests
                                     DirectCast(f, Jackpoint.amounts).maxRating.Value = 100
                                     DirectCast(f, Jackpoint.amounts).OK.PerformClick()
                                 End Sub)
-            Pick(form.riggingComBox, "Skillsoft Jukebox")
+            Commit(form.riggingComBox, "Skillsoft Jukebox")
         End Using
         Assert.Equal({"4", "Number of Ports: 4"}, {Cell(form.gearDataGrid, "Skillsoft Jukebox", 2), Cell(form.gearDataGrid, "Skillsoft Jukebox", 7)})
         Assert.Equal(20000 - 320, Funds(0))
@@ -250,7 +244,7 @@ Public Class EquipmentTests
                                                offered = DirectCast(f, Jackpoint.multiForm).weaponsForFocus.Items.Cast(Of String)().ToArray()
                                                Choose("Combat Knife")(f)
                                            End Sub)
-            Pick(form.magicGearComBox, "Focus, Weapon")
+            Commit(form.magicGearComBox, "Focus, Weapon")
         End Using
         Assert.Equal({"Combat Knife"}, offered)
         Assert.Equal({"Combat Knife - Weapon Focus"}, Names(form.WeaponsDataGrid))
@@ -271,7 +265,7 @@ Public Class EquipmentTests
                                                skill = picker.EFSkillComBox.SelectedItem
                                                picker.OK.PerformClick()
                                            End Sub)
-            Pick(form.riggingComBox, "Knowsoft")
+            Commit(form.riggingComBox, "Knowsoft")
         End Using
         Assert.Equal(skill, Cell(form.gearDataGrid, "Knowsoft", 7))
         Dim row = DirectCast(form.skillsDataGrid.DataSource, DataTable).Rows(0)
@@ -306,7 +300,7 @@ Public Class EquipmentTests
     Public Sub CredstickIsLoadedFromThePayingStick()
         Money(20000)
         Using New DialogAnswers(Amount(3000))
-            Pick(form.miscGearComBox, "Credstick, Silver")
+            Commit(form.miscGearComBox, "Credstick, Silver")
         End Using
         Assert.Equal({"Resources", "Credstick, Silver"}, Names(form.credstickDataGrid))
         Assert.Equal({17000, 3000}, {Funds(0), Funds(1)})
@@ -317,7 +311,7 @@ Public Class EquipmentTests
     Public Sub ForgedCredstickCarriesTheTypedNameAndCostsItsPriceToo()
         Money(20000)
         Using New DialogAnswers(Amount(500, "Jane Doe"))
-            Pick(form.miscGearComBox, "Credstick, Forgery Rating 1")
+            Commit(form.miscGearComBox, "Credstick, Forgery Rating 1")
         End Using
         Assert.Equal("Jane Doe", form.credstickDataGrid.Rows(1).Cells(1).Value)
         Assert.Equal({20000 - 500 - 1000, 500}, {Funds(0), Funds(1)})
@@ -327,14 +321,14 @@ Public Class EquipmentTests
     Public Sub SelectedStickPaysAndKeepsWhatWasSpent()
         Money(20000)
         Using New DialogAnswers(Amount(5000))
-            Pick(form.miscGearComBox, "Credstick")
+            Commit(form.miscGearComBox, "Credstick")
         End Using
         SelectRow(form.credstickDataGrid, 1)
-        Pick(form.personalWComBox, "Combat Knife")
+        Commit(form.personalWComBox, "Combat Knife")
         SelectRow(form.credstickDataGrid, 0)
-        Pick(form.personalWComBox, "Combat Knife")
+        Commit(form.personalWComBox, "Combat Knife")
         SelectRow(form.credstickDataGrid, 1)
-        Pick(form.personalWComBox, "Combat Knife")
+        Commit(form.personalWComBox, "Combat Knife")
         Assert.Equal({14960, 4920}, {Funds(0), Funds(1)})
     End Sub
 
@@ -342,11 +336,11 @@ Public Class EquipmentTests
     Public Sub RemoveCredstickTakesOnlyThatStickAndRefundsTheNextOne()
         Money(20000)
         Using New DialogAnswers(Amount(2000))
-            Pick(form.miscGearComBox, "Credstick")
+            Commit(form.miscGearComBox, "Credstick")
         End Using
         SelectRow(form.credstickDataGrid, 0)
         Using New DialogAnswers(Amount(1000, "Jane Doe"))
-            Pick(form.miscGearComBox, "Credstick, Forgery Rating 1")
+            Commit(form.miscGearComBox, "Credstick, Forgery Rating 1")
         End Using
         SelectRow(form.credstickDataGrid, 1)
         Press(1, form.removeCredstick)
@@ -359,7 +353,7 @@ Public Class EquipmentTests
         ' The resources stick is not one that was bought: it stays, and still pays.
         Using New DialogAnswers()
             Press(1, form.removeCredstick)
-            Pick(form.personalWComBox, "Combat Knife")
+            Commit(form.personalWComBox, "Combat Knife")
         End Using
         Assert.Equal({"Resources"}, Names(form.credstickDataGrid))
         Assert.Equal(20000 - 40, Funds(0))
@@ -370,7 +364,7 @@ Public Class EquipmentTests
         Money(200000)
         form.availCheckBox.Checked = False
         Using New DialogAnswers(Rating(13), Amount(1000, "Jane Doe"))
-            Pick(form.miscGearComBox, "Credstick, Forgery Rating 13+")
+            Commit(form.miscGearComBox, "Credstick, Forgery Rating 13+")
         End Using
         SelectRow(form.credstickDataGrid, 1)
         Press(1, form.removeCredstick)
@@ -381,7 +375,7 @@ Public Class EquipmentTests
     Public Sub CancelledCredstickAmountBuysNothing()
         Money(20000)
         Using New DialogAnswers(DialogAnswers.Press(DialogResult.Cancel))
-            Pick(form.miscGearComBox, "Credstick")
+            Commit(form.miscGearComBox, "Credstick")
         End Using
         Assert.Equal({"Resources"}, Names(form.credstickDataGrid))
         Assert.Empty(Names(form.gearDataGrid))
@@ -432,7 +426,7 @@ Public Class EquipmentTests
     Public Sub TrachealFilterAboveHalfNaturalBodyIsRefused()
         Money(200000)
         Using answers As New DialogAnswers(Rating(3))
-            Pick(form.CyberComBox, "Tracheal Filter")
+            Commit(form.CyberComBox, "Tracheal Filter")
             Assert.Equal(2, answers.Seen.Count)
         End Using
         Assert.Empty(Names(form.cyberDataGrid))
@@ -469,14 +463,14 @@ Public Class EquipmentTests
         Money(200000)
         BuyWare("Eye Dart", Grade("Standard"), Install("It's on its Own"))
         Using answers As New DialogAnswers()
-            Pick(form.CyberComBox, "Cat's Eyes")
+            Commit(form.CyberComBox, "Cat's Eyes")
             Assert.Equal(1, answers.Seen.Count)
         End Using
         SelectRow(form.cyberDataGrid, "Eye Dart")
         Press(6, form.removeCyberware)
         BuyWare("Cat's Eyes", Grade("Default"))
         Using answers As New DialogAnswers()
-            Pick(form.CyberComBox, "Eye Dart")
+            Commit(form.CyberComBox, "Eye Dart")
             Assert.Equal(1, answers.Seen.Count)
         End Using
         Assert.Equal({"Cat's Eyes"}, Names(form.cyberDataGrid))
@@ -570,7 +564,7 @@ Public Class EquipmentTests
         Assert.Equal({"Rigger Decryption Module"}, Names(form.cyberDataGrid))
         Assert.Equal(200000 - 500 * 6, Funds(0))
         Using answers As New DialogAnswers(Rating(7))
-            Pick(form.CyberComBox, "Rigger Decryption Module")
+            Commit(form.CyberComBox, "Rigger Decryption Module")
             Assert.Equal(2, answers.Seen.Count)
         End Using
         Assert.Single(Names(form.cyberDataGrid))
@@ -581,8 +575,8 @@ Public Class EquipmentTests
     <Fact>
     Public Sub BuyDecksAndRemoveOne()
         Money(200000)
-        Pick(form.deckingComBox, "Allegiance Sigma")
-        Pick(form.deckingComBox, "Sony CTY-360-D")
+        Commit(form.deckingComBox, "Allegiance Sigma")
+        Commit(form.deckingComBox, "Sony CTY-360-D")
         Assert.Equal({"Allegiance Sigma", "Sony CTY-360-D"}, Names(form.cyberdeckDataGrid))
         SelectRow(form.cyberdeckDataGrid, "Sony CTY-360-D")
         Press(7, form.removeDeck)
@@ -612,8 +606,8 @@ Public Class EquipmentTests
     <Fact>
     Public Sub BuyVehiclesAndRemoveOne()
         Money(200000)
-        Pick(form.carsComBox, "Compact Sedan")
-        Pick(form.dronesComBox, "Quadrotor Drone")
+        Commit(form.carsComBox, "Compact Sedan")
+        Commit(form.dronesComBox, "Quadrotor Drone")
         Assert.Equal({"Compact Sedan", "Quadrotor Drone"}, Names(form.vehiclesDataGrid))
         SelectRow(form.vehiclesDataGrid, "Compact Sedan")
         Press(7, form.removeVehicle)

@@ -199,16 +199,6 @@ Public Class GmConsoleTests
                End Sub
     End Function
 
-    Private Shared Function SpiritStats(ByVal name As String, ByVal force As Integer, ByVal services As Integer) As Action(Of Form)
-        Return Sub(f)
-                   Dim stats = DirectCast(f, Jackpoint.getSpiritStats)
-                   stats.nameOFSpirit.Text = name
-                   stats.forceOfSpirit.Value = force
-                   stats.numberOfServices.Value = services
-                   stats.OK.PerformClick()
-               End Sub
-    End Function
-
     <Fact>
     Public Sub OpeningListsTheRosterTickedWithTheFirstSheetShown()
         ThreeInPlay()
@@ -590,8 +580,7 @@ Public Class GmConsoleTests
             Dim form As Jackpoint.characterUpdater = Forms.characterUpdater
             form.characterName.Text = "Druid"
             form.spendingCheckBox.Checked = False
-            form.spiritsComBox.SelectedItem = "Forest Spirit"
-            Answer(Sub() GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.spiritsComBox, {EventArgs.Empty}),
+            Answer(Sub() Commit(form.spiritsComBox, "Forest Spirit"),
                    SpiritStats("Oak", 4, 1))
             Answer(Sub()
                        Try

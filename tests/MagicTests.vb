@@ -32,29 +32,6 @@ Public Class MagicTests
         If opened IsNot Nothing AndAlso Not opened.IsDisposed Then Done(opened)
     End Sub
 
-    ''' <summary>Picks an item as a user does, which raises SelectionChangeCommitted.</summary>
-    Private Shared Sub Commit(ByVal box As ComboBox, ByVal item As String)
-        box.SelectedItem = item
-        GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
-    End Sub
-
-    Private Shared Function Number(ByVal n As Integer) As Action(Of Form)
-        Return Sub(f)
-                   DirectCast(f, Jackpoint.changeANumber).howManyPoints.Value = n
-                   DirectCast(f, Jackpoint.changeANumber).OK.PerformClick()
-               End Sub
-    End Function
-
-    Private Shared Function Spirit(ByVal name As String, ByVal force As Integer, ByVal services As Integer) As Action(Of Form)
-        Return Sub(f)
-                   Dim stats = DirectCast(f, Jackpoint.getSpiritStats)
-                   stats.nameOFSpirit.Text = name
-                   stats.forceOfSpirit.Value = force
-                   stats.numberOfServices.Value = services
-                   stats.OK.PerformClick()
-               End Sub
-    End Function
-
     Private Shared Function Geas(ByVal text As String) As Action(Of Form)
         Return Sub(f)
                    DirectCast(f, Jackpoint.geasa).TextBox1.Text = text
@@ -480,10 +457,10 @@ Public Class MagicTests
     <Fact>
     Public Sub BindSpiritCostsForcePlusTwiceServices()
         Dim form = Open("Hermetic Mage")
-        Using answers As New DialogAnswers(Spirit("Gust", 2, 1))
+        Using answers As New DialogAnswers(SpiritStats("Gust", 2, 1))
             Commit(form.spiritsComBox, "Air Elemental")
         End Using
-        Using answers As New DialogAnswers(Spirit("Gale", 7, 0), DialogAnswers.Press(DialogResult.OK))
+        Using answers As New DialogAnswers(SpiritStats("Gale", 7, 0), DialogAnswers.Press(DialogResult.OK))
             Commit(form.spiritsComBox, "Air Elemental")
         End Using
         Assert.Equal({"Gust"}, Column(form.spiritsDataGrid, 0))
@@ -494,7 +471,7 @@ Public Class MagicTests
     <Fact>
     Public Sub ReleaseSpiritRefundsItsCost()
         Dim form = Open("Hermetic Mage")
-        Using answers As New DialogAnswers(Spirit("Gust", 2, 1))
+        Using answers As New DialogAnswers(SpiritStats("Gust", 2, 1))
             Commit(form.spiritsComBox, "Air Elemental")
         End Using
         Pick(form.spiritsDataGrid, 0)
@@ -506,7 +483,7 @@ Public Class MagicTests
     <Fact>
     Public Sub ChangeSpiritForceChargesTheDifference()
         Dim form = Open("Hermetic Mage")
-        Using answers As New DialogAnswers(Spirit("Gust", 2, 1), Number(4), Sub(f) f.DialogResult = DialogResult.Cancel, Number(7), DialogAnswers.Press(DialogResult.OK))
+        Using answers As New DialogAnswers(SpiritStats("Gust", 2, 1), Number(4), Sub(f) f.DialogResult = DialogResult.Cancel, Number(7), DialogAnswers.Press(DialogResult.OK))
             Commit(form.spiritsComBox, "Air Elemental")
             Pick(form.spiritsDataGrid, 0)
             form.changeSpiritForce.PerformClick()
@@ -585,7 +562,7 @@ Public Class MagicTests
                 Try
                     form.characterName.Text = "Magic Test"
                     If tradition = "Shaman" Then Commit(form.totemsComBox, "Bear")
-                    Using answers As New DialogAnswers(Number(1), Number(1), Spirit("Wisp", 1, 0), Number(1))
+                    Using answers As New DialogAnswers(Number(1), Number(1), SpiritStats("Wisp", 1, 0), Number(1))
                         If form.spellsComBox.Visible Then
                             Dim spells = form.spellsComBox.Items.Cast(Of String)().Where(Function(s) Not s.Contains("(")).Take(2).ToList()
                             spells.ForEach(Sub(s) Commit(form.spellsComBox, s))
