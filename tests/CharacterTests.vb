@@ -354,10 +354,10 @@ Public Class CharacterTests
         Dim menu = Program.Menu()
         Dim form = Open()
         Using answers As New DialogAnswers(Number(4), Sub(f)
-                                                         Dim pick = DirectCast(f, Jackpoint.pickAManeuver)
-                                                         pick.ComboBox1.SelectedIndex = 0
-                                                         pick.Button1.PerformClick()
-                                                     End Sub)
+                                                          Dim pick = DirectCast(f, Jackpoint.pickAManeuver)
+                                                          pick.ComboBox1.SelectedIndex = 0
+                                                          pick.Button1.PerformClick()
+                                                      End Sub)
             Commit(form.aSkillsComBox, "Karate")
         End Using
         Dim skills = Rows(form, "skillsDT2")
