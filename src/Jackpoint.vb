@@ -161,13 +161,7 @@ Partial Public Class gmConsole
             campaignNotesTextBox.Text = GMMasterFileContent
             journalPath = OpenFileDialog1.FileName
 
-            Dim path As String = OpenFileDialog1.FileName
-            Dim chars As Char() = (CStr(AppDomain.CurrentDomain.BaseDirectory.ToString & "\Game Master Files\")).ToCharArray
-            For i As Integer = 0 To chars.Length - 1
-                path = path.Trim(chars(i))
-            Next
-
-            journalNameLabel.Text = path & ":"
+            journalNameLabel.Text = System.IO.Path.GetFileName(OpenFileDialog1.FileName) & ":"
 
             myStream.Close()
 
