@@ -27,7 +27,7 @@ Partial Public Class characterUpdater
 
                     ' Improved Reflexes cannot be stacked with any other reaction or initiative
                     ' booster. Setting stopHere here skips the rest of the purchase for this pick.
-                    If (reactEnhance > 0) Or (boostedReflexes = True) _
+                    If (reactEnhance > 0) Or (boostedReflexes = True) Or (adaptReactionImprovementOnOff = True) _
                     Or (wiredReflexes = True) Or (moveByWire = True) _
                     Or (suprathyroid = True) Or (enhancedArticulation = True) _
                     Or (synapticAccelerator = True) Then
@@ -377,9 +377,8 @@ Partial Public Class characterUpdater
                         For Each menuOne.gearDR In menuOne.gearDT2.Rows
                             If menuOne.gearDR(0) = "Mystic Armor" Then
                                 row3 = row2
-                            Else
-                                row2 += 1
                             End If
+                            row2 += 1
                         Next
                         ' A value of -1 means no Mystic Armor gear row was found, and the gear
                         ' list is then left alone.
