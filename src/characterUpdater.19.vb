@@ -152,6 +152,9 @@ Partial Public Class characterUpdater
                             ' availability check failed, but the row is then never added.
                             gearDR1(2) = amounts.rating.Value
 
+                        Else
+                            stopHere = True
+
                         End If
 
 
