@@ -15,6 +15,7 @@ Partial Public Class characterUpdater
         ' overwritten. The Characters folder must already exist under the application folder, or
         ' Create throws.
         Dim xw As XmlWriter = XmlWriter.Create(AppDomain.CurrentDomain.BaseDirectory & "Jackpoint Files\Characters\" & nameOfFile & ".xml") 'makes the xmlwriter file
+        Try
         xw.WriteStartDocument() 'creates the xml header
         ' The processing instruction has to come before the root element. Its href is relative, so
         ' characterSheet.xsl must sit in the Characters folder next to the XML for styling to
@@ -611,15 +612,15 @@ Partial Public Class characterUpdater
         '''''''the spirits
         For Each spiritsDR In spiritsDT2.Rows
 
-            ' These variables are declared fresh for each spirit, but they always point at the
-            ' same three DefaultView objects.
+            ' These variables are declared fresh for each spirit, and each points at a new view
+            ' that shows no rows until a class row matches.
             Dim dvSpell, dvPower, dvWeapon As DataView 'used to filter the tables 
-            dvSpell = spiritsDS.Tables("spell").DefaultView
-            dvPower = spiritsDS.Tables("power").DefaultView
-            dvWeapon = spiritsDS.Tables("weapon").DefaultView
+            dvSpell = New DataView(spiritsDS.Tables("spell"), "1 = 0", spiritsDS.Tables("spell").DefaultView.Sort, DataViewRowState.CurrentRows)
+            dvPower = New DataView(spiritsDS.Tables("power"), "1 = 0", spiritsDS.Tables("power").DefaultView.Sort, DataViewRowState.CurrentRows)
+            dvWeapon = New DataView(spiritsDS.Tables("weapon"), "1 = 0", spiritsDS.Tables("weapon").DefaultView.Sort, DataViewRowState.CurrentRows)
 
             ' Resetting to 0 keeps one spirit's index from carrying over to the next; the view
-            ' filters are not reset the same way.
+            ' filters start fresh the same way.
             spiritAgain = 0 'makes sure the class variable is there
             For Each spiritDR As DataRow In spiritsDT.Rows '''make sure this corresponds to the class file
                 ' Column 2 of the class table is matched against column 1 of the bound spirit. If
@@ -627,10 +628,9 @@ Partial Public Class characterUpdater
                 ' three filters.
                 If spiritDR(2) = spiritsDR(1) Then
                     spiritAgain = spiritDR(0)
-                    ' RowFilter is set on each table's DefaultView, which is one shared view. The
-                    ' filter stays in place after this method and shows in anything bound to that
-                    ' view. When no class row matches, the views keep whatever filter they had
-                    ' before, and the spirit is written with those spells, powers and weapons.
+                    ' RowFilter is set on this spirit's own views, so nothing bound to the tables'
+                    ' DefaultView is affected. When no class row matches, the views show no rows,
+                    ' and the spirit is written with no spells, powers or weapons.
                     dvSpell.RowFilter = "spirit_id = " & spiritDR(0).ToString 'makes sure that the correct spells, powers and weapons tables are displayed here
                     dvPower.RowFilter = "spirit_id = " & spiritDR(0).ToString
                     dvWeapon.RowFilter = "spirit_id = " & spiritDR(0).ToString
@@ -1081,7 +1081,9 @@ Partial Public Class characterUpdater
         xw.WriteEndDocument()
         ' Close flushes and releases the file. It has to happen before Process.Start so the viewer
         ' reads the whole document.
+        Finally
         xw.Close() 'closes the file
+        End Try
         ' Process.Start opens the file with whatever program is registered for .xml; the
         ' stylesheet is applied only if that program honours the processing instruction. Mono
         ' opens no document itself, so on Linux the file is handed to xdg-open by name.
