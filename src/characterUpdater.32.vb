@@ -12,6 +12,7 @@ Partial Public Class characterUpdater
         Dim xWrite As XmlWriter
         ' XmlWriter.Create throws if the "Jackpoint Files\DBs" folder does not exist.
         xWrite = XmlWriter.Create(AppDomain.CurrentDomain.BaseDirectory & "Jackpoint Files\DBs\Stuff.jpf")
+        Try
         xWrite.WriteStartDocument()
         ' Every section below sits inside this single "stuff" root element. The XML comments only
         ' label the sections.
@@ -259,7 +260,9 @@ Partial Public Class characterUpdater
         xWrite.WriteEndElement()
         xWrite.Flush()
         xWrite.WriteEndDocument()
-        xWrite.Close()
+        Finally
+            xWrite.Close()
+        End Try
     End Sub
 
 #Region "Spirit Handling"
