@@ -346,6 +346,11 @@ Partial Public Class characterUpdater
         Dim spiritRow As Integer
         Dim spellPoints As Integer
 
+        If spiritsDataGrid.SelectedRows.Count.Equals(0) OrElse spiritsDataGrid.SelectedRows(0).Cells(0).Value = Nothing Then
+            MsgBox("There is no spirit selected for removal.", MsgBoxStyle.Exclamation, "Warning")
+            Exit Sub
+        End If
+
         ' The grid row index is used as the index into spiritsDT2 below, so the grid must list
         ' that table's rows in the same order, unsorted and unfiltered.
         spiritRow = spiritsDataGrid.SelectedCells(0).RowIndex
