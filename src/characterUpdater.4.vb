@@ -170,6 +170,7 @@ Partial Public Class characterUpdater
         gearDataGrid.Columns(7).ReadOnly = False
         gearDataGrid.Columns(8).ReadOnly = True
         gearDataGrid.Columns(9).ReadOnly = True
+        gearDataGrid.Columns(10).ReadOnly = True
 
         menuOne.cyberDT = stuffDS.Tables("cyber")
         cyberWeaponDT = stuffDS.Tables("cyberWeapon")
