@@ -15,6 +15,7 @@ Partial Public Class gmConsole
             ' Characters.jpf is rebuilt from scratch, so every row already in the roster is
             ' written back first; otherwise it would be lost.
             characterWriter = XmlTextWriter.Create(System.AppDomain.CurrentDomain.BaseDirectory() & "Jackpoint Files\Characters\Characters.jpf")
+            Try
 
             characterWriter.WriteStartDocument()
             characterWriter.WriteStartElement("characters")
@@ -50,7 +51,9 @@ Partial Public Class gmConsole
             characterWriter.WriteEndElement()
             characterWriter.Flush()
             characterWriter.WriteEndDocument()
+            Finally
             characterWriter.Close()
+            End Try
             ' Reloading makes the list match the rewritten file.
             createCharactersDS()
         End If
