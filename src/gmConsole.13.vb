@@ -29,7 +29,7 @@ Partial Public Class gmConsole
 
                 '// START WRITIN' //
 
-                Dim aCharacterWriter As XmlWriter = XmlWriter.Create(AppDomain.CurrentDomain.BaseDirectory & "Jackpoint Files\Characters\" + charactersDR("name") + ".jpf")
+                Using aCharacterWriter As XmlWriter = XmlWriter.Create(AppDomain.CurrentDomain.BaseDirectory & "Jackpoint Files\Characters\" + charactersDR("name") + ".jpf")
 
                 aCharacterWriter.WriteStartDocument()
                 aCharacterWriter.WriteStartElement("aCharacter")
@@ -316,6 +316,7 @@ Partial Public Class gmConsole
                 ' what was written so far. Close also flushes whatever is still buffered.
                 aCharacterWriter.WriteEndDocument()
                 aCharacterWriter.Close()
+                End Using
             End If
         Next
 
