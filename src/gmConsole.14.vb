@@ -54,6 +54,7 @@ Partial Public Class gmConsole
         ' Characters.jpf is overwritten as the list is written, then reloaded by
         ' createCharactersDS.
         Dim charactersXW As XmlWriter = XmlWriter.Create(AppDomain.CurrentDomain.BaseDirectory & "Jackpoint Files\Characters\Characters.jpf")
+        Try
         charactersXW.WriteStartDocument()
         charactersXW.WriteStartElement("characters")
         Dim c As Integer = 0
@@ -78,7 +79,9 @@ Partial Public Class gmConsole
         charactersXW.WriteEndElement()
         charactersXW.Flush()
         charactersXW.WriteEndDocument()
-        charactersXW.Close()
+        Finally
+            charactersXW.Close()
+        End Try
         createCharactersDS()
         MsgBox("All characters successfully updated.", MsgBoxStyle.Information, "Woo-Hoo!")
     End Sub
