@@ -269,13 +269,9 @@ Partial Public Class gmConsole
             If charactersDT.Rows(PCNPCnum).Item("inAnimalForm") = False Then
                 If enhancedArticulation = True Then
                     'Check for more than two limbs enhanced for attribute purposes:
-                    If cyberlimbCount < 2 Then
-                        ReactAug.Text = charactersDT.Rows(PCNPCnum).Item("augReact")
-                    Else
-                        ReactAug.Text = charactersDT.Rows(PCNPCnum).Item("augReact") - 1
+                    If cyberlimbCount >= 2 Then
+                        ReactAug.Text = ReactAug.Text - 1
                     End If
-                Else
-                    ReactAug.Text = charactersDT.Rows(PCNPCnum).Item("augReact")
                 End If
             End If
 
@@ -291,7 +287,7 @@ Partial Public Class gmConsole
             contactsDV.RowFilter = "character_id = " & PCNPCnum.ToString()
 
             'If there were no contacts...
-            If contactsDV.ToTable().Rows(0).Item("name") <> "" Then
+            If contactsDV.Count > 0 AndAlso contactsDV.ToTable().Rows(0).Item("name") <> "" Then
                 contactsDataGrid.DataSource = contactsDV
                 showContacts = True
             Else
