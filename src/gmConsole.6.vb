@@ -438,7 +438,9 @@ Partial Public Class gmConsole
     ' and the Bitmap constructor throws.
     Dim textureStream As Stream = menuOne.exAssembly.GetManifestResourceStream(menuOne.myNamespace + ".upButtonHover.jpg")
 		        Dim bMap = New Bitmap(CType(textureStream, System.IO.Stream))
+		        Dim oldImage As Image = Me.listViewUp.Image
 		        Me.listViewUp.Image = bMap
+		        If oldImage IsNot Nothing Then oldImage.Dispose()
 			    textureStream.Close()
 	End Sub
 	''' <summary>
@@ -468,7 +470,9 @@ Partial Public Class gmConsole
 	Private Sub listviewdown_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles listViewDown.MouseMove
 		Dim textureStream As Stream = menuOne.exAssembly.GetManifestResourceStream(menuOne.myNamespace + ".downButtonHover.jpg")
 		        Dim bMap = New Bitmap(CType(textureStream, System.IO.Stream))
+		        Dim oldImage As Image = Me.listViewDown.Image
 		        Me.listViewDown.Image = bMap
+		        If oldImage IsNot Nothing Then oldImage.Dispose()
 			    textureStream.Close()
 	End Sub
 	Private Sub listviewdown_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles listViewDown.MouseLeave
