@@ -9,7 +9,9 @@ Partial Public Class gmConsole
         ' it. GetManifestResourceStream returns Nothing for an unknown name, and the Bitmap
         ' constructor then throws.
         Dim stream As System.IO.Stream = menuOne.exAssembly.GetManifestResourceStream(menuOne.myNamespace & ".downButton.jpg")
-        Dim newIcon As New Bitmap(stream)
+        Dim loaded As New Bitmap(stream)
+        Dim newIcon As New Bitmap(loaded)
+        loaded.Dispose()
         listViewDown.Image = newIcon
         stream.Close()
     End Sub
@@ -152,9 +154,9 @@ Partial Public Class gmConsole
                 ' previous Maximum.
                 charactersDT.Rows(PCNPCnum).Item("overFlow") = OverFlowBox.Value
                 Dim bioEssence As Integer = 0
-                ' The two index texts are compared as strings and then subtracted as numbers. For
+                ' The two index texts are compared and then subtracted as numbers. For
                 ' example, "2.5" and "1.2" give Floor(1.3) = 1.
-                If bioIndex.Text > essIndex.Text Then
+                If Val(bioIndex.Text) > Val(essIndex.Text) Then
                     bioEssence = Math.Floor(bioIndex.Text - essIndex.Text)
                 End If
                 ' The limit is body minus bioEssence plus willToLive. Maximum is set one above it,
