@@ -9,6 +9,7 @@ Public Class multiForm
         Label5.Visible = False
         Label6.Visible = False
         Label7.Visible = False
+        Label8.Visible = False
         If menuOne.focusOrCyber = "focus" Then
             Me.Text = "Weapon Focus"
             Label1.Visible = True
