@@ -97,6 +97,12 @@ Public Class newWeapon
             hideMeleeStuff()
             hideNonAccStuff()
         End If
+        'Explosives
+        If Me.newWeaponTypeComBox.SelectedIndex = 7 Then
+            hideGunStuff()
+            hideMeleeStuff()
+            showNonAccStuff()
+        End If
         ' Miscellaneous shows every field.
         If Me.newWeaponTypeComBox.SelectedIndex = 9 Then
             showGunStuff()
