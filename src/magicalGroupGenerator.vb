@@ -70,13 +70,7 @@ Public Class magicalGroupGenerator
             ' prompting.
             mgPath = OpenFileDialog1.FileName
 
-            Dim tempString As String = OpenFileDialog1.FileName
-            For Each thing As Char In (AppDomain.CurrentDomain.BaseDirectory.ToString & "\Game Master Files\").ToCharArray
-                tempString = tempString.Trim(thing)
-            Next
-
-
-            ssNameLabel.Text = tempString & ":"
+            ssNameLabel.Text = System.IO.Path.GetFileName(OpenFileDialog1.FileName) & ":"
             ' The reader is closed only after the label is set. The file is not locked after this
             ' point.
             srReader.Close()

@@ -113,7 +113,7 @@ Public Class securitySystem
             ' Remembering the path makes the next Save overwrite this file without asking for a
             ' name.
             ssPath = OpenFileDialog1.FileName
-            ssNameLabel.Text = OpenFileDialog1.FileName & ":"
+            ssNameLabel.Text = System.IO.Path.GetFileName(OpenFileDialog1.FileName) & ":"
             fileText.Close()
         End If
     End Sub
