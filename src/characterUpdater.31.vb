@@ -615,9 +615,9 @@ Partial Public Class characterUpdater
             ' These variables are declared fresh for each spirit, and each points at a new view
             ' that shows no rows until a class row matches.
             Dim dvSpell, dvPower, dvWeapon As DataView 'used to filter the tables 
-            dvSpell = New DataView(spiritsDS.Tables("spell"), "1 = 0", spiritsDS.Tables("spell").DefaultView.Sort, DataViewRowState.CurrentRows)
-            dvPower = New DataView(spiritsDS.Tables("power"), "1 = 0", spiritsDS.Tables("power").DefaultView.Sort, DataViewRowState.CurrentRows)
-            dvWeapon = New DataView(spiritsDS.Tables("weapon"), "1 = 0", spiritsDS.Tables("weapon").DefaultView.Sort, DataViewRowState.CurrentRows)
+            dvSpell = New DataView(spiritsDS.Tables("spell"), "1 = 0", "", DataViewRowState.CurrentRows)
+            dvPower = New DataView(spiritsDS.Tables("power"), "1 = 0", "", DataViewRowState.CurrentRows)
+            dvWeapon = New DataView(spiritsDS.Tables("weapon"), "1 = 0", "", DataViewRowState.CurrentRows)
 
             ' Resetting to 0 keeps one spirit's index from carrying over to the next; the view
             ' filters start fresh the same way.
