@@ -27,6 +27,7 @@ Partial Public Class characterUpdater
             ' The folder must already exist, and the name must be valid in a file name, or this
             ' throws.
             writer = XmlWriter.Create(System.AppDomain.CurrentDomain.BaseDirectory & "Jackpoint Files\Characters\" & filePath & ".jpf")
+            Try
 #Region "Player & his/her stuff"
             writer.WriteStartDocument()
             writer.WriteStartElement("aCharacter")
@@ -520,18 +521,15 @@ Partial Public Class characterUpdater
                 Dim tempViewSpells As DataView
                 Dim tempViewPowers As DataView
                 Dim tempViewWeapons As DataView
-                ' DefaultView is the table's single shared view. The RowFilter set below stays on
-                ' it after the save, so anything bound to these views afterwards shows only the
-                ' last spirit's rows.
-                tempViewSpells = spiritsDS.Tables.Item("spell").DefaultView
-                tempViewPowers = spiritsDS.Tables.Item("power").DefaultView
-                tempViewWeapons = spiritsDS.Tables.Item("weapon").DefaultView
+                ' Each spirit gets its own views, which show no rows until a class row matches.
+                tempViewSpells = New DataView(spiritsDS.Tables.Item("spell"), "1 = 0", "", DataViewRowState.CurrentRows)
+                tempViewPowers = New DataView(spiritsDS.Tables.Item("power"), "1 = 0", "", DataViewRowState.CurrentRows)
+                tempViewWeapons = New DataView(spiritsDS.Tables.Item("weapon"), "1 = 0", "", DataViewRowState.CurrentRows)
                 Dim spiritDR As DataRow
                 Dim spiritID As Integer = 0
                 ' Every row of spiritsDT is checked, and the last one whose column 2 equals this
-                ' spirit's column 1 wins. With no match, spiritID stays 0 and the three RowFilters
-                ' keep whatever they held before; for the second and later spirits that is the
-                ' previous spirit's filter.
+                ' spirit's column 1 wins. With no match, spiritID stays 0 and the spirit is
+                ' written with no spells, powers or weapons.
                 For Each spiritDR In spiritsDT.Rows
                     If spiritDR(2) = spiritsDR(1) Then
                         spiritID = spiritDR(0)
@@ -941,7 +939,9 @@ Partial Public Class characterUpdater
             'REQUIRED: tell XML file to cloose the document
             writer.WriteEndDocument()
             'REQUIRED: tell XML file to close
+            Finally
             writer.Close()
+            End Try
             ' The writer is already closed here, so the file is complete on disk before the
             ' message and the steps after it run.
             MsgBox("Character successfully saved.", MsgBoxStyle.Information, "Woo-Hoo!")
