@@ -69,6 +69,7 @@ Partial Public Class gmConsole
 
 
             characterWriter = XmlTextWriter.Create(System.AppDomain.CurrentDomain.BaseDirectory() & "Jackpoint Files\Characters\Characters.jpf")
+            Try
 
             characterWriter.WriteStartDocument()
             characterWriter.WriteStartElement("characters")
@@ -107,7 +108,9 @@ Partial Public Class gmConsole
             characterWriter.WriteEndElement()
             characterWriter.Flush()
             characterWriter.WriteEndDocument()
+            Finally
             characterWriter.Close()
+            End Try
             createCharactersDS()
         Else
             MsgBox("You must first select a character to clone.", MsgBoxStyle.Exclamation, "Warning")

@@ -322,6 +322,7 @@ Partial Public Class gmConsole
 
         '// START Master Characters File //
         characterWriter = XmlWriter.Create(AppDomain.CurrentDomain.BaseDirectory + "Jackpoint Files\Characters\Characters.jpf")
+        Try
 
         ' The master file is rebuilt from the in-memory table after all individual files are
         ' written, so it includes every row, even those that have no file of their own.
@@ -335,7 +336,9 @@ Partial Public Class gmConsole
         characterWriter.WriteEndElement() 'characters
         characterWriter.Flush()
         characterWriter.WriteEndDocument()
+        Finally
         characterWriter.Close()
+        End Try
 
         ' For strings, Nothing and an empty string compare equal here, so either one counts as no
         ' journal being open.

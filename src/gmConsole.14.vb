@@ -87,6 +87,7 @@ Partial Public Class gmConsole
     End Sub
     Private Sub groupPerception_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles groupPerception.Click
         Dim charactersXW As XmlWriter = XmlWriter.Create(AppDomain.CurrentDomain.BaseDirectory & "Jackpoint Files\Characters\Characters.jpf")
+        Try
         charactersXW.WriteStartDocument()
         charactersXW.WriteStartElement("characters")
         ' This loop reuses the charactersDR field, which is left on the last row. With no tables
@@ -100,7 +101,9 @@ Partial Public Class gmConsole
         charactersXW.WriteEndElement()
         charactersXW.Flush()
         charactersXW.WriteEndDocument()
+        Finally
         charactersXW.Close()
+        End Try
         perception.Show()
     End Sub
 End Class

@@ -124,6 +124,7 @@ Partial Public Class gmConsole
             ' from scratch.
             Dim writer As System.Xml.XmlWriter = _
                 System.Xml.XmlWriter.Create(AppDomain.CurrentDomain.BaseDirectory + "Jackpoint Files\Characters\Characters.jpf")
+            Try
             writer.WriteStartDocument()
             writer.WriteStartElement("characters")
 
@@ -137,7 +138,9 @@ Partial Public Class gmConsole
             writer.WriteEndElement()
             writer.Flush()
             writer.WriteEndDocument()
+            Finally
             writer.Close()
+            End Try
             ' This runs only after the writer is closed, so the complete document has been written
             ' first.
             createCharactersDS()
