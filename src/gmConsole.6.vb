@@ -437,7 +437,9 @@ Partial Public Class gmConsole
     ' Resource names are the namespace plus the file name. If none matches, the stream is Nothing
     ' and the Bitmap constructor throws.
     Dim textureStream As Stream = menuOne.exAssembly.GetManifestResourceStream(menuOne.myNamespace + ".upButtonHover.jpg")
-		        Dim bMap = New Bitmap(CType(textureStream, System.IO.Stream))
+		        Dim loaded As New Bitmap(textureStream)
+		        Dim bMap = New Bitmap(loaded)
+		        loaded.Dispose()
 		        Dim oldImage As Image = Me.listViewUp.Image
 		        Me.listViewUp.Image = bMap
 		        If oldImage IsNot Nothing Then oldImage.Dispose()
@@ -448,13 +450,17 @@ Partial Public Class gmConsole
 	''' </summary>
 	Private Sub listviewup_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles listViewUp.MouseLeave
 		Dim textureStream As Stream = menuOne.exAssembly.GetManifestResourceStream(menuOne.myNamespace + ".upButton.jpg")
-		        Dim bMap = New Bitmap(CType(textureStream, System.IO.Stream))
+		        Dim loaded As New Bitmap(textureStream)
+		        Dim bMap = New Bitmap(loaded)
+		        loaded.Dispose()
 		        Me.listViewUp.Image = bMap
 			    textureStream.Close()
 	End Sub
 	Private Sub listviewup_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles listViewUp.MouseDown
 		Dim textureStream As Stream = menuOne.exAssembly.GetManifestResourceStream(menuOne.myNamespace + ".upButtonClick.jpg")
-		        Dim bMap = New Bitmap(CType(textureStream, System.IO.Stream))
+		        Dim loaded As New Bitmap(textureStream)
+		        Dim bMap = New Bitmap(loaded)
+		        loaded.Dispose()
 		        Me.listViewUp.Image = bMap
 			    textureStream.Close()
 	End Sub
@@ -463,13 +469,17 @@ Partial Public Class gmConsole
     ''' </summary>
     Private Sub listviewup_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles listViewUp.MouseUp
 		Dim textureStream As Stream = menuOne.exAssembly.GetManifestResourceStream(menuOne.myNamespace + ".upButton.jpg")
-		        Dim bMap = New Bitmap(CType(textureStream, System.IO.Stream))
+		        Dim loaded As New Bitmap(textureStream)
+		        Dim bMap = New Bitmap(loaded)
+		        loaded.Dispose()
 		        Me.listViewUp.Image = bMap
 			    textureStream.Close()
      End Sub
 	Private Sub listviewdown_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles listViewDown.MouseMove
 		Dim textureStream As Stream = menuOne.exAssembly.GetManifestResourceStream(menuOne.myNamespace + ".downButtonHover.jpg")
-		        Dim bMap = New Bitmap(CType(textureStream, System.IO.Stream))
+		        Dim loaded As New Bitmap(textureStream)
+		        Dim bMap = New Bitmap(loaded)
+		        loaded.Dispose()
 		        Dim oldImage As Image = Me.listViewDown.Image
 		        Me.listViewDown.Image = bMap
 		        If oldImage IsNot Nothing Then oldImage.Dispose()
@@ -477,13 +487,17 @@ Partial Public Class gmConsole
 	End Sub
 	Private Sub listviewdown_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles listViewDown.MouseLeave
     Dim textureStream As Stream = menuOne.exAssembly.GetManifestResourceStream(menuOne.myNamespace + ".downButton.jpg")
-		        Dim bMap = New Bitmap(CType(textureStream, System.IO.Stream))
+		        Dim loaded As New Bitmap(textureStream)
+		        Dim bMap = New Bitmap(loaded)
+		        loaded.Dispose()
 		        Me.listViewDown.Image = bMap
 			    textureStream.Close()
 	End Sub
     Private Sub listviewdown_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles listViewDown.MouseDown
     Dim textureStream As Stream = menuOne.exAssembly.GetManifestResourceStream(menuOne.myNamespace + ".downButtonClick.jpg")
-		        Dim bMap = New Bitmap(CType(textureStream, System.IO.Stream))
+		        Dim loaded As New Bitmap(textureStream)
+		        Dim bMap = New Bitmap(loaded)
+		        loaded.Dispose()
 		        Me.listViewDown.Image = bMap
 			    textureStream.Close()
     End Sub
