@@ -197,11 +197,15 @@ Public Class EquipmentTests
 
     ' ---------------------------------------------------------------- Gear
 
+    ''' <summary>Also: Cancel on the rating buys nothing.</summary>
     <Fact>
     Public Sub BuyGearWithRatingPaysForRating()
         Money(20000)
         Commit(form.armorComBox, "Lined Coat")
         Using New DialogAnswers(Rating(3))
+            Commit(form.survivalToolsComBox, "Medkit")
+        End Using
+        Using New DialogAnswers()
             Commit(form.survivalToolsComBox, "Medkit")
         End Using
         Assert.Equal({"Lined Coat", "Medkit"}, Names(form.gearDataGrid))

@@ -254,11 +254,15 @@ Public Class GmConsoleTests
         SelectRow("Charlie")
         Click(con.adrenalinCheckBox)
         Assert.Equal({"5", "6", "5", "6", "7"}, {con.QuickNat.Text, con.StrNat.Text, con.WillNat.Text, con.ReactNat.Text, con.CombatP.Text})
+        SelectRow("Alpha")
+        SelectRow("Charlie")
+        Assert.Equal({"6", "6"}, {con.ReactNat.Text, con.ReactAug.Text})
     End Sub
 
+    ''' <summary>Also: a Bio Index of 10 over an Essence Index of 6 takes 4 off the death limit.</summary>
     <Fact>
     Public Sub DamageLowersInitiativeAndPlace()
-        ThreeInPlay()
+        ThreeInPlay("bioIndex=10")
         Init()
         Click(con.Stun3)
         Assert.Equal({"Charlie", "Bravo", "Alpha"}, Names())
@@ -266,6 +270,9 @@ Public Class GmConsoleTests
         Assert.True(con.Stun1.Checked And con.Stun2.Checked)
         SelectRow("Alpha")
         Dim death = Answer(Sub() con.OverFlowBox.Value = 5)
+        Assert.Equal({"Warning"}, death.Seen.Select(Function(s) s.Split(":"c)(0)))
+        SelectRow("Bravo")
+        death = Answer(Sub() con.OverFlowBox.Value = 1)
         Assert.Equal({"Warning"}, death.Seen.Select(Function(s) s.Split(":"c)(0)))
     End Sub
 

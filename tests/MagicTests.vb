@@ -356,10 +356,16 @@ Public Class MagicTests
         Assert.Equal({least + 2, least + 2, 6 - 2 * Cost("Improved Quickness")}, {form.quickNat.Value, form.quickNat.Minimum, CDbl(form.PowerPoints.Text)})
     End Sub
 
+    ''' <summary>Also: a second level of Improved Reflexes is refused while one is owned.</summary>
     <Fact>
     Public Sub RemovePowerRefundsAndUndoesIt()
         Dim form = Open("Physical Adept")
         Commit(form.powersComBox, "Improved Reflexes Level 1")
+        Using answers As New DialogAnswers(DialogAnswers.Press(DialogResult.OK))
+            Commit(form.powersComBox, "Improved Reflexes Level 2")
+            Assert.StartsWith("Warning", answers.Seen.Single())
+        End Using
+        Assert.Equal({"Improved Reflexes Level 1"}, Column(form.powersDataGrid, 0))
         Assert.Equal("2", form.InitNat.Text)
         form.removePower.PerformClick()
         Assert.Empty(Column(form.powersDataGrid, 0))
@@ -468,6 +474,7 @@ Public Class MagicTests
         Assert.Equal("2", form.spellPoints.Text)
     End Sub
 
+    ''' <summary>Also: Remove Spirit with none left only warns.</summary>
     <Fact>
     Public Sub ReleaseSpiritRefundsItsCost()
         Dim form = Open("Hermetic Mage")
@@ -477,6 +484,10 @@ Public Class MagicTests
         Pick(form.spiritsDataGrid, 0)
         form.removeSpirit.PerformClick()
         Assert.Empty(Column(form.spiritsDataGrid, 0))
+        Using answers As New DialogAnswers(DialogAnswers.Press(DialogResult.OK))
+            form.removeSpirit.PerformClick()
+            Assert.StartsWith("Warning", answers.Seen.Single())
+        End Using
         Assert.Equal("6", form.spellPoints.Text)
     End Sub
 
