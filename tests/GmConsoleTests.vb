@@ -321,7 +321,7 @@ Public Class GmConsoleTests
         Assert.Equal({"03 ", "9"}, {con.poolThisRoll.Text, con.CombatPUsed.Text})
     End Sub
 
-    ''' <summary>Also M3: the ticks the character form writes ("True") chose the natural values (a row not shown keeps them).</summary>
+    ''' <summary>Also: the ticks the character form writes ("True") chose the natural values (a row not shown keeps them).</summary>
     <Fact>
     Public Sub InitiativeRollsSortsAndNumbersTheTickedRows()
         Sheet("Alpha", "augInitDice=1") : Sheet("Bravo", "react=9", "augReact=9") : Sheet("Charlie", "react=1", "augReact=8", "augInitDice=1")
@@ -394,7 +394,7 @@ Public Class GmConsoleTests
         Assert.Equal({4D, 5D, 6D}, {con.TN.Value, con.numOfDice.Value, CDec(con.TabControl1.SelectedIndex)})
     End Sub
 
-    ''' <summary>Also S15: a file already in play blocked the files picked after it.</summary>
+    ''' <summary>Also: a file already in play blocked the files picked after it.</summary>
     <Fact>
     Public Sub ImportAddsThePickedFilesAndSkipsOnlyTheOneInPlay()
         Sheet("Alpha") : Sheet("Bravo") : Sheet("Charlie")

@@ -87,7 +87,7 @@ Public Class MagicTests
         Return CDbl(Power(name)("cost"))
     End Function
 
-    ' ---- Spells (J11-J15) ----
+    ' ---- Spells ----
 
     ''' <summary>Also: the bought points outlast the Magic point that a cyberlink takes.</summary>
     <Fact>
@@ -138,7 +138,7 @@ Public Class MagicTests
         Assert.Equal("4", form.spellPoints.Text)
     End Sub
 
-    ''' <summary>Also S10: Cancel on Change Force applied the change.</summary>
+    ''' <summary>Also: Cancel on Change Force applied the change.</summary>
     <Fact>
     Public Sub ChangeSpellForceChargesTheDifferenceAndCancelKeepsIt()
         Dim form = Open("Hermetic Mage")
@@ -157,7 +157,7 @@ Public Class MagicTests
         Assert.Equal("1", form.spellPoints.Text)
     End Sub
 
-    ''' <summary>Also removing a spell, and S9: the custom spell was stored without its force, so removing it threw.</summary>
+    ''' <summary>Also removing a spell: the custom spell was stored without its force, so removing it threw.</summary>
     <Fact>
     Public Sub CustomSpellIsLearnedAtItsForceAndRemovalRefundsIt()
         Dim form = Open("Hermetic Mage")
@@ -196,7 +196,7 @@ Public Class MagicTests
         Assert.Equal("6", form.spellPoints.Text)
     End Sub
 
-    ''' <summary>S5: the MitS book filter looked for "MitM." and never hid anything.</summary>
+    ''' <summary>The MitS book filter looked for "MitM." and never hid anything.</summary>
     <Fact>
     Public Sub BooksOfMitSAreLeftOutWhenNotAllowed()
         Program.Menu().Show()
@@ -210,7 +210,7 @@ Public Class MagicTests
         Assert.Contains("Test SR", Items(form.powersComBox))
     End Sub
 
-    ' ---- Aspects and totems (J16, J17) ----
+    ' ---- Aspects and totems ----
 
     <Fact>
     Public Sub AspectLimitsSpellsAndSpirits()
@@ -275,7 +275,7 @@ Public Class MagicTests
         Assert.Equal("Choose...", form.totemsComBox.SelectedItem)
     End Sub
 
-    ''' <summary>S6 (Snake lost its Detection spells) and S21 (stray quote at the end of the Cat text).</summary>
+    ''' <summary>Snake lost its Detection spells, and the Cat text ended in a stray quote.</summary>
     <Fact>
     Public Sub SnakeKeepsDetectionAndCatTextEndsClean()
         Dim form = Open("Aspected Magician:Shamanist")
@@ -288,7 +288,7 @@ Public Class MagicTests
         Assert.EndsWith("lowest level.", form.notesTextBox.Text)
     End Sub
 
-    ''' <summary>S17: Eagle charged twice the cyberware essence and refunded it once.</summary>
+    ''' <summary>Eagle charged twice the cyberware essence and refunded it once.</summary>
     <Fact>
     Public Sub EagleRefundsTheEssenceItCharges()
         Dim form = Open("Shaman")
@@ -316,7 +316,7 @@ Public Class MagicTests
         Assert.Contains("Sea Spirit", Items(form.spiritsComBox))
     End Sub
 
-    ' ---- Adept powers (J18-J20, J25, J28) ----
+    ' ---- Adept powers ----
 
     ''' <summary>Also: a level change moves the attribute by the difference, and removal takes the levels off.</summary>
     <Fact>
@@ -373,7 +373,7 @@ Public Class MagicTests
         Assert.Equal("6", form.PowerPoints.Text)
     End Sub
 
-    ''' <summary>S18: Mystic Armor's gear row had no avail and no book, which broke the gear tooltips.</summary>
+    ''' <summary>Mystic Armor's gear row had no avail and no book, which broke the gear tooltips.</summary>
     <Fact>
     Public Sub MysticArmorGearRowHasAvailAndBook()
         Dim form = Open("Physical Adept")
@@ -385,7 +385,7 @@ Public Class MagicTests
         form.gearToolTips()
     End Sub
 
-    ''' <summary>S19: relevelling Magical Power left the spell total and adeptMagic stale.</summary>
+    ''' <summary>Relevelling Magical Power left the spell total and adeptMagic stale.</summary>
     <Fact>
     Public Sub MagicalPowerRelevelSetsSpellPointsThatLast()
         Dim form = Open("Hermetic Adept")
@@ -403,7 +403,7 @@ Public Class MagicTests
         Assert.Equal("6", form.spellPoints.Text)
     End Sub
 
-    ''' <summary>S23/A20: the items read "Adapt" and the code "Adept", so a multi-path adept got no powers or points.</summary>
+    ''' <summary>The items read "Adapt" and the code "Adept", so a multi-path adept got no powers or points.</summary>
     <Fact>
     Public Sub MultiPathAdeptGetsPowersAndSpells()
         Dim form = Open("Shamanic Adept")
@@ -413,7 +413,7 @@ Public Class MagicTests
     End Sub
 
     ''' <summary>
-    ''' Also A21: a custom power was stored with no level, its levels flag inverted and no book in one branch; and S11: the
+    ''' Also: a custom power was stored with no level, its levels flag inverted and no book in one branch; and the
     ''' power point total was overwritten with the old balance (and rounded to a whole number), so the next essence change reset the points.
     ''' </summary>
     <Fact>
@@ -458,7 +458,7 @@ Public Class MagicTests
         Assert.Equal("6", form.PowerPoints.Text)
     End Sub
 
-    ' ---- Spirits (J26, J27 and Change Force) ----
+    ' ---- Spirits ----
 
     <Fact>
     Public Sub BindSpiritCostsForcePlusTwiceServices()
@@ -508,7 +508,7 @@ Public Class MagicTests
         Assert.Equal("0", form.spellPoints.Text)
     End Sub
 
-    ' ---- Geasa and initiation (J22-J24) ----
+    ' ---- Geasa and initiation ----
 
     <Fact>
     Public Sub GeasaAreLimitedByWillpower()

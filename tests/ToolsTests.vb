@@ -128,7 +128,7 @@ Public Class ToolsTests
                            End Sub)
     End Sub
 
-    ''' <summary>S2: the first row could never be drawn, and a file of one person threw.</summary>
+    ''' <summary>The first row could never be drawn, and a file of one person threw.</summary>
     <Fact>
     Public Sub RandomPersonDrawsTheFirstPersonOfTheFile()
         WithPeople("<people>" & ann & "</people>", Sub(window)
@@ -165,7 +165,7 @@ Public Class ToolsTests
                             End Sub)
     End Sub
 
-    ''' <summary>S8: a second Match Name while the Cross-Reference window was open left it on the first person.</summary>
+    ''' <summary>A second Match Name while the Cross-Reference window was open left it on the first person.</summary>
     <Fact>
     Public Sub RandomPersonSecondMatchNameShowsTheSecondPerson()
         WithPeople(people, Sub(window)
@@ -217,7 +217,7 @@ Public Class ToolsTests
         End Try
     End Sub
 
-    ''' <summary>Also S4: "successfully saved" showed also when the name was cancelled or the overwrite declined.</summary>
+    ''' <summary>Also: "successfully saved" showed also when the name was cancelled or the overwrite declined.</summary>
     <Fact>
     Public Sub MagicalGroupSaveWritesTheNamedFileOnlyWhenTheOverwriteIsAccepted()
         Dim saved As String = Path.Combine(gmFolder, "Test group.gmf")
@@ -305,7 +305,7 @@ Public Class ToolsTests
         Return window.charactersListView.Items.Cast(Of ListViewItem)().Select(Function(item) item.SubItems(2).Text).ToArray()
     End Function
 
-    ''' <summary>Also S5: each character's edge and pain editor were taken from the character at its list position.</summary>
+    ''' <summary>Also: each character's edge and pain editor were taken from the character at its list position.</summary>
     <Fact>
     Public Sub PerceptionSenseShowsItsModifiersAndRecomputesTargetNumbers()
         WithPerception(Sub(window)
@@ -328,7 +328,7 @@ Public Class ToolsTests
                        End Sub)
     End Sub
 
-    ''' <summary>Also S5: a selected character's modifier was stored on the row of the character with the list position as id.</summary>
+    ''' <summary>Also: a selected character's modifier was stored on the row of the character with the list position as id.</summary>
     <Fact>
     Public Sub PerceptionCharacterModifierStaysWithTheSelectedCharacter()
         WithPerception(Sub(window)
@@ -342,7 +342,7 @@ Public Class ToolsTests
                        End Sub)
     End Sub
 
-    ''' <summary>Also S5: the dice count was taken from the character at the list position.</summary>
+    ''' <summary>Also: the dice count was taken from the character at the list position.</summary>
     <Fact>
     Public Sub PerceptionRollShowsEachCharactersDice()
         WithPerception(Sub(window)
