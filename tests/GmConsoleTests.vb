@@ -1,6 +1,6 @@
 ''' <summary>
 ''' The GM console's jobs, run from the main menu on a roster that each test builds the way a user does:
-''' character files laid out as the character form saves them (data-files.md §7: flags "True"/"False",
+''' character files laid out as the character form saves them (flags "True"/"False",
 ''' spirits after the character without descripLength), imported with "Add PC/NPC".
 ''' </summary>
 Public Class GmConsoleTests
