@@ -54,6 +54,7 @@ Partial Public Class gmConsole
         ' Characters.jpf is overwritten as the list is written, then reloaded by
         ' createCharactersDS.
         Dim charactersXW As XmlWriter = XmlWriter.Create(AppDomain.CurrentDomain.BaseDirectory & "Jackpoint Files\Characters\Characters.jpf")
+        Try
         charactersXW.WriteStartDocument()
         charactersXW.WriteStartElement("characters")
         Dim c As Integer = 0
@@ -78,12 +79,15 @@ Partial Public Class gmConsole
         charactersXW.WriteEndElement()
         charactersXW.Flush()
         charactersXW.WriteEndDocument()
-        charactersXW.Close()
+        Finally
+            charactersXW.Close()
+        End Try
         createCharactersDS()
         MsgBox("All characters successfully updated.", MsgBoxStyle.Information, "Woo-Hoo!")
     End Sub
     Private Sub groupPerception_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles groupPerception.Click
         Dim charactersXW As XmlWriter = XmlWriter.Create(AppDomain.CurrentDomain.BaseDirectory & "Jackpoint Files\Characters\Characters.jpf")
+        Try
         charactersXW.WriteStartDocument()
         charactersXW.WriteStartElement("characters")
         ' This loop reuses the charactersDR field, which is left on the last row. With no tables
@@ -97,7 +101,9 @@ Partial Public Class gmConsole
         charactersXW.WriteEndElement()
         charactersXW.Flush()
         charactersXW.WriteEndDocument()
+        Finally
         charactersXW.Close()
+        End Try
         perception.Show()
     End Sub
 End Class

@@ -9,7 +9,9 @@ Partial Public Class gmConsole
         ' it. GetManifestResourceStream returns Nothing for an unknown name, and the Bitmap
         ' constructor then throws.
         Dim stream As System.IO.Stream = menuOne.exAssembly.GetManifestResourceStream(menuOne.myNamespace & ".downButton.jpg")
-        Dim newIcon As New Bitmap(stream)
+        Dim loaded As New Bitmap(stream)
+        Dim newIcon As New Bitmap(loaded)
+        loaded.Dispose()
         listViewDown.Image = newIcon
         stream.Close()
     End Sub
@@ -122,6 +124,7 @@ Partial Public Class gmConsole
             ' from scratch.
             Dim writer As System.Xml.XmlWriter = _
                 System.Xml.XmlWriter.Create(AppDomain.CurrentDomain.BaseDirectory + "Jackpoint Files\Characters\Characters.jpf")
+            Try
             writer.WriteStartDocument()
             writer.WriteStartElement("characters")
 
@@ -135,7 +138,9 @@ Partial Public Class gmConsole
             writer.WriteEndElement()
             writer.Flush()
             writer.WriteEndDocument()
+            Finally
             writer.Close()
+            End Try
             ' This runs only after the writer is closed, so the complete document has been written
             ' first.
             createCharactersDS()
@@ -152,9 +157,9 @@ Partial Public Class gmConsole
                 ' previous Maximum.
                 charactersDT.Rows(PCNPCnum).Item("overFlow") = OverFlowBox.Value
                 Dim bioEssence As Integer = 0
-                ' The two index texts are compared as strings and then subtracted as numbers. For
+                ' The two index texts are compared and then subtracted as numbers. For
                 ' example, "2.5" and "1.2" give Floor(1.3) = 1.
-                If bioIndex.Text > essIndex.Text Then
+                If Val(bioIndex.Text) > Val(essIndex.Text) Then
                     bioEssence = Math.Floor(bioIndex.Text - essIndex.Text)
                 End If
                 ' The limit is body minus bioEssence plus willToLive. Maximum is set one above it,

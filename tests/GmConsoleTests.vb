@@ -1,6 +1,6 @@
 ''' <summary>
 ''' The GM console's jobs, run from the main menu on a roster that each test builds the way a user does:
-''' character files laid out as the character form saves them (data-files.md §7: flags "True"/"False",
+''' character files laid out as the character form saves them (flags "True"/"False",
 ''' spirits after the character without descripLength), imported with "Add PC/NPC".
 ''' </summary>
 Public Class GmConsoleTests
@@ -254,11 +254,15 @@ Public Class GmConsoleTests
         SelectRow("Charlie")
         Click(con.adrenalinCheckBox)
         Assert.Equal({"5", "6", "5", "6", "7"}, {con.QuickNat.Text, con.StrNat.Text, con.WillNat.Text, con.ReactNat.Text, con.CombatP.Text})
+        SelectRow("Alpha")
+        SelectRow("Charlie")
+        Assert.Equal({"6", "6"}, {con.ReactNat.Text, con.ReactAug.Text})
     End Sub
 
+    ''' <summary>Also: a Bio Index of 10 over an Essence Index of 6 takes 4 off the death limit.</summary>
     <Fact>
     Public Sub DamageLowersInitiativeAndPlace()
-        ThreeInPlay()
+        ThreeInPlay("bioIndex=10")
         Init()
         Click(con.Stun3)
         Assert.Equal({"Charlie", "Bravo", "Alpha"}, Names())
@@ -266,6 +270,9 @@ Public Class GmConsoleTests
         Assert.True(con.Stun1.Checked And con.Stun2.Checked)
         SelectRow("Alpha")
         Dim death = Answer(Sub() con.OverFlowBox.Value = 5)
+        Assert.Equal({"Warning"}, death.Seen.Select(Function(s) s.Split(":"c)(0)))
+        SelectRow("Bravo")
+        death = Answer(Sub() con.OverFlowBox.Value = 1)
         Assert.Equal({"Warning"}, death.Seen.Select(Function(s) s.Split(":"c)(0)))
     End Sub
 
@@ -314,7 +321,7 @@ Public Class GmConsoleTests
         Assert.Equal({"03 ", "9"}, {con.poolThisRoll.Text, con.CombatPUsed.Text})
     End Sub
 
-    ''' <summary>Also M3: the ticks the character form writes ("True") chose the natural values (a row not shown keeps them).</summary>
+    ''' <summary>Also: the ticks the character form writes ("True") chose the natural values (a row not shown keeps them).</summary>
     <Fact>
     Public Sub InitiativeRollsSortsAndNumbersTheTickedRows()
         Sheet("Alpha", "augInitDice=1") : Sheet("Bravo", "react=9", "augReact=9") : Sheet("Charlie", "react=1", "augReact=8", "augInitDice=1")
@@ -387,7 +394,7 @@ Public Class GmConsoleTests
         Assert.Equal({4D, 5D, 6D}, {con.TN.Value, con.numOfDice.Value, CDec(con.TabControl1.SelectedIndex)})
     End Sub
 
-    ''' <summary>Also S15: a file already in play blocked the files picked after it.</summary>
+    ''' <summary>Also: a file already in play blocked the files picked after it.</summary>
     <Fact>
     Public Sub ImportAddsThePickedFilesAndSkipsOnlyTheOneInPlay()
         Sheet("Alpha") : Sheet("Bravo") : Sheet("Charlie")
