@@ -1,6 +1,0 @@
-Imports System.Data.OleDb
-
-Partial Public Class characterUpdater
-    Inherits System.Windows.Forms.Form
-
-End Class
