@@ -261,7 +261,7 @@ Partial Public Class characterUpdater
         xWrite.Flush()
         xWrite.WriteEndDocument()
         Finally
-            xWrite.Close()
+        xWrite.Close()
         End Try
     End Sub
 

@@ -80,7 +80,7 @@ Partial Public Class gmConsole
         charactersXW.Flush()
         charactersXW.WriteEndDocument()
         Finally
-            charactersXW.Close()
+        charactersXW.Close()
         End Try
         createCharactersDS()
         MsgBox("All characters successfully updated.", MsgBoxStyle.Information, "Woo-Hoo!")

@@ -29,7 +29,8 @@ Partial Public Class gmConsole
 
                 '// START WRITIN' //
 
-                Using aCharacterWriter As XmlWriter = XmlWriter.Create(AppDomain.CurrentDomain.BaseDirectory & "Jackpoint Files\Characters\" + charactersDR("name") + ".jpf")
+                Dim aCharacterWriter As XmlWriter = XmlWriter.Create(AppDomain.CurrentDomain.BaseDirectory & "Jackpoint Files\Characters\" + charactersDR("name") + ".jpf")
+                Try
 
                 aCharacterWriter.WriteStartDocument()
                 aCharacterWriter.WriteStartElement("aCharacter")
@@ -315,8 +316,9 @@ Partial Public Class gmConsole
                 ' If any write above throws, this file has already been emptied and holds only
                 ' what was written so far. Close also flushes whatever is still buffered.
                 aCharacterWriter.WriteEndDocument()
+                Finally
                 aCharacterWriter.Close()
-                End Using
+                End Try
             End If
         Next
 
