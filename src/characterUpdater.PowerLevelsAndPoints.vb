@@ -18,14 +18,13 @@ Partial Public Class characterUpdater
                 If powersDataGrid.Rows(row).Cells(3).Value = "Yes" Then
                     If powersDataGrid.Rows(row).Cells(0).Value = "Magical Power" Then
                         If MsgBox("If you change the level of your Magical Power then all spells you may have choosen so far will be erased.  Click OK to Continue.", MsgBoxStyle.OkCancel, "Warning") = MsgBoxResult.Ok Then
-                            ' The spells are cleared as soon as the warning is accepted, before
-                            ' the level dialog opens. Cancelling that dialog or running short of
-                            ' points still leaves them erased.
-                            spellsDT2.Clear()
-                            totalMagicPointsSpent = 0
+                            ' The spells are erased only once the new level is paid for, so
+                            ' cancelling the level dialog or running short of points keeps them.
                             If changePowerForm.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                                 spendPowerPoints(changePowerForm.howManyPoints.Value, powersDataGrid.Rows(row).Cells(1).Value, powersDataGrid.Rows(row).Cells(2).Value)
                                 If stopHere = False Then
+                                    spellsDT2.Clear()
+                                    totalMagicPointsSpent = 0
                                     powersDataGrid.Rows(row).Cells(1).Value = changePowerForm.howManyPoints.Value
                                     ' Six spell points per level of Magical Power, so level 3
                                     ' gives 18.

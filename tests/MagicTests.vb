@@ -385,16 +385,20 @@ Public Class MagicTests
         form.gearToolTips()
     End Sub
 
-    ''' <summary>Relevelling Magical Power left the spell total and adeptMagic stale.</summary>
+    ''' <summary>Relevelling Magical Power left the spell total and adeptMagic stale. Also: a cancelled level keeps the spells.</summary>
     <Fact>
     Public Sub MagicalPowerRelevelSetsSpellPointsThatLast()
         Dim form = Open("Hermetic Adept")
-        Using answers As New DialogAnswers(Number(1), DialogAnswers.Press(DialogResult.OK), Number(2), Number(3), DialogAnswers.Press(DialogResult.OK), Number(1))
+        Using answers As New DialogAnswers(Number(1), DialogAnswers.Press(DialogResult.OK), Number(2), Number(3), DialogAnswers.Press(DialogResult.OK), DialogAnswers.Press(DialogResult.Cancel), DialogAnswers.Press(DialogResult.OK), Number(1))
             Commit(form.powersComBox, "Magical Power")
             Pick(form.powersDataGrid, 0)
             form.changePowerLevel.PerformClick()
             Assert.Equal("12", form.spellPoints.Text)
-            Commit(form.spellsComBox, Plain(form))
+            Dim spell = Plain(form)
+            Commit(form.spellsComBox, spell)
+            Pick(form.powersDataGrid, 0)
+            form.changePowerLevel.PerformClick()
+            Assert.Equal({spell}, Column(form.spellsDataGrid, 0))
             Pick(form.powersDataGrid, 0)
             form.changePowerLevel.PerformClick()
         End Using
