@@ -207,6 +207,11 @@ Partial Public Class characterUpdater
     Public Sub hideTotemStuff()
         totemsComBox.Hide()
         totemsLabel.Hide()
+        ' Eagle's extra cyberware Essence is given back, as choosing another totem does.
+        If essHolder > 0 Then
+            essence.Text = CDbl(essence.Text) + essHolder / 2
+            essHolder = 0
+        End If
         ' The totem text is cleared before the notes are written, so the old totem leaves the
         ' notes.
         totemText = ""

@@ -36,6 +36,9 @@ Partial Public Class characterUpdater
     ''' per-aspect branches below hide what that aspect may not use.
     ''' </summary>
     Private Sub aspectedComBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles aspectedComBox.SelectionChangeCommitted
+        ' The totem handler does not run again for a new aspect, so Eagle's extra Essence is given
+        ' back and the totem cleared here.
+        If essHolder > 0 Then hideTotemStuff()
         If aspectedComBox.SelectedIndex = 0 Then
             magicType = "none"
             hideSpellStuff()
@@ -232,8 +235,9 @@ Partial Public Class characterUpdater
                 hideSpiritStuff()
                 MsgBox("Eagle insists that cyberware cost double, and you have already damaged your body with too much cyberware; Eagle will not choose you.", vbExclamation, "Warning")
                 ' Setting SelectedIndex from code does not re-run this handler, so the hiding
-                ' above is done by hand.
+                ' above and the clearing of the previous totem's text are done by hand.
                 totemsComBox.SelectedIndex = 0
+                totemText = ""
                 ' Cleared so the next totem change does not refund essence that was never charged.
                 essHolder = 0
             End If

@@ -308,6 +308,31 @@ Public Class MagicTests
         End Try
     End Sub
 
+    ''' <summary>A new aspect gave no Eagle Essence back, and Eagle refused after Bear left Bear's text in the notes.</summary>
+    <Fact>
+    Public Sub EagleIsUndoneByANewAspectAndLeavesNoTextWhenRefused()
+        Dim form = Open("Aspected Magician:Shamanist")
+        Commit(form.resourceComBox, "400000")
+        Using answers As New DialogAnswers(DialogAnswers.Press(DialogResult.OK), DialogAnswers.Press(DialogResult.OK))
+            Commit(form.CyberComBox, "BattleTac Cyberlink")
+        End Using
+        Commit(form.totemsComBox, "Eagle")
+        Assert.Equal(5.4, CDbl(form.essence.Text), 6)
+        Commit(form.aspectedComBox, "Hermetic Conjurer")
+        Assert.Equal(5.7, CDbl(form.essence.Text), 6)
+        Commit(form.aspectedComBox, "Shamanist")
+        Using answers As New DialogAnswers(DialogAnswers.Press(DialogResult.OK), DialogAnswers.Press(DialogResult.OK), DialogAnswers.Press(DialogResult.OK), DialogAnswers.Press(DialogResult.OK))
+            Commit(form.CyberComBox, "Full Arm, Cyber-Obvious, Left")
+            Commit(form.CyberComBox, "Full Arm, Cyber-Obvious, Right")
+        End Using
+        Commit(form.totemsComBox, "Bear")
+        Using answers As New DialogAnswers(DialogAnswers.Press(DialogResult.OK))
+            Commit(form.totemsComBox, "Eagle")
+            Assert.StartsWith("Warning", answers.Seen.Single())
+        End Using
+        Assert.Equal("", form.notesTextBox.Text)
+    End Sub
+
     <Fact>
     Public Sub CustomTotemGivesAllSpellsAndNatureSpirits()
         Dim form = Open("Shaman")
