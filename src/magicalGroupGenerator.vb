@@ -113,6 +113,8 @@ Public Class magicalGroupGenerator
     End Sub
 
     Private Sub generate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles generate.Click
+        ' A new result has not been saved yet, so its first Save asks for a name.
+        mgPath = ""
 
 
         '================================================= Some D66s ============================================================================

@@ -156,6 +156,8 @@ Public Class securitySystem
     End Sub
 
     Private Sub generate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles generate.Click
+        ' A new result has not been saved yet, so its first Save asks for a name.
+        ssPath = ""
         ' The rating buttons share Panel1, so only one is checked and exactly one of these
         ' assignments sticks. The field must be set before generateSystem runs because
         ' percentageDice reads it directly.

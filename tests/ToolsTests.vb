@@ -217,7 +217,7 @@ Public Class ToolsTests
         End Try
     End Sub
 
-    ''' <summary>Also: "successfully saved" showed also when the name was cancelled or the overwrite declined.</summary>
+    ''' <summary>Also: "successfully saved" showed also when the name was cancelled or the overwrite declined; a new group went over the saved file.</summary>
     <Fact>
     Public Sub MagicalGroupSaveWritesTheNamedFileOnlyWhenTheOverwriteIsAccepted()
         Dim saved As String = Path.Combine(gmFolder, "Test group.gmf")
@@ -242,6 +242,13 @@ Public Class ToolsTests
             End Using
             Assert.Equal(window.TextBox1.Text, File.ReadAllText(saved))
             Assert.Equal("Test group.gmf:", window.ssNameLabel.Text)
+            Dim first As String = window.TextBox1.Text
+            window.generate.PerformClick()
+            Using answers As New DialogAnswers(DialogAnswers.Press(DialogResult.Cancel))
+                window.saveCurrent.PerformClick()
+                Assert.Contains("magical group", answers.Seen.Single())
+            End Using
+            Assert.Equal(first, File.ReadAllText(saved))
         Finally
             window.Close()
             File.Delete(saved)
@@ -412,12 +419,13 @@ Public Class ToolsTests
             End Using
             Assert.Equal(window.TextBox2.Text, File.ReadAllText(saved))
             Assert.Equal("Test security.gmf:", window.ssNameLabel.Text)
+            Dim first As String = window.TextBox2.Text
             window.generate.PerformClick()
-            Using answers As New DialogAnswers(DialogAnswers.Press(DialogResult.OK))
+            Using answers As New DialogAnswers(DialogAnswers.Press(DialogResult.Cancel))
                 window.saveCurrent.PerformClick()
-                Assert.StartsWith("Woo-Hoo!", answers.Seen.Single())
+                Assert.Contains("security system", answers.Seen.Single())
             End Using
-            Assert.Equal(window.TextBox2.Text, File.ReadAllText(saved))
+            Assert.Equal(first, File.ReadAllText(saved))
         Finally
             window.Close()
             File.Delete(saved)
