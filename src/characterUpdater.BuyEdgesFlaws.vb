@@ -21,6 +21,14 @@ Partial Public Class characterUpdater
                 newEFRow.ItemArray = edgesFlawsDR.ItemArray
             End If
         Next
+        ' With spending on, an edge that the points cannot pay for is refused here, before the
+        ' blocks below raise an attribute, set a flag or add a free contact for it.
+        If spendingCheckBox.Checked = True AndAlso goodKarma.Value - newEFRow(1) < 0 Then
+            MsgBox("You do not have enough points left to buy that edge.", 48, "Warning")
+            pickASkill.Dispose()
+            allergyPhobia.Dispose()
+            Exit Sub
+        End If
 
         '#######EDGES########
         '##############################Body Attibute Edges##############################
@@ -722,7 +730,8 @@ Partial Public Class characterUpdater
                 edgesFlawsDataGrid.Rows(edgesFlawsDataGrid.Rows.Count - 2).Cells(0).Selected = True
             End If
         End If
-        ' No branch leaves the method early, so both dialogs are always disposed here.
+        ' Only the refusal for points above leaves the method early, so both dialogs are
+        ' otherwise disposed here.
         pickASkill.Dispose()
         allergyPhobia.Dispose()
         ' stopHere and boughtFree are reset on every exit so the next purchase starts clean.

@@ -149,6 +149,24 @@ Public Class EdgesTests
         Assert.Equal(6, form.bodyNat.Maximum)
     End Sub
 
+    ''' <summary>An edge short of points is refused before its bonus point is applied.</summary>
+    <Fact>
+    Public Sub EdgeShortOfPointsRaisesNothing()
+        Dim form = OpenForm()
+        form.otakuCheckBox.Checked = True
+        Pick(form.raceComBox, "Shapeshifter")
+        Pick(form.magicComBox, "Hermetic Mage")
+        Pick(form.resourceComBox, "1000000")
+        For Each attribute In {form.quickNat, form.strNat, form.charNat, form.intelNat, form.willNat}
+            If form.goodKarma.Value >= 2 Then attribute.Value += 1
+        Next
+        Assert.True(form.goodKarma.Value < 2)
+        Dim body As Decimal = form.bodyNat.Value
+        Assert.StartsWith("Warning", PickEdge(form, "Bonus Body Point", DialogAnswers.Press(DialogResult.OK)).Single())
+        Assert.Equal(body, form.bodyNat.Value)
+        Assert.Empty(Names(form.edgesFlawsDataGrid))
+    End Sub
+
     <Fact>
     Public Sub AptitudeAndAllergyAskForWhatTheyAreFor()
         Dim form = OpenForm()
