@@ -9,6 +9,10 @@ Partial Public Class characterUpdater
     Private Sub GhoulCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GhoulCheckBox.CheckedChanged
         Dim ghoulFlaw As New pickRacialFlaw
         Dim ghoulAttForm As New ghoul
+        ' The player's own copy of the required flaw and the points it gave, kept so that a failed
+        ' ghoul step can put them back.
+        Dim ownFlawDR As DataRow = Nothing
+        Dim ownFlawPoints As Integer = 0
         If GhoulCheckBox.Checked = True Then
             ' ghoulOn stops the changes from being applied twice when the box is set back to
             ' checked from inside this handler.
@@ -53,6 +57,8 @@ Partial Public Class characterUpdater
                                         MsgBox("You have already spent the build points given to you by that flaw...if you really want to be a ghoul, then please replace the points that the required flaw gave you so that Ghoul can take them away.", MsgBoxStyle.Exclamation, "Warning")
                                     Else
                                         goodKarma.Value = goodKarma.Value - -edgesFlawsDR.Item(1)
+                                        ownFlawDR = edgesFlawsDR
+                                        ownFlawPoints = edgesFlawsDR.Item(1)
                                         ' Zeroing the value and adding the " - Ghoul" suffix marks
                                         ' the row as given by this race, so its points are not
                                         ' counted again.
@@ -415,6 +421,13 @@ Partial Public Class characterUpdater
             ' Unchecking here re-enters this handler through its Else branch before stopHere and
             ' skipGhoul are reset below.
             If stopHere = True Then
+                ' The player's own flaw gets its name and points back before the clean-up below
+                ' removes the rows marked " - Ghoul".
+                If ownFlawDR IsNot Nothing Then
+                    ownFlawDR.Item(0) = ghoulFlaw.ghoulAdditionalFlaw.SelectedItem
+                    ownFlawDR.Item(1) = ownFlawPoints
+                    goodKarma.Value = goodKarma.Value - ownFlawPoints
+                End If
                 ghoulOn = False
                 GhoulCheckBox.Checked = False
             End If

@@ -306,13 +306,16 @@ Public Class EdgesTests
         Assert.Equal({"Bio-Rejection Non-Magical"}, Names(form.edgesFlawsDataGrid))
     End Sub
 
+    ''' <summary>Also: the player's own copy of the required flaw is kept, with the points it gave.</summary>
     <Fact>
     Public Sub GhoulRefusedAtCharismaPutsIntelligenceBack()
         Dim form = OpenForm()
+        PickEdge(form, "Sensitive System Non-Magical")
         Dim karma As Decimal = BecomeGhoul(form, 3, 1)
         Assert.False(form.GhoulCheckBox.Checked)
         Assert.Equal(3, form.intelNat.Value)
         Assert.Equal(karma, form.goodKarma.Value)
+        Assert.Equal({"Sensitive System Non-Magical"}, Names(form.edgesFlawsDataGrid))
     End Sub
 
     <Fact>
