@@ -734,7 +734,8 @@ Partial Public Class characterUpdater
         ' otherwise disposed here.
         pickASkill.Dispose()
         allergyPhobia.Dispose()
-        ' stopHere and boughtFree are reset on every exit so the next purchase starts clean.
+        ' stopHere and boughtFree are reset here (the early refusal above changes neither) so the
+        ' next purchase starts clean.
         stopHere = False
         boughtFree = False
     End Sub
